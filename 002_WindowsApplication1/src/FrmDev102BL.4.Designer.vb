@@ -1,0 +1,56 @@
+Partial Class FrmDev102BL
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents TxtMsprDoch As System.Windows.Forms.TextBox
+    Private WithEvents LblNameMaasik As System.Windows.Forms.Label
+    Private WithEvents LblShanaLadevoah As System.Windows.Forms.Label
+    Private WithEvents LblNumTikBl As System.Windows.Forms.Label
+    Private WithEvents LblMsprDoch As System.Windows.Forms.Label
+    Private WithEvents btnGetFeedback126 As System.Windows.Forms.Button
+    Friend WithEvents Label7 As Label
+    Friend WithEvents btnGetFeedback126Out As Button
+    Private WithEvents comboTkufa As ComboBox
+    Private WithEvents label173 As Label
+    Friend WithEvents ButtonShowMashovFiles As Button
+    Private WithEvents LblMzahePenkasBL As Label
+    Private WithEvents TextMzahePenkasBL As TextBox
+    Private WithEvents TextNameMaasik As TextBox
+    Friend WithEvents LblNumberOfPayments612Teuor As Label
+    Friend WithEvents LblNumberOfPayments102Teuor As Label
+    Friend WithEvents TabPage8 As TabPage
+    Friend WithEvents LabelHalatNum2TsAshray As Label
+    Private WithEvents ButtonHalatTsOnlyBank As Button
+    Friend WithEvents TextBoxHalatNumTsAshray As TextBox
+    Friend WithEvents ComboBoxOfiHalatTsAshray As ComboBox
+    Friend WithEvents LabelHalatNum1TsAshray As Label
+    Friend WithEvents LabelOfiHalatTsAshray As Label
+    Friend WithEvents TextBoxHalatSkumTsAshray As TextBox
+    Friend WithEvents TextBoxHalatAsmaktaAshray As TextBox
+    Friend WithEvents ButtonHalatSkumTsAshray As Button
+    Friend WithEvents Label14 As Label
+    Private WithEvents LabelHalatTsOnlyAshray As Label
+    Private WithEvents ButtonHalatTsOnlyAshray As Button
+    Private WithEvents ButtonHalatTsAshray As Button
+    Private WithEvents LabelHalatAsmaktaAshray As Label
+    Private WithEvents textHalatCliBank102 As System.Windows.Forms.TextBox
+    Private WithEvents LabelHalatCliBank102 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As Label
+    Private WithEvents buttonHalatReportNoPay As Button
+    Private WithEvents buttonHalatBankAndPay As Button
+    Friend WithEvents ButtonWage As Button
+    Friend WithEvents ButtonT100Demand As System.Windows.Forms.Button
+    Private WithEvents dataGridRequestsList As System.Windows.Forms.DataGridView
+    Private WithEvents RequestError As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents RequestPurpose As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents RequestGviaOrGimla As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents RequestToDate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents RequestFromDate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents RequestType As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents RequestCustomerID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents RequestBusinessNumber As DataGridViewTextBoxColumn
+    Private WithEvents btnGetRequestsList As Button
+    Friend WithEvents TabPage9 As TabPage
+    Friend WithEvents CmdFeedback100Monthly As Button
+    Friend WithEvents CmdRequest100Demand As Button
+    Private WithEvents docToPrint As System.Drawing.Printing.PrintDocument
+End Class

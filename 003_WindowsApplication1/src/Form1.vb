@@ -1,0 +1,707 @@
+Imports System.IO
+Imports System.Xml
+Imports System.Text
+Public Class Form1
+
+    Private ApplicationExecutablePath As String = ""
+    Private FileInDir As String = ""
+    Private FileInNmae As String = ""
+    Private FileInPath As String = ""
+    Private GibDateAndTime As String = ""
+    Private GibMsprMizaheHagoremHasholeah As String = ""
+    Private FilePathNmaeTxt As String = ""
+    Private FilePathNmaeXml As String = ""
+    Private FileInNmaeXml As String = ""
+    Private SugKotert As String = "'"
+    Private SugMmshak As Integer
+    Private Const xsiNs As String = "http://www.w3.org/2001/XMLSchema-instance"
+
+    ''' <summary>
+    ''' Writes each element name, its first attribute, and any text and comment nodes of a fixed
+    ''' file to the console.
+    ''' </summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim reader As XmlTextReader = New XmlTextReader("c:\Temp\persons.xml")
+
+        Do While (reader.Read())
+            Select Case reader.NodeType
+                Case XmlNodeType.Element
+                    Console.WriteLine(reader.Name + ":")
+                    If reader.HasAttributes Then
+                        Console.WriteLine(reader.GetAttribute(0))
+                    End If
+                Case XmlNodeType.Text
+                    Console.WriteLine(reader.Value)
+                Case XmlNodeType.Comment
+                    Console.WriteLine("Comment: " + reader.Value)
+            End Select
+        Loop
+
+        reader.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Replaces the text of every grandchild of the root that equals a fixed value, then saves to a
+    ''' second file, leaving the source file unchanged.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim document As XmlDocument = New XmlDocument()
+        document.Load("c:\Temp\persons.xml")
+        Dim node_root As XmlNode = document.DocumentElement
+        ' The ChildNodes collection is taken once before the loop, so reusing node_root as the
+        ' loop variable still walks the root's children.
+        For Each node_root In node_root.ChildNodes
+            For Each A_root2 As XmlNode In node_root.ChildNodes
+                If A_root2.InnerText = "Noam" Then
+                    Dim oldPrice As String = A_root2.InnerText
+                    Dim newPrice As String = "Noam2"
+                    Console.WriteLine("Old Price = " & A_root2.InnerText & vbTab & "New price = " & newPrice)
+                    A_root2.InnerText = newPrice
+                End If
+            Next
+        Next
+        document.Save("c:\Temp\persons2.xml")
+
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ' GetSetting reads from the registry's VB program settings. When the key is missing it
+        ' returns "0", which yields a relative path that does not exist, so the check below stops
+        ' the run. A stored value must end with a backslash because it is joined without one.
+        ApplicationExecutablePath = GetSetting("Skrtr", "Startup", "SkrtrPath", "0")
+        FileInDir = ApplicationExecutablePath & "Mastar\Data161.Txt"
+        If Not System.IO.File.Exists(FileInDir) Then
+            ' End terminates the process at once, so no later step runs without the link file.
+            MsgBox("קובץ קשר לא נמצא", MsgBoxStyle.MsgBoxRight, "")
+            End
+        End If
+
+        ' The file is read in the machine's ANSI code page with byte order mark detection off, so
+        ' a BOM stays as leading characters on the first line.
+        Using ReadFromFile As New StreamReader(FileInDir, System.Text.Encoding.Default, False, 512)
+            Dim Textt As String = Nothing
+            ' Reading stops at the first empty line as well as at end of file, so any keys after a
+            ' blank line are ignored.
+            Do
+                Textt = ReadFromFile.ReadLine
+                Dim PadWidth As Int16 = 0
+
+                ' InStr returns 0 when Textt is Nothing, so the final read falls through every
+                ' check.
+                If (InStr(1, Textt, "<PathFileName161>") <> 0) Then
+                    PadWidth = Len("<PathFileName161>")
+                    FileInPath = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                End If
+
+                If (InStr(1, Textt, "<FileName161Txt>") <> 0) Then
+                    PadWidth = Len("<FileName161Txt>")
+                    FileInNmae = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                End If
+
+                If (InStr(1, Textt, "<Path161Xml>") <> 0) Then
+                    PadWidth = Len("<Path161Xml>")
+                    FilePathNmaeXml = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                End If
+
+                If (InStr(1, Textt, "<FileName161Xml>") <> 0) Then
+                    PadWidth = Len("<FileName161Xml>")
+                    FileInNmaeXml = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                End If
+
+
+            Loop Until String.IsNullOrEmpty(Textt)
+            ' Closed here because the conversion below ends the process before the Using block can
+            ' dispose the reader.
+            ReadFromFile.Close()
+
+            ' The input folder and name are joined as read, so the folder value needs its trailing
+            ' separator.
+            FilePathNmaeTxt = FileInPath & FileInNmae
+            ' FilePathNmaeXml held only the folder until now. From here on it is the full output
+            ' path.
+            FilePathNmaeXml = FilePathNmaeXml & FileInNmaeXml
+            YzertxmlfileMvneAhid()
+        End Using
+
+    End Sub
+
+    Sub YzertxmlfileMvneAhid()
+
+        Dim settings As XmlWriterSettings = New XmlWriterSettings()
+        ' UTF-8 without a byte order mark.
+        settings.Encoding = New UTF8Encoding(False)
+
+        ' No WriteStartDocument call is made, so the file starts with the root element and has no
+        ' XML declaration.
+        Dim Writer As XmlTextWriter = New XmlTextWriter(FilePathNmaeXml, settings.Encoding)
+        Writer.Formatting = Formatting.Indented
+        Dim ReadFromFile As New StreamReader(FilePathNmaeTxt, System.Text.Encoding.Default, False, 512)
+        Dim Textt As String = Nothing
+        Dim Text As String = ""
+        Dim PadWidth As Int16 = 0
+        Dim TextDisplay As String = ""
+
+        Dim NewMivneAhid As Boolean = False
+        Dim mvneahid_con_init As Boolean = False
+        Dim NotCreate As Boolean = False
+        Dim NewNo_EtzbonNonTakof As Boolean = False
+        Dim NewA8_matana As Boolean = False
+        Dim NewNo_EtzbonTakof As Boolean = False
+        Dim NewA9_matana As Boolean = False
+        Dim NewA10_matana As Boolean = False
+        Dim NewNo_KatzbaValc_IskaAcher As Boolean = False
+        Dim NewA11_matana As Boolean = False
+
+        Try
+            ' Restored in Finally, which runs on both success and failure.
+            Me.Cursor = Cursors.WaitCursor
+            Writer.Formatting = Formatting.Indented
+            Writer.Indentation = 2
+            Writer.WriteStartElement("EmploymentTerminationInterface")
+            ' Declares the xsi and xsd prefixes on the root. No element written below uses either
+            ' namespace.
+            Writer.WriteAttributeString("xmlns:xsi", xsiNs)
+            Writer.WriteAttributeString("xmlns:xsd", "http://www.w3.org/2001/XMLSchema")
+            Do
+                Textt = ReadFromFile.ReadLine
+                If Textt IsNot Nothing Then
+
+                    If (InStr(1, Textt, "<EmployerDetails>") <> 0) Then
+                        Writer.WriteStartElement("InterfaceBody")
+                        Writer.WriteStartElement("AddressingEntity")
+                        Writer.WriteStartElement("EmployerDetails")
+                    End If
+                    If (InStr(1, Textt, "<EmployerDeductionFileNumber>") <> 0) Then
+                        Writer.WriteStartElement("EmployerDeductionFileNumber")
+                        PadWidth = Len("<EmployerDeductionFileNumber>")
+                        ' The value is everything after the tag to the end of the line, with no
+                        ' closing tag expected. "<EmployerDeductionFileNumber>123" gives "123".
+                        ' The tag must start the line: InStr matches it anywhere, but the cut
+                        ' always starts at the tag's length.
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        ' An empty value is written as a single space so the element still carries
+                        ' text. Amounts and rates use "0" instead.
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    End If
+
+                    If (InStr(1, Textt, "<ContactMobileNumber>") <> 0) Then
+                        Writer.WriteStartElement("ContactMobileNumber")
+                        PadWidth = Len("<ContactMobileNumber>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    End If
+
+                    If (InStr(1, Textt, "<ContactEmail>") <> 0) Then
+                        Writer.WriteStartElement("ContactEmail")
+                        PadWidth = Len("<ContactEmail>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        ' An empty value is replaced by a fixed placeholder address, not a space.
+                        If Text = "" Then Text = "employer@example.com"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    End If
+
+
+                    If (InStr(1, Textt, "<EmployeeList>") <> 0) Then
+                        Writer.WriteStartElement("EmployeeList")
+                        Writer.WriteStartElement("EmployeeDetails")
+                    End If
+
+                    ' From here on only the first matching tag on a line is handled. The separate
+                    ' checks above are still tested on every line.
+                    If (InStr(1, Textt, "<EmployeeIdNumber>") <> 0) Then
+                        Writer.WriteStartElement("EmployeeIdNumber")
+                        PadWidth = Len("<EmployeeIdNumber>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<FirstName>") <> 0) Then
+                        Writer.WriteStartElement("FirstName")
+                        PadWidth = Len("<FirstName>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<LastName>") <> 0) Then
+                        Writer.WriteStartElement("LastName")
+                        PadWidth = Len("<LastName>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<EmployeeMobileNumber>") <> 0) Then
+                        ' EmployeeContactDetails stays open until the EmployeeEmail line closes
+                        ' it, so the email line must follow the mobile line.
+                        Writer.WriteStartElement("EmployeeContactDetails")
+                        Writer.WriteStartElement("EmployeeMobileNumber")
+                        PadWidth = Len("<EmployeeMobileNumber>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        ' No default here: an empty mobile number is written as an empty element.
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<EmployeeEmail>") <> 0) Then
+                        Writer.WriteStartElement("EmployeeEmail")
+                        PadWidth = Len("<EmployeeEmail>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "employee@example.com"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<HolderOfControllingInterest>") <> 0) Then
+                        Writer.WriteStartElement("HolderOfControllingInterest")
+                        PadWidth = Len("<HolderOfControllingInterest>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<RelativeHolderOfControllingInterest>") <> 0) Then
+                        Writer.WriteStartElement("RelativeHolderOfControllingInterest")
+                        PadWidth = Len("<RelativeHolderOfControllingInterest>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        ' An empty value becomes "2", not a space.
+                        If Text = "" Then Text = "2"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<RetirmentReason>") <> 0) Then
+                        Writer.WriteStartElement("RetirmentReason")
+                        PadWidth = Len("<RetirmentReason>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        ' An empty retirement reason is written as an empty element.
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<EmploymentPeriod>") <> 0) Then
+                        ' Left open until the EmploymentRetirementDate line closes it.
+                        Writer.WriteStartElement("EmploymentPeriod")
+                    ElseIf (InStr(1, Textt, "<EmploymentStartDate>") <> 0) Then
+                        Writer.WriteStartElement("EmploymentStartDate")
+                        PadWidth = Len("<EmploymentStartDate>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        ' Reorders a day-first date to yyyyMMdd by character position, so
+                        ' "31/12/2020" becomes "20201231". Any separator works, but non-empty text
+                        ' shorter than ten characters throws, which lands in the Catch and still
+                        ' ends the run through Finally.
+                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<EmploymentRetirementDate>") <> 0) Then
+                        Writer.WriteStartElement("EmploymentRetirementDate")
+                        PadWidth = Len("<EmploymentRetirementDate>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                        ' Closes EmploymentPeriod, opened by its own marker line.
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<Period>") <> 0) Then
+                        ' NewMivneAhid is never reset, so the container opens only once per run
+                        ' however many Period lines follow.
+                        If Not (NewMivneAhid = True) Then
+                            Writer.WriteStartElement("NonConsecutiveWorkPeriods")
+                            NewMivneAhid = True
+                        End If
+                        Writer.WriteStartElement("WorkPeriod")
+                        ' Means NonConsecutiveWorkPeriods is still open. It is set again on every
+                        ' Period and cleared by the first section marker that closes the
+                        ' container.
+                        mvneahid_con_init = True
+                    ElseIf (InStr(1, Textt, "<WorkPeriodStartDate>") <> 0) Then
+                        Writer.WriteStartElement("WorkPeriodStartDate")
+                        PadWidth = Len("<WorkPeriodStartDate>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<WorkPeriodEndDate>") <> 0) Then
+                        Writer.WriteStartElement("WorkPeriodEndDate")
+                        PadWidth = Len("<WorkPeriodEndDate>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<WorkPeriodEmploymentRate>") <> 0) Then
+                        Writer.WriteStartElement("WorkPeriodEmploymentRate")
+                        PadWidth = Len("<WorkPeriodEmploymentRate>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<WorkPeriodLastSalary>") <> 0) Then
+                        Writer.WriteStartElement("WorkPeriodLastSalary")
+                        PadWidth = Len("<WorkPeriodLastSalary>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<SA6>") <> 0) Then
+                        ' WorkPeriodLastSalary has already closed WorkPeriod, so this close ends
+                        ' NonConsecutiveWorkPeriods. SA7, MA8, MA9, MA10 and MA11 repeat the same
+                        ' check, so whichever marker comes first after the periods closes the
+                        ' container.
+                        If (mvneahid_con_init = True) Then
+                            Writer.WriteEndElement()
+                            mvneahid_con_init = False
+                        End If
+                    ElseIf (InStr(1, Textt, "<FullLastSalaryBeforeRetirement>") <> 0) Then
+                        Writer.WriteStartElement("FullLastSalaryBeforeRetirement")
+                        PadWidth = Len("<FullLastSalaryBeforeRetirement>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<LastInsuredSalary>") <> 0) Then
+                        Writer.WriteStartElement("LastInsuredSalary")
+                        PadWidth = Len("<LastInsuredSalary>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<SeveranceSalary>") <> 0) Then
+                        Writer.WriteStartElement("SeveranceSalary")
+                        PadWidth = Len("<SeveranceSalary>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<SA7>") <> 0) Then
+                        If (mvneahid_con_init = True) Then
+                            Writer.WriteEndElement()
+                            mvneahid_con_init = False
+                        End If
+                        ' BudgetaryPension stays open until SalaryForBudgetaryPensionCalculation
+                        ' closes it.
+                        Writer.WriteStartElement("BudgetaryPension")
+                    ElseIf (InStr(1, Textt, "<EntitlementDate>") <> 0) Then
+                        Writer.WriteStartElement("EntitlementDate")
+                        PadWidth = Len("<EntitlementDate>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<SalaryForBudgetaryPensionCalculation>") <> 0) Then
+                        Writer.WriteStartElement("SalaryForBudgetaryPensionCalculation")
+                        PadWidth = Len("<SalaryForBudgetaryPensionCalculation>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<MA8>") <> 0) Then
+                        If (mvneahid_con_init = True) Then
+                            Writer.WriteEndElement()
+                            mvneahid_con_init = False
+                        End If
+                        ' RetirementInstallmentsGrant opens once. NewA9_matana marks it open so
+                        ' that MA9, MA10 or MA11 can close it before starting the next section.
+                        If Not (NewA8_matana) Then
+                            Writer.WriteStartElement("RetirementInstallmentsGrant")
+                            NewA8_matana = True
+                        End If
+                        NewA9_matana = True
+                    ElseIf (InStr(1, Textt, "<PaymentTaxYear>") <> 0) Then
+                        ' This Grant is closed by the PaymentAmount line, so each tax year needs
+                        ' both lines in that order.
+                        Writer.WriteStartElement("Grant")
+                        Writer.WriteStartElement("PaymentTaxYear")
+                        PadWidth = Len("<PaymentTaxYear>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<PaymentAmount>") <> 0) Then
+                        Writer.WriteStartElement("PaymentAmount")
+                        PadWidth = Len("<PaymentAmount>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<MA9>") <> 0) Then
+                        If (mvneahid_con_init = True) Then
+                            Writer.WriteEndElement()
+                            mvneahid_con_init = False
+                        End If
+                        ' Each later marker first closes every section container still open,
+                        ' innermost first, so the sections come out as siblings rather than
+                        ' nested.
+                        If (NewA9_matana = True) Then
+                            Writer.WriteEndElement()
+                            NewA9_matana = False
+                        End If
+                        If Not (NotCreate) Then
+                            Writer.WriteStartElement("NonTaxExemptGrants")
+                            NotCreate = True
+                        End If
+                        NewNo_EtzbonNonTakof = True
+                    ElseIf (InStr(1, Textt, "<PayerNameA9>") <> 0) Then
+                        ' This Grant is closed only by the AdditionalAccumulation line, which must
+                        ' end each A9 grant.
+                        Writer.WriteStartElement("Grant")
+                        Writer.WriteStartElement("PayerName")
+                        PadWidth = Len("<PayerNameA9>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<NonTaxExemptPayerDeductionFileNumberA9>") <> 0) Then
+                        Writer.WriteStartElement("NonTaxExemptPayerDeductionFileNumber")
+                        PadWidth = Len("<NonTaxExemptPayerDeductionFileNumberA9>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<PayerTypeCodeA9>") <> 0) Then
+                        Writer.WriteStartElement("PayerTypeCode")
+                        PadWidth = Len("<PayerTypeCodeA9>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<PaymentTypeA9>") <> 0) Then
+                        Writer.WriteStartElement("PaymentType")
+                        PadWidth = Len("<PaymentTypeA9>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<FirstDepositDate>") <> 0) Then
+                        Writer.WriteStartElement("FirstDepositDate")
+                        PadWidth = Len("<FirstDepositDate>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<LastDepositDate>") <> 0) Then
+                        Writer.WriteStartElement("LastDepositDate")
+                        PadWidth = Len("<LastDepositDate>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<AmountForRetirementDay>") <> 0) Then
+                        Writer.WriteStartElement("AmountForRetirementDay")
+                        PadWidth = Len("<AmountForRetirementDay>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<AdditionalAccumulation>") <> 0) Then
+                        Writer.WriteStartElement("AdditionalAccumulation")
+                        PadWidth = Len("<AdditionalAccumulation>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<MA10>") <> 0) Then
+                        If (mvneahid_con_init = True) Then
+                            Writer.WriteEndElement()
+                            mvneahid_con_init = False
+                        End If
+                        If (NewA9_matana = True) Then
+                            Writer.WriteEndElement()
+                            NewA9_matana = False
+                        End If
+                        ' NewNo_EtzbonNonTakof marks NonTaxExemptGrants as open. Only MA10 and
+                        ' MA11 close it.
+                        If (NewNo_EtzbonNonTakof = True) Then
+                            Writer.WriteEndElement()
+                            NewNo_EtzbonNonTakof = False
+                        End If
+
+                        If Not (NewNo_EtzbonTakof) Then
+                            Writer.WriteStartElement("TaxExemptGrants")
+                            NewNo_EtzbonTakof = True
+                        End If
+                        NewA10_matana = True
+                    ElseIf (InStr(1, Textt, "<PayerNameA10>") <> 0) Then
+                        ' This Grant is closed only by the RealDeductiblePaymentAmountA10 line.
+                        Writer.WriteStartElement("Grant")
+                        Writer.WriteStartElement("PayerName")
+                        PadWidth = Len("<PayerNameA10>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<TaxExemptPayerDeductionFileNumberA10>") <> 0) Then
+                        Writer.WriteStartElement("TaxExemptPayerDeductionFileNumber")
+                        PadWidth = Len("<TaxExemptPayerDeductionFileNumberA10>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+
+                    ElseIf (InStr(1, Textt, "<NominalDeductiblePaymentAmountA10>") <> 0) Then
+                        Writer.WriteStartElement("NominalDeductiblePaymentAmount")
+                        PadWidth = Len("<NominalDeductiblePaymentAmountA10>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<RealDeductiblePaymentAmountA10>") <> 0) Then
+                        Writer.WriteStartElement("RealDeductiblePaymentAmount")
+                        PadWidth = Len("<RealDeductiblePaymentAmountA10>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<MA11>") <> 0) Then
+                        If (mvneahid_con_init = True) Then
+                            Writer.WriteEndElement()
+                            mvneahid_con_init = False
+                        End If
+                        If (NewA9_matana = True) Then
+                            Writer.WriteEndElement()
+                            NewA9_matana = False
+                        End If
+                        If (NewNo_EtzbonNonTakof = True) Then
+                            Writer.WriteEndElement()
+                            NewNo_EtzbonNonTakof = False
+                        End If
+                        ' NewA10_matana marks TaxExemptGrants as open and is cleared only here.
+                        If (NewA10_matana = True) Then
+                            Writer.WriteEndElement()
+                            NewA10_matana = False
+                        End If
+
+                        If Not (NewNo_KatzbaValc_IskaAcher) Then
+                            Writer.WriteStartElement("PreRetirementPension")
+                            NewNo_KatzbaValc_IskaAcher = True
+                        End If
+                    ElseIf (InStr(1, Textt, "<PayerNameA11>") <> 0) Then
+                        ' Remembers that an A11 grant was written. The check after the loop uses
+                        ' it to close PreRetirementPension, because ConvertionAmountBallance has
+                        ' already closed the Grant.
+                        NewA11_matana = True
+                        ' This Grant is closed only by the ConvertionAmountBallanceA11 line.
+                        Writer.WriteStartElement("Grant")
+                        Writer.WriteStartElement("PayerName")
+                        PadWidth = Len("<PayerNameA11>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<PayerDeductionFileNumberA11>") <> 0) Then
+                        Writer.WriteStartElement("PayerDeductionFileNumber")
+                        PadWidth = Len("<PayerDeductionFileNumberA11>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<PayerTypeCodeA11>") <> 0) Then
+                        Writer.WriteStartElement("PayerTypeCode")
+                        PadWidth = Len("<PayerTypeCodeA11>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<PensionConversionDateA11>") <> 0) Then
+                        Writer.WriteStartElement("PensionConversionDate")
+                        PadWidth = Len("<PensionConversionDateA11>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
+                        If Text = "" Then Text = " "
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<PensionAmountA11>") <> 0) Then
+                        Writer.WriteStartElement("PensionAmount")
+                        PadWidth = Len("<PensionAmountA11>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                    ElseIf (InStr(1, Textt, "<ConvertionAmountBallanceA11>") <> 0) Then
+                        Writer.WriteStartElement("ConvertionAmountBallance")
+                        PadWidth = Len("<ConvertionAmountBallanceA11>")
+                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        If Text = "" Then Text = "0"
+                        Writer.WriteString(Text)
+                        Writer.WriteEndElement()
+                        Writer.WriteEndElement()
+                    End If
+                End If
+            Loop Until Textt Is Nothing
+            ' Closes PreRetirementPension only when at least one A11 grant appeared.
+            If NewA11_matana Then
+                Writer.WriteEndElement()
+                NewA11_matana = False
+            End If
+            ' These closes unwind from whatever is innermost. After the full MA8 to MA11 sequence
+            ' with an A11 grant they end EmployeeDetails, EmployeeList, EmployerDetails,
+            ' AddressingEntity and InterfaceBody, leaving the root for Close. A section left open
+            ' by the input shifts which elements these end.
+            Writer.WriteEndElement()
+            Writer.WriteEndElement()
+            Writer.WriteEndElement()
+            Writer.WriteEndElement()
+            Writer.WriteEndElement()
+            Writer.Close()
+            MsgBox("קובץ אקסמל לדיווח המעסיק בחלק א' של טופס 161 הוכן בהצלחה בנתיב הבא:" & Environment.NewLine & FilePathNmaeXml, MsgBoxStyle.SystemModal Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.MsgBoxRtlReading, "")
+        Catch ex As Exception
+            ' Only the message is shown. A partial XML file can remain on disk, and Finally then
+            ' deletes the input and ends.
+            MessageBox.Show(ex.Message)
+        Finally
+            ' Finally runs on success and on failure. The text export is deleted even when the XML
+            ' is incomplete, and End then terminates the process, so the form opened by Form1_Load
+            ' is never left running.
+            ReadFromFile.Close()
+            Writer.Close()
+            If System.IO.File.Exists(FilePathNmaeTxt) Then
+                System.IO.File.Delete(FilePathNmaeTxt)
+            End If
+            Me.Cursor = Cursors.Default
+
+
+            End
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Left-pads MyValue to MyPaddedLength. Lpad("7", "0", 3) gives "007". A longer value makes
+    ''' PadCount negative, the loop does not run, and the value comes back untruncated.
+    ''' </summary>
+    Function Lpad(ByVal MyValue As String, ByVal MyPadCharacter As String, ByVal MyPaddedLength As Int16)
+        Dim PadCount As Int16
+        Dim o As Integer
+        Dim MyPaddedValue As String = ""
+        PadCount = MyPaddedLength - Len(MyValue)
+        For o = 1 To PadCount
+            MyPaddedValue = MyPaddedValue + MyPadCharacter
+        Next
+        MyPaddedValue = MyPaddedValue + MyValue
+        Lpad = MyPaddedValue
+    End Function
+    ''' <summary>
+    ''' Right-pads MyValue. Rpad("7", " ", 3) gives "7  ". A value at or over the length is returned
+    ''' unchanged.
+    ''' </summary>
+    Function Rpad(ByVal MyValue As String, ByVal MyPadCharacter As String, ByVal MyPaddedLength As Int16)
+        Dim PadCount As Int16
+        Dim c As Integer
+        Dim MyPaddedValue As String = ""
+        PadCount = MyPaddedLength - Len(MyValue)
+        For c = 1 To PadCount
+            MyPaddedValue = MyPadCharacter + MyPaddedValue
+        Next
+        MyPaddedValue = MyValue + MyPaddedValue
+        Rpad = MyPaddedValue
+    End Function
+
+End Class
