@@ -1,0 +1,27 @@
+#!/usr/bin/env bash
+# Builds every part (and stubs/), then runs each part's xunit tests under mono and Xvfb.
+# Last line: "N passed, N failed"; exits non-zero on any failure.
+set -u
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+passed=0; failed=0; status=0
+nuget="${NUGET_PACKAGES:-$HOME/.nuget/packages}"
+runner="$nuget/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+for proj in */tests/Tests.vbproj; do
+  part=$(dirname "$(dirname "$proj")")
+  if ! dotnet build -c Release "$proj" > "/tmp/build-$part.log" 2>&1; then
+    echo "BUILD FAILED: $part"; grep -E "error" "/tmp/build-$part.log" | sort -u | head -40
+    failed=$((failed+1)); status=1; continue
+  fi
+  out="$(dirname "$proj")/bin/Release/net48"
+  xml="/tmp/xunit-$part.xml"; rm -f "$xml"
+  (cd "$out" && xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" Tests.dll -parallel none -noshadow -xml "$xml") || status=1
+  if [ -f "$xml" ]; then
+    p=$(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9); f=$(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)
+    passed=$((passed+${p:-0})); failed=$((failed+${f:-0}))
+  else
+    failed=$((failed+1)); status=1
+  fi
+done
+echo "$passed passed, $failed failed"
+[ "$failed" -eq 0 ] && exit $status || exit 1
