@@ -831,11 +831,9 @@ Partial Public Class FrmHizunMvneAhid
                             ' The time is rebuilt as HH:mm:ss text. For example, the digits 153005
                             ' in positions 8–13 become "15:30:05".
                             Sh = XmlTextReader.Value.Substring(8, 2) & ":" & XmlTextReader.Value.Substring(10, 2) & ":" & XmlTextReader.Value.Substring(12, 2)
-                            Dt = Format("dd/mm/yyyy", Dt)
-                            ' The date and time go into the cell as one piece of text. The date
-                            ' part comes from VB's Date-to-String conversion, which follows the
-                            ' current culture.
-                            objSheet.Cells(RowNumber + 1, ColNumber) = Dt & " " & Sh
+                            ' The date and time go into the cell as one piece of text, the date
+                            ' as day/month/year.
+                            objSheet.Cells(RowNumber + 1, ColNumber) = Format(Dt, "dd/MM/yyyy") & " " & Sh
                         End If
 
                         If TagFeeldName = "KOD-SVIVAT-AVODA" Then
@@ -1172,16 +1170,14 @@ Partial Public Class FrmHizunMvneAhid
                             ' day, and ignore any characters after that. Fewer than eight
                             ' characters makes Substring throw ArgumentOutOfRangeException.
                             Dt = New Date(XmlTextReader.Value.Substring(0, 4), XmlTextReader.Value.Substring(4, 2), XmlTextReader.Value.Substring(6, 2))
-                            Dt = Format("dd/mm/yyyy", Dt)
-                            objSheet.Cells(RowNumber + 1, ColNumber) = Dt
+                            objSheet.Cells(RowNumber + 1, ColNumber) = Format(Dt, "dd/MM/yyyy")
                         End If
 
                         If TagFeeldName = "TAARICH-ERECH-HAFKADA-CHESHBON-NEHEMANUT" Then
                             ' Same eight-character year-month-day rule as the deposit value date
                             ' above.
                             Dt = New Date(XmlTextReader.Value.Substring(0, 4), XmlTextReader.Value.Substring(4, 2), XmlTextReader.Value.Substring(6, 2))
-                            Dt = Format("dd/mm/yyyy", Dt)
-                            objSheet.Cells(RowNumber + 1, ColNumber) = Dt
+                            objSheet.Cells(RowNumber + 1, ColNumber) = Format(Dt, "dd/MM/yyyy")
                         End If
 
                         If TagFeeldName = "MISPAR-ASMACHTA-LEAHAVARAT-KSAFIM" Then
@@ -1316,8 +1312,7 @@ Partial Public Class FrmHizunMvneAhid
                             ' Same eight-character year-month-day rule as the other date-only
                             ' fields.
                             Dt = New Date(XmlTextReader.Value.Substring(0, 4), XmlTextReader.Value.Substring(4, 2), XmlTextReader.Value.Substring(6, 2))
-                            Dt = Format("dd/mm/yyyy", Dt)
-                            objSheet.Cells(RowNumber + 1, ColNumber) = Dt
+                            objSheet.Cells(RowNumber + 1, ColNumber) = Format(Dt, "dd/MM/yyyy")
                         End If
 
                         If TagFeeldName = "MISPAR-MISLAKA" Then
@@ -1353,8 +1348,7 @@ Partial Public Class FrmHizunMvneAhid
                         If TagFeeldName = "TAARICH-LEIDA" Then
                             ' Birth date follows the same eight-character year-month-day rule.
                             Dt = New Date(XmlTextReader.Value.Substring(0, 4), XmlTextReader.Value.Substring(4, 2), XmlTextReader.Value.Substring(6, 2))
-                            Dt = Format("dd/mm/yyyy", Dt)
-                            objSheet.Cells(RowNumber + 1, ColNumber) = Dt
+                            objSheet.Cells(RowNumber + 1, ColNumber) = Format(Dt, "dd/MM/yyyy")
                         End If
                      
                         If TagFeeldName = "MISPAR-OVED-ETZEL-MAASIK" Then

@@ -822,8 +822,7 @@ Partial Public Class FrmHizunMvneAhid
                                 ' The time part stays as text and is not checked, so pieces "14",
                                 ' "30", "00" become "14:30:00".
                                 tmpDate = New Date(.Value.Substring(0, 4), .Value.Substring(4, 2), .Value.Substring(6, 2)) : tmpStrTime = .Value.Substring(8, 2) & ":" & .Value.Substring(10, 2) & ":" & .Value.Substring(12, 2)
-                                tmpDate = Format("dd/mm/yyyy", tmpDate)
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = tmpDate & " " & tmpStrTime
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = Format(tmpDate, "dd/MM/yyyy") & " " & tmpStrTime
                             End If
 
 
@@ -1192,15 +1191,13 @@ Partial Public Class FrmHizunMvneAhid
                                 ' and day. Anything after them is ignored, and a shorter value
                                 ' raises ArgumentOutOfRangeException.
                                 tmpDate = New Date(.Value.Substring(0, 4), .Value.Substring(4, 2), .Value.Substring(6, 2))
-                                tmpDate = Format("dd/mm/yyyy", tmpDate)
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = tmpDate
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = Format(tmpDate, "dd/MM/yyyy")
                             End If
 
 
                             If ChildElement = "TAARICH-ERECH-HAFKADA-CHESHBON-NEHEMANUT" Then
                                 tmpDate = New Date(.Value.Substring(0, 4), .Value.Substring(4, 2), .Value.Substring(6, 2))
-                                tmpDate = Format("dd/mm/yyyy", tmpDate)
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = tmpDate
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = Format(tmpDate, "dd/MM/yyyy")
                             End If
 
 
@@ -1252,8 +1249,7 @@ Partial Public Class FrmHizunMvneAhid
                             If ChildElement = "TAARICH-NECHONUT" Then
                                 ' Same eight-character parse as TAARICH-ERECH-HAFKADA.
                                 tmpDate = New Date(.Value.Substring(0, 4), .Value.Substring(4, 2), .Value.Substring(6, 2))
-                                tmpDate = Format("dd/mm/yyyy", tmpDate)
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = tmpDate
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = Format(tmpDate, "dd/MM/yyyy")
                             End If
 
 
@@ -1356,8 +1352,7 @@ Partial Public Class FrmHizunMvneAhid
                                 ' Birth date uses the same eight-character year, month and day
                                 ' parse as the value dates.
                                 tmpDate = New Date(.Value.Substring(0, 4), .Value.Substring(4, 2), .Value.Substring(6, 2))
-                                tmpDate = Format("dd/mm/yyyy", tmpDate)
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = tmpDate
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = Format(tmpDate, "dd/MM/yyyy")
                             End If
 
 

@@ -130,7 +130,7 @@ Partial Public Class FrmHizunMvneAhid
                     End If
 
 
-                    If xmlReader.Name = "MISPAR-HAKOVETZ" Then
+                    If xmlReader.Name = "MISPAR-HAKOVETZ" AndAlso prevKod = "KoteretKovetz" Then
                         l = l + 1
                         prevSug = "MISPAR-HAKOVETZ"
                         shtEXL.Cells(K, l).ColumnWidth = 50
@@ -244,7 +244,7 @@ Partial Public Class FrmHizunMvneAhid
                         'MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN
                     End If
 
-                    If xmlReader.Name = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
+                    If xmlReader.Name = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" AndAlso prevKod = "NetuneiGoremSholech" Then
                         l = l + 1
                         prevSug = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN"
                         shtEXL.Cells(K, l) = "מספר מזהה פנימי אצל יצרן"
@@ -293,7 +293,7 @@ Partial Public Class FrmHizunMvneAhid
                         'MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN
                     End If
 
-                    If xmlReader.Name = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
+                    If xmlReader.Name = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" AndAlso prevKod = "NetuneiGoremNimaan" Then
                         l = l + 1
                         prevSug = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN"
                         shtEXL.Cells(K, l) = "מספר זיהוי נמען אצל יצרן"
@@ -396,7 +396,7 @@ Partial Public Class FrmHizunMvneAhid
                         'MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN
                     End If
 
-                    If xmlReader.Name = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
+                    If xmlReader.Name = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" AndAlso prevKod = "YeshutGoremPoneLemislaka" Then
                         l = l + 1
                         prevSug = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN"
                         shtEXL.Cells(K, l) = "מספר מזהה פנימי אצל יצרן "
@@ -436,7 +436,7 @@ Partial Public Class FrmHizunMvneAhid
                         'MISPAR-HAKOVETZ
                     End If
 
-                    If xmlReader.Name = "MISPAR-HAKOVETZ" Then
+                    If xmlReader.Name = "MISPAR-HAKOVETZ" AndAlso prevKod = "SugMashov" Then
                         l = l + 1
                         prevSug = "MISPAR-HAKOVETZ"
                         shtEXL.Cells(K, l) = "מספר הקובץ לגביו מועבר היזון חוזר"
@@ -661,8 +661,7 @@ Partial Public Class FrmHizunMvneAhid
                             ' Date constructor throw.
                             StrKod2 = New Date(xmlReader.Value.Substring(0, 4), xmlReader.Value.Substring(4, 2), xmlReader.Value.Substring(6, 2))
                             StrKod1 = xmlReader.Value.Substring(8, 2) & ":" & xmlReader.Value.Substring(10, 2) & ":" & xmlReader.Value.Substring(12, 2)
-                            StrKod2 = Format("dd/mm/yyyy", StrKod2)
-                            shtEXL.Cells(K + 1, l) = CStr(StrKod2) & " " & StrKod1
+                            shtEXL.Cells(K + 1, l) = Format(StrKod2, "dd/MM/yyyy") & " " & StrKod1
                         End If
                         If prevSug = "KOD-SVIVAT-AVODA" Then
                             ' Only code 1 counts as TEST. Every other value, including an
