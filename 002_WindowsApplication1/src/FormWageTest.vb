@@ -668,7 +668,7 @@ Public Class FormWageTest
   ''' the full layout is used. The specific cause appears only in Source and SystemErrors.
   ''' </summary>
   Public Shared Function AssignErrorToErrorInfo(
-    ByVal ex As FaultException) As ServiceReference1.ErrorInfo
+    ByVal ex As Exception) As ServiceReference1.ErrorInfo
 
 
     Dim errorInfo As ServiceReference1.ErrorInfo =
@@ -686,10 +686,28 @@ Public Class FormWageTest
   End Function
 
 
+  ''' <summary>
+  ''' A validation fault is the service refusing its input, so each broken rule becomes a line
+  ''' of the description and its key a line of Source; no system error is recorded.
+  ''' </summary>
+  Public Shared Function AssignErrorToErrorInfo(
+    ByVal validationFault As ServiceReference1.ValidationFault) As ServiceReference1.ErrorInfo
+
+    Dim errorInfo As New ServiceReference1.ErrorInfo()
+    errorInfo.ErrorDateTime = DateTime.Now
+    errorInfo.Exists = True
+    For Each detail As ServiceReference1.ValidationDetail In If(validationFault.Details, {})
+      errorInfo.Description &= detail.Message & vbCrLf
+      errorInfo.Source &= detail.Key & vbCrLf
+    Next
+    Return errorInfo
+  End Function
+
+
   Private Shared Function _BuildSystemErrorsMessage(
     ByVal ex As Exception) As String
 
-    Dim errorMessage As String = DateTime.Now.ToString("Error Date: dd/MM/yyy HH:mm:ss")
+    Dim errorMessage As String = "Error Date: " & DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss")
     errorMessage +=
         String.Format(vbCrLf & "Error Message: {0} " & vbCrLf & "TargetSite: {1} " & vbCrLf & "StackTrace: {2}", ex.Message, ex.TargetSite, ex.StackTrace)
 

@@ -461,4 +461,10 @@ Partial Public Class FrmDev102BL
         employeeSalaryPropertys(employeeSalaryPropertys.Count - 1).ValueDateTime = value
 
     End Sub
+    Private Sub _addSalaryProperty(ByRef employeeSalaryPropertys() As EmployeeSalaryProperty, ByVal codeName As String, ByVal unitCode As String, ByVal value As Boolean,
+                                  ByVal fromDatePeriod As Date, ByVal toDatePeriod As Date, ByVal assignDescriptionToEmployeeSalaryProperty As Boolean)
+        _addSalaryProperty(employeeSalaryPropertys, codeName, unitCode, fromDatePeriod, toDatePeriod, assignDescriptionToEmployeeSalaryProperty)
+        employeeSalaryPropertys(employeeSalaryPropertys.Count - 1).ValueBoolean = value
+
+    End Sub
 End Class

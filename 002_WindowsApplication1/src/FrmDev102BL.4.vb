@@ -5,8 +5,6 @@ Imports WindowsApplication1.ServiceReference1
 Partial Public Class FrmDev102BL
     Inherits System.Windows.Forms.Form
 
-    Private Property Button1 As Button
-
     Private Sub ChkmyReport100()
 
         Dim form100Req As WindowsApplication1.ServiceReference1.Form100 = New WindowsApplication1.ServiceReference1.Form100

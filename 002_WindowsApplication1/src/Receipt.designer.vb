@@ -989,7 +989,7 @@ Partial Class Receipt
         'pictureBtlReceiptLogo
         '
         Me.pictureBtlReceiptLogo.BackColor = System.Drawing.SystemColors.ButtonHighlight
-        Me.pictureBtlReceiptLogo.Image = My.Resources.Resources.BtlReceiptLogo1
+        Me.pictureBtlReceiptLogo.Image = My.Resources.Resources.ZalnoliaReceiptLogo1
         Me.pictureBtlReceiptLogo.Location = New System.Drawing.Point(8, -1)
         Me.pictureBtlReceiptLogo.Name = "pictureBtlReceiptLogo"
         Me.pictureBtlReceiptLogo.Size = New System.Drawing.Size(668, 67)

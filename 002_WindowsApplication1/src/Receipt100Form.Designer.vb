@@ -602,7 +602,7 @@ Partial Class Receipt100Form
         'pictureBtlReceiptLogo
         '
         Me.pictureBtlReceiptLogo.BackColor = System.Drawing.SystemColors.ButtonHighlight
-        Me.pictureBtlReceiptLogo.Image = My.Resources.Resources.BtlReceiptLogo
+        Me.pictureBtlReceiptLogo.Image = My.Resources.Resources.ZalnoliaReceiptLogo
         Me.pictureBtlReceiptLogo.Location = New System.Drawing.Point(8, -2)
         Me.pictureBtlReceiptLogo.Name = "pictureBtlReceiptLogo"
         Me.pictureBtlReceiptLogo.Size = New System.Drawing.Size(668, 67)

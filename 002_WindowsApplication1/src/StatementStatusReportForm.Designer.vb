@@ -164,7 +164,7 @@ Partial Class StatementStatusReportForm
         'pictureBtlReceiptLogo
         '
         Me.pictureBtlReceiptLogo.BackColor = System.Drawing.SystemColors.ButtonHighlight
-        Me.pictureBtlReceiptLogo.Image = My.Resources.Resources.BtlReceiptLogo
+        Me.pictureBtlReceiptLogo.Image = My.Resources.Resources.ZalnoliaReceiptLogo
         Me.pictureBtlReceiptLogo.Location = New System.Drawing.Point(0, 0)
         Me.pictureBtlReceiptLogo.Name = "pictureBtlReceiptLogo"
         Me.pictureBtlReceiptLogo.Size = New System.Drawing.Size(668, 67)

@@ -1,0 +1,35 @@
+Imports System.Xml.Linq
+
+''' <summary>
+''' What the part 002 tests share: the stand-in service on the loopback port that the client endpoints of App.config
+''' name (Mono reads a client section once per process, so the service goes where the config points), and the
+''' answering of modal message boxes.
+''' </summary>
+Public Module TestSupport
+    ''' <summary>Starts a new stand-in service where the client endpoints point; dispose to stop it.</summary>
+    Public Function StartService(ByRef service As ReportingService.Service) As IDisposable
+        Dim doc = XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
+        Dim intPort = New Uri(doc.Descendants("endpoint").First().Attribute("address").Value).Port
+        service = New ReportingService.Service()
+        Return ReportingService.Program.OpenHost(service, intPort)
+    End Function
+
+    ''' <summary>
+    ''' Runs act on the UI thread while a timer answers each modal message box (Mono's MessageBoxForm) with its
+    ''' first button and records its text. Returns the texts in the order shown.
+    ''' </summary>
+    Public Function AnswerMessages(act As Action) As List(Of String)
+        Dim lstTexts As New List(Of String)
+        Using tmr As New Timer With {.Interval = 100}
+            AddHandler tmr.Tick, Sub()
+                                     Dim frmMsg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                     If frmMsg Is Nothing Then Exit Sub
+                                     lstTexts.Add(frmMsg.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmMsg))
+                                     frmMsg.Close()
+                                 End Sub
+            tmr.Start()
+            act()
+        End Using
+        Return lstTexts
+    End Function
+End Module
