@@ -16,15 +16,20 @@ Public Module TestSupport
 
     ''' <summary>
     ''' Runs act on the UI thread while a timer answers each modal message box (Mono's MessageBoxForm) with its
-    ''' first button and records its text. Returns the texts in the order shown.
+    ''' first button and records its text, and closes each ErrorForm recording its text boxes' texts. Returns the
+    ''' texts in the order shown.
     ''' </summary>
     Public Function AnswerMessages(act As Action) As List(Of String)
         Dim lstTexts As New List(Of String)
         Using tmr As New Timer With {.Interval = 100}
             AddHandler tmr.Tick, Sub()
-                                     Dim frmMsg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                     Dim frmMsg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" OrElse TypeOf f Is ErrorForm)
                                      If frmMsg Is Nothing Then Exit Sub
-                                     lstTexts.Add(frmMsg.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmMsg))
+                                     If TypeOf frmMsg Is ErrorForm Then
+                                         lstTexts.Add(String.Join(vbLf, frmMsg.Controls.OfType(Of TextBox).Select(Function(t) t.Text)))
+                                     Else
+                                         lstTexts.Add(frmMsg.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmMsg))
+                                     End If
                                      frmMsg.Close()
                                  End Sub
             tmr.Start()
