@@ -8,9 +8,14 @@ Public Module Program
         Dim binding As New BasicHttpBinding With {.MaxReceivedMessageSize = Integer.MaxValue}
         binding.ReaderQuotas.MaxArrayLength = Integer.MaxValue
         binding.ReaderQuotas.MaxStringContentLength = Integer.MaxValue
+        ' Mono answers a second contract on one host with 400 Bad Request, so each contract has its own host; closing
+        ' the first closes the second.
+        Dim hostWage As New ServiceHost(service)
+        hostWage.AddServiceEndpoint(GetType(Wage1.IWCFReporting), binding, "http://127.0.0.1:" & intPort & "/ReportingService/Wage")
         Dim host As New ServiceHost(service)
         host.AddServiceEndpoint(GetType(ServiceReference1.IService), binding, "http://127.0.0.1:" & intPort & "/ReportingService/Service")
-        host.AddServiceEndpoint(GetType(Wage1.IWCFReporting), binding, "http://127.0.0.1:" & intPort & "/ReportingService/Wage")
+        AddHandler host.Closing, Sub() hostWage.Close()
+        hostWage.Open()
         host.Open()
         Return host
     End Function

@@ -142,12 +142,10 @@ Partial Public Class Service
         Return strRecord.Split(ControlChars.Tab).Where(Function(f) f.StartsWith(strKey & "=")).Select(Function(f) f.Substring(strKey.Length + 1).Trim()).FirstOrDefault()
     End Function
 
-    ''' <summary>Wage sign-in: any filled software user passes; otherwise a fault the client shows.</summary>
-    Private Shared Sub SignedIn(metadata As Wage1.KeyValue())
-        If metadata Is Nothing OrElse Not metadata.Any(Function(k) k.Key = "SoftwareUserId" AndAlso Not String.IsNullOrWhiteSpace(k.Value)) Then
-            Throw New FaultException(Of ServiceReference1.ValidationFault)(New ServiceReference1.ValidationFault With {.Details = {New ServiceReference1.ValidationDetail With {.Key = "SoftwareUserId", .Message = "חסר קוד משתמש"}}}, "חסר קוד משתמש (SoftwareUserId)")
-        End If
-    End Sub
+    ''' <summary>Wage sign-in: any filled software user passes.</summary>
+    Private Shared Function SignedIn(metadata As Wage1.KeyValue()) As Boolean
+        Return metadata IsNot Nothing AndAlso metadata.Any(Function(k) k.Key = "SoftwareUserId" AndAlso Not String.IsNullOrWhiteSpace(k.Value))
+    End Function
 
     ''' <summary>
     ''' Validates each salary record into Messages (type, employer, worker, month, year, amounts). When report is set and
@@ -159,7 +157,7 @@ Partial Public Class Service
             .Line = intAt, .Number = messages.Count + 1, .CID = strKey, .CIDMeaning = strMeaning, .Value = If(strRecord Is Nothing, Nothing, Field(strRecord, strKey)), .Text = strText,
             .Suggestion = "יש לתקן את השדה ולדווח שוב", .Month = If(strRecord Is Nothing, Nothing, Field(strRecord, "SCCH")), .Year = If(strRecord Is Nothing, Nothing, Field(strRecord, "SCSH")),
             .Id = If(strRecord Is Nothing, Nothing, Field(strRecord, "MEZH")), .FactoryNumber = If(strRecord Is Nothing, Nothing, Field(strRecord, "MATK")), .WorkerNumber = If(strRecord Is Nothing, Nothing, Field(strRecord, "MEOV"))})
-        If wage.Metadata Is Nothing OrElse Not wage.Metadata.Any(Function(k) k.Key = "SoftwareUserId" AndAlso Not String.IsNullOrWhiteSpace(k.Value)) Then add(0, Nothing, "SoftwareUserId", "קוד משתמש", "חסר קוד משתמש")
+        If Not SignedIn(wage.Metadata) Then add(0, Nothing, "SoftwareUserId", "קוד משתמש", "חסר קוד משתמש")
         If wage.Data Is Nothing OrElse wage.Data.Length = 0 Then add(0, Nothing, "TYPE", "סוג רשומה", "אין רשומות שכר")
         Dim intLine = 0
         For Each s In If(wage.Data, {})
@@ -334,7 +332,7 @@ Partial Public Class Service
     End Function
 
     Public Function FeedbackRequest_V2(ByVal feedback As Wage1.Feedback_New) As Wage1.Results Implements Wage1.IWCFReporting.FeedbackRequest_V2
-        SignedIn(feedback.MetaData)
+        If Not SignedIn(feedback.MetaData) Then Return New Wage1.Results With {.ReportingId = "", .ErrorFound = True, .Messages = {New Wage1.Message With {.CID = "SoftwareUserId", .Text = "חסר קוד משתמש"}}}
         Dim messages As New List(Of Wage1.Message)
         Dim request = feedback.Request
         For i = 0 To request.Length - 1
@@ -359,7 +357,7 @@ Partial Public Class Service
     End Function
 
     Public Function GetPoolRequest(ByVal pool As Wage1.Pool) As Wage1.KeyValue() Implements Wage1.IWCFReporting.GetPoolRequest
-        SignedIn(pool.Metadata)
+        If Not SignedIn(pool.Metadata) Then Return {New Wage1.KeyValue With {.Key = "Error", .Value = "חסר קוד משתמש (SoftwareUserId)"}}
         Dim employers = pool.Data.Where(Function(k) k.Key = "EmployerNumber").Select(Function(k) Val(k.Value)).ToList()
         Dim answer As New List(Of Wage1.KeyValue)
         For Each p In PendingRequests.Where(Function(r) employers.Contains(r.Business.IdNumber) AndAlso r.ListOfReportRequests.Length > 0)
