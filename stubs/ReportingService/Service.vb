@@ -1,5 +1,8 @@
 ' Stand-in for the national-insurance reporting web service (ServiceReference1.IService) and the wage reporting
-' service (Wage1.IWCFReporting): sign-in, checks, payments and the wage operations.
+' service (Wage1.IWCFReporting): sign-in, connection test, the checks of business, citizen, reporter, card and bank
+' account, the debit authorization form, forms 501 and 100, statement status, pending requests, SMS payment requests and
+' the wage operations. Payments stay unpaid unless a test sets PaymentsPaid; pending requests come from a test
+' (PendingRequests).
 ''' <summary>
 ''' The stand-in service. One instance serves every call (the host is given it), so what it keeps lasts while it runs.
 ''' </summary>
@@ -96,7 +99,6 @@ Partial Public Class Service
         Dim strBroken = CitizenBroken(form100.Citizen)
         If strBroken IsNot Nothing Then Return strBroken
         If form100.EmployeeMonthSalarys100 Is Nothing OrElse form100.EmployeeMonthSalarys100.Length = 0 Then Return "אין בדוח שורות שכר"
-        If form100.StartOfWorkDateFirst > form100.StartOfWorkDateLast Then Return "תאריך תחילת העבודה הראשון מאוחר מהאחרון"
         For Each m In form100.EmployeeMonthSalarys100
             If m.SalaryMonth < 1 OrElse m.SalaryMonth > 12 Then Return "חודש השכר חייב להיות בין 1 ל-12"
             Dim negative = If(m.EmployeeSalaryPropertys, {}).FirstOrDefault(Function(p) p.ValueDecimal < 0)
