@@ -76,13 +76,12 @@ Partial Public Class FrmDev102BL
     End Sub
 
     ''' <summary>
-    ''' Each line is drawn right to left from the right margin; the page number goes under the
-    ''' last line. NumRec counts the lines printed, NumPage the pages.
+    ''' Each line is drawn from the left margin as the file has it (Hebrew keeps its own
+    ''' direction); the page number goes at the foot. NumRec counts the lines printed, NumPage the pages.
     ''' </summary>
     Private Sub docToPrint_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles docToPrint.PrintPage
         Dim sngLineHeight As Single = drawFont.GetHeight(e.Graphics)
         Dim intLinesPerPage As Integer = CInt(Math.Floor(e.MarginBounds.Height / sngLineHeight)) - 1
-        Dim fmtRight As New StringFormat(StringFormatFlags.DirectionRightToLeft)
         Dim stLine As String = Nothing
         Dim intCount As Integer = 0
 
@@ -90,11 +89,11 @@ Partial Public Class FrmDev102BL
         Do While intCount < intLinesPerPage
             stLine = streamToPrint.ReadLine()
             If stLine Is Nothing Then Exit Do
-            e.Graphics.DrawString(stLine, drawFont, Brushes.Black, New RectangleF(e.MarginBounds.Left, e.MarginBounds.Top + intCount * sngLineHeight, e.MarginBounds.Width, sngLineHeight), fmtRight)
+            e.Graphics.DrawString(stLine, drawFont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top + intCount * sngLineHeight)
             intCount += 1
             NumRec += 1
         Loop
-        e.Graphics.DrawString("עמוד " & NumPage, drawFont, Brushes.Black, New RectangleF(e.MarginBounds.Left, e.MarginBounds.Bottom - sngLineHeight, e.MarginBounds.Width, sngLineHeight), New StringFormat With {.Alignment = StringAlignment.Center})
+        e.Graphics.DrawString("עמוד " & NumPage, drawFont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Bottom - sngLineHeight)
         e.HasMorePages = stLine IsNot Nothing AndAlso streamToPrint.Peek() <> -1
     End Sub
 

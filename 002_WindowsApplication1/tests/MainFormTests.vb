@@ -110,17 +110,19 @@ Public Class MainFormTests
 
             Assert.Throws(Of ComponentModel.Win32Exception)(Sub() CType(Ctl(frm, "ButViewResultFile"), Button).PerformClick())
 
-            AnswerDialog(Of CommonDialog)(Sub() CType(Ctl(frm, "ButPrintResultFile"), Button).PerformClick(),
+            ' Mono prints only when a printer is installed (CUPS); without one the program says so, and that fails here.
+            Assert.Empty(AnswerMessages(Sub() AnswerDialog(Of CommonDialog)(Sub() CType(Ctl(frm, "ButPrintResultFile"), Button).PerformClick(),
                          Sub(dlg As CommonDialog)
                              ' Printing to a file asks for its name once the pages are drawn.
                              If TypeOf dlg Is SaveFileDialog Then ChooseFile(dlg, stPrinted) : Exit Sub
                              Dim dlgPrint = CType(dlg, PrintDialog)
                              CType(GetType(PrintDialog).GetField("chkbox_print", AnyInstance).GetValue(dlgPrint), CheckBox).Checked = True
                              CType(GetType(PrintDialog).GetField("accept_button", AnyInstance).GetValue(dlgPrint), Button).PerformClick()
-                         End Sub)
-            Assert.StartsWith("%!PS", File.ReadAllText(stPrinted))
+                         End Sub)))
+            Dim intPages = CInt(GetType(FrmDev102BL).GetField("NumPage", AnyInstance).GetValue(frm))
             Assert.Equal(120, CInt(GetType(FrmDev102BL).GetField("NumRec", AnyInstance).GetValue(frm)))
-            Assert.True(CInt(GetType(FrmDev102BL).GetField("NumPage", AnyInstance).GetValue(frm)) >= 2)
+            Assert.True(intPages >= 2)
+            Assert.Contains("%%Pages: " & intPages, File.ReadAllText(stPrinted))
 
             Dim lstTexts As New List(Of String)
             Using tmr As New Timer With {.Interval = 200}
