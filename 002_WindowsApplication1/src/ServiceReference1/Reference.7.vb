@@ -1692,6 +1692,9 @@ Namespace ServiceReference1
         Private PayeeIdField As Long
         
         <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private NumberOfPaymentsField As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
         Private PaymentField As Double
         
         <System.Runtime.Serialization.OptionalFieldAttribute()>  _
@@ -1813,6 +1816,19 @@ Namespace ServiceReference1
                 If (Me.PayeeIdField.Equals(value) <> true) Then
                     Me.PayeeIdField = value
                     Me.RaisePropertyChanged("PayeeId")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property NumberOfPayments() As Integer
+            Get
+                Return Me.NumberOfPaymentsField
+            End Get
+            Set
+                If (Me.NumberOfPaymentsField.Equals(value) <> true) Then
+                    Me.NumberOfPaymentsField = value
+                    Me.RaisePropertyChanged("NumberOfPayments")
                 End If
             End Set
         End Property
@@ -2736,6 +2752,87 @@ Namespace ServiceReference1
         <System.NonSerializedAttribute()>  _
         Private extensionDataField As System.Runtime.Serialization.ExtensionDataObject
         
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ActualPaymentField As Double
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private AddReducedSalary1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private DebitAmountField As Long
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ErrorInfoField As WindowsApplication1.ServiceReference1.ErrorInfo
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private FullSalaryEmployees1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private FullSalaryEmployees2Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private FullSalaryEmployees3Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private FullSalaryEmployers1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private FullSalaryEmployers2Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private FullSalaryEmployers3Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private InsuranceFee1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private InsuranceFee2Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private InsuranceFee3Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private NumOfEmployees1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private NumOfEmployees2Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private NumOfEmployees3Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReducedSalaryEmployees1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReducedSalaryEmployees2Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReducedSalaryEmployees3Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReducedSalaryEmployers1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReducedSalaryEmployers2Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReducedSalaryEmployers3Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReportDataField As WindowsApplication1.ServiceReference1.ReportData
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReporterField As WindowsApplication1.ServiceReference1.Reporter
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private TotalSalary1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private TotalSalary2Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private TotalSalary3Field As Integer
+        
         <Global.System.ComponentModel.BrowsableAttribute(false)>  _
         Public Property ExtensionData() As System.Runtime.Serialization.ExtensionDataObject Implements System.Runtime.Serialization.IExtensibleDataObject.ExtensionData
             Get
@@ -2743,6 +2840,357 @@ Namespace ServiceReference1
             End Get
             Set
                 Me.extensionDataField = value
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ActualPayment() As Double
+            Get
+                Return Me.ActualPaymentField
+            End Get
+            Set
+                If (Me.ActualPaymentField.Equals(value) <> true) Then
+                    Me.ActualPaymentField = value
+                    Me.RaisePropertyChanged("ActualPayment")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property AddReducedSalary1() As Integer
+            Get
+                Return Me.AddReducedSalary1Field
+            End Get
+            Set
+                If (Me.AddReducedSalary1Field.Equals(value) <> true) Then
+                    Me.AddReducedSalary1Field = value
+                    Me.RaisePropertyChanged("AddReducedSalary1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property DebitAmount() As Long
+            Get
+                Return Me.DebitAmountField
+            End Get
+            Set
+                If (Me.DebitAmountField.Equals(value) <> true) Then
+                    Me.DebitAmountField = value
+                    Me.RaisePropertyChanged("DebitAmount")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ErrorInfo() As WindowsApplication1.ServiceReference1.ErrorInfo
+            Get
+                Return Me.ErrorInfoField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.ErrorInfoField, value) <> true) Then
+                    Me.ErrorInfoField = value
+                    Me.RaisePropertyChanged("ErrorInfo")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property FullSalaryEmployees1() As Integer
+            Get
+                Return Me.FullSalaryEmployees1Field
+            End Get
+            Set
+                If (Me.FullSalaryEmployees1Field.Equals(value) <> true) Then
+                    Me.FullSalaryEmployees1Field = value
+                    Me.RaisePropertyChanged("FullSalaryEmployees1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property FullSalaryEmployees2() As Integer
+            Get
+                Return Me.FullSalaryEmployees2Field
+            End Get
+            Set
+                If (Me.FullSalaryEmployees2Field.Equals(value) <> true) Then
+                    Me.FullSalaryEmployees2Field = value
+                    Me.RaisePropertyChanged("FullSalaryEmployees2")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property FullSalaryEmployees3() As Integer
+            Get
+                Return Me.FullSalaryEmployees3Field
+            End Get
+            Set
+                If (Me.FullSalaryEmployees3Field.Equals(value) <> true) Then
+                    Me.FullSalaryEmployees3Field = value
+                    Me.RaisePropertyChanged("FullSalaryEmployees3")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property FullSalaryEmployers1() As Integer
+            Get
+                Return Me.FullSalaryEmployers1Field
+            End Get
+            Set
+                If (Me.FullSalaryEmployers1Field.Equals(value) <> true) Then
+                    Me.FullSalaryEmployers1Field = value
+                    Me.RaisePropertyChanged("FullSalaryEmployers1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property FullSalaryEmployers2() As Integer
+            Get
+                Return Me.FullSalaryEmployers2Field
+            End Get
+            Set
+                If (Me.FullSalaryEmployers2Field.Equals(value) <> true) Then
+                    Me.FullSalaryEmployers2Field = value
+                    Me.RaisePropertyChanged("FullSalaryEmployers2")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property FullSalaryEmployers3() As Integer
+            Get
+                Return Me.FullSalaryEmployers3Field
+            End Get
+            Set
+                If (Me.FullSalaryEmployers3Field.Equals(value) <> true) Then
+                    Me.FullSalaryEmployers3Field = value
+                    Me.RaisePropertyChanged("FullSalaryEmployers3")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property InsuranceFee1() As Integer
+            Get
+                Return Me.InsuranceFee1Field
+            End Get
+            Set
+                If (Me.InsuranceFee1Field.Equals(value) <> true) Then
+                    Me.InsuranceFee1Field = value
+                    Me.RaisePropertyChanged("InsuranceFee1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property InsuranceFee2() As Integer
+            Get
+                Return Me.InsuranceFee2Field
+            End Get
+            Set
+                If (Me.InsuranceFee2Field.Equals(value) <> true) Then
+                    Me.InsuranceFee2Field = value
+                    Me.RaisePropertyChanged("InsuranceFee2")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property InsuranceFee3() As Integer
+            Get
+                Return Me.InsuranceFee3Field
+            End Get
+            Set
+                If (Me.InsuranceFee3Field.Equals(value) <> true) Then
+                    Me.InsuranceFee3Field = value
+                    Me.RaisePropertyChanged("InsuranceFee3")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property NumOfEmployees1() As Integer
+            Get
+                Return Me.NumOfEmployees1Field
+            End Get
+            Set
+                If (Me.NumOfEmployees1Field.Equals(value) <> true) Then
+                    Me.NumOfEmployees1Field = value
+                    Me.RaisePropertyChanged("NumOfEmployees1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property NumOfEmployees2() As Integer
+            Get
+                Return Me.NumOfEmployees2Field
+            End Get
+            Set
+                If (Me.NumOfEmployees2Field.Equals(value) <> true) Then
+                    Me.NumOfEmployees2Field = value
+                    Me.RaisePropertyChanged("NumOfEmployees2")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property NumOfEmployees3() As Integer
+            Get
+                Return Me.NumOfEmployees3Field
+            End Get
+            Set
+                If (Me.NumOfEmployees3Field.Equals(value) <> true) Then
+                    Me.NumOfEmployees3Field = value
+                    Me.RaisePropertyChanged("NumOfEmployees3")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReducedSalaryEmployees1() As Integer
+            Get
+                Return Me.ReducedSalaryEmployees1Field
+            End Get
+            Set
+                If (Me.ReducedSalaryEmployees1Field.Equals(value) <> true) Then
+                    Me.ReducedSalaryEmployees1Field = value
+                    Me.RaisePropertyChanged("ReducedSalaryEmployees1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReducedSalaryEmployees2() As Integer
+            Get
+                Return Me.ReducedSalaryEmployees2Field
+            End Get
+            Set
+                If (Me.ReducedSalaryEmployees2Field.Equals(value) <> true) Then
+                    Me.ReducedSalaryEmployees2Field = value
+                    Me.RaisePropertyChanged("ReducedSalaryEmployees2")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReducedSalaryEmployees3() As Integer
+            Get
+                Return Me.ReducedSalaryEmployees3Field
+            End Get
+            Set
+                If (Me.ReducedSalaryEmployees3Field.Equals(value) <> true) Then
+                    Me.ReducedSalaryEmployees3Field = value
+                    Me.RaisePropertyChanged("ReducedSalaryEmployees3")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReducedSalaryEmployers1() As Integer
+            Get
+                Return Me.ReducedSalaryEmployers1Field
+            End Get
+            Set
+                If (Me.ReducedSalaryEmployers1Field.Equals(value) <> true) Then
+                    Me.ReducedSalaryEmployers1Field = value
+                    Me.RaisePropertyChanged("ReducedSalaryEmployers1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReducedSalaryEmployers2() As Integer
+            Get
+                Return Me.ReducedSalaryEmployers2Field
+            End Get
+            Set
+                If (Me.ReducedSalaryEmployers2Field.Equals(value) <> true) Then
+                    Me.ReducedSalaryEmployers2Field = value
+                    Me.RaisePropertyChanged("ReducedSalaryEmployers2")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReducedSalaryEmployers3() As Integer
+            Get
+                Return Me.ReducedSalaryEmployers3Field
+            End Get
+            Set
+                If (Me.ReducedSalaryEmployers3Field.Equals(value) <> true) Then
+                    Me.ReducedSalaryEmployers3Field = value
+                    Me.RaisePropertyChanged("ReducedSalaryEmployers3")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReportData() As WindowsApplication1.ServiceReference1.ReportData
+            Get
+                Return Me.ReportDataField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.ReportDataField, value) <> true) Then
+                    Me.ReportDataField = value
+                    Me.RaisePropertyChanged("ReportData")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property Reporter() As WindowsApplication1.ServiceReference1.Reporter
+            Get
+                Return Me.ReporterField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.ReporterField, value) <> true) Then
+                    Me.ReporterField = value
+                    Me.RaisePropertyChanged("Reporter")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property TotalSalary1() As Integer
+            Get
+                Return Me.TotalSalary1Field
+            End Get
+            Set
+                If (Me.TotalSalary1Field.Equals(value) <> true) Then
+                    Me.TotalSalary1Field = value
+                    Me.RaisePropertyChanged("TotalSalary1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property TotalSalary2() As Integer
+            Get
+                Return Me.TotalSalary2Field
+            End Get
+            Set
+                If (Me.TotalSalary2Field.Equals(value) <> true) Then
+                    Me.TotalSalary2Field = value
+                    Me.RaisePropertyChanged("TotalSalary2")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property TotalSalary3() As Integer
+            Get
+                Return Me.TotalSalary3Field
+            End Get
+            Set
+                If (Me.TotalSalary3Field.Equals(value) <> true) Then
+                    Me.TotalSalary3Field = value
+                    Me.RaisePropertyChanged("TotalSalary3")
+                End If
             End Set
         End Property
         
@@ -2764,6 +3212,54 @@ Namespace ServiceReference1
         <System.NonSerializedAttribute()>  _
         Private extensionDataField As System.Runtime.Serialization.ExtensionDataObject
         
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ActualPaymentField As Double
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ErrorInfoField As WindowsApplication1.ServiceReference1.ErrorInfo
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ExemptSalary1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ExemptSalary2Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private FullSalary1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private InsuranceFee1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private InsuranceFee2Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private InsuranceFeeCredit3Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private NumOfAdditionalEmployees1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private NumOfEmployees1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private NumOfEmployees2Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReducedSalary1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReportDataField As WindowsApplication1.ServiceReference1.ReportData
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReporterField As WindowsApplication1.ServiceReference1.Reporter
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private TotalSalary1Field As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private TotalSalary2Field As Integer
+        
         <Global.System.ComponentModel.BrowsableAttribute(false)>  _
         Public Property ExtensionData() As System.Runtime.Serialization.ExtensionDataObject Implements System.Runtime.Serialization.IExtensibleDataObject.ExtensionData
             Get
@@ -2771,6 +3267,214 @@ Namespace ServiceReference1
             End Get
             Set
                 Me.extensionDataField = value
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ActualPayment() As Double
+            Get
+                Return Me.ActualPaymentField
+            End Get
+            Set
+                If (Me.ActualPaymentField.Equals(value) <> true) Then
+                    Me.ActualPaymentField = value
+                    Me.RaisePropertyChanged("ActualPayment")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ErrorInfo() As WindowsApplication1.ServiceReference1.ErrorInfo
+            Get
+                Return Me.ErrorInfoField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.ErrorInfoField, value) <> true) Then
+                    Me.ErrorInfoField = value
+                    Me.RaisePropertyChanged("ErrorInfo")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ExemptSalary1() As Integer
+            Get
+                Return Me.ExemptSalary1Field
+            End Get
+            Set
+                If (Me.ExemptSalary1Field.Equals(value) <> true) Then
+                    Me.ExemptSalary1Field = value
+                    Me.RaisePropertyChanged("ExemptSalary1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ExemptSalary2() As Integer
+            Get
+                Return Me.ExemptSalary2Field
+            End Get
+            Set
+                If (Me.ExemptSalary2Field.Equals(value) <> true) Then
+                    Me.ExemptSalary2Field = value
+                    Me.RaisePropertyChanged("ExemptSalary2")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property FullSalary1() As Integer
+            Get
+                Return Me.FullSalary1Field
+            End Get
+            Set
+                If (Me.FullSalary1Field.Equals(value) <> true) Then
+                    Me.FullSalary1Field = value
+                    Me.RaisePropertyChanged("FullSalary1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property InsuranceFee1() As Integer
+            Get
+                Return Me.InsuranceFee1Field
+            End Get
+            Set
+                If (Me.InsuranceFee1Field.Equals(value) <> true) Then
+                    Me.InsuranceFee1Field = value
+                    Me.RaisePropertyChanged("InsuranceFee1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property InsuranceFee2() As Integer
+            Get
+                Return Me.InsuranceFee2Field
+            End Get
+            Set
+                If (Me.InsuranceFee2Field.Equals(value) <> true) Then
+                    Me.InsuranceFee2Field = value
+                    Me.RaisePropertyChanged("InsuranceFee2")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property InsuranceFeeCredit3() As Integer
+            Get
+                Return Me.InsuranceFeeCredit3Field
+            End Get
+            Set
+                If (Me.InsuranceFeeCredit3Field.Equals(value) <> true) Then
+                    Me.InsuranceFeeCredit3Field = value
+                    Me.RaisePropertyChanged("InsuranceFeeCredit3")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property NumOfAdditionalEmployees1() As Integer
+            Get
+                Return Me.NumOfAdditionalEmployees1Field
+            End Get
+            Set
+                If (Me.NumOfAdditionalEmployees1Field.Equals(value) <> true) Then
+                    Me.NumOfAdditionalEmployees1Field = value
+                    Me.RaisePropertyChanged("NumOfAdditionalEmployees1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property NumOfEmployees1() As Integer
+            Get
+                Return Me.NumOfEmployees1Field
+            End Get
+            Set
+                If (Me.NumOfEmployees1Field.Equals(value) <> true) Then
+                    Me.NumOfEmployees1Field = value
+                    Me.RaisePropertyChanged("NumOfEmployees1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property NumOfEmployees2() As Integer
+            Get
+                Return Me.NumOfEmployees2Field
+            End Get
+            Set
+                If (Me.NumOfEmployees2Field.Equals(value) <> true) Then
+                    Me.NumOfEmployees2Field = value
+                    Me.RaisePropertyChanged("NumOfEmployees2")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReducedSalary1() As Integer
+            Get
+                Return Me.ReducedSalary1Field
+            End Get
+            Set
+                If (Me.ReducedSalary1Field.Equals(value) <> true) Then
+                    Me.ReducedSalary1Field = value
+                    Me.RaisePropertyChanged("ReducedSalary1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReportData() As WindowsApplication1.ServiceReference1.ReportData
+            Get
+                Return Me.ReportDataField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.ReportDataField, value) <> true) Then
+                    Me.ReportDataField = value
+                    Me.RaisePropertyChanged("ReportData")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property Reporter() As WindowsApplication1.ServiceReference1.Reporter
+            Get
+                Return Me.ReporterField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.ReporterField, value) <> true) Then
+                    Me.ReporterField = value
+                    Me.RaisePropertyChanged("Reporter")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property TotalSalary1() As Integer
+            Get
+                Return Me.TotalSalary1Field
+            End Get
+            Set
+                If (Me.TotalSalary1Field.Equals(value) <> true) Then
+                    Me.TotalSalary1Field = value
+                    Me.RaisePropertyChanged("TotalSalary1")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property TotalSalary2() As Integer
+            Get
+                Return Me.TotalSalary2Field
+            End Get
+            Set
+                If (Me.TotalSalary2Field.Equals(value) <> true) Then
+                    Me.TotalSalary2Field = value
+                    Me.RaisePropertyChanged("TotalSalary2")
+                End If
             End Set
         End Property
         
