@@ -5,7 +5,7 @@ Imports WindowsApplication1.ServiceReference1
 Partial Public Class FrmDev102BL
     Inherits System.Windows.Forms.Form
 
-    Private Sub ChkmyReport100()
+    Private Sub ChkmyReport100(Optional ByVal bReport As Boolean = False)
 
         Dim form100Req As WindowsApplication1.ServiceReference1.Form100 = New WindowsApplication1.ServiceReference1.Form100
         Dim client = New ServiceReference1.ServiceClient()
@@ -77,6 +77,12 @@ Partial Public Class FrmDev102BL
                         Exit Sub
                     End If
                     Dim rr102Data As ServiceReference1.ReportReference = New ServiceReference1.ReportReference
+                    If bReport Then
+                        rr102Data = client.Report100(btluserReq, form100Req)
+                        client.Close()
+                        If rr102Data.ErrorInfo.Exists Then DisplayErrorInfo(rr102Data.ErrorInfo, Nothing) Else DisplayReceipt100(rr102Data, form100Req)
+                        Exit Sub
+                    End If
                     client.Close()
                     DisplayErrorInfo(form100Req.ErrorInfo, Nothing)
                     Exit Sub
@@ -524,6 +530,8 @@ Partial Public Class FrmDev102BL
             MsgBox("קובץ קשר לא נמצא", MsgBoxStyle.MsgBoxRight, "")
             Exit Sub
         End If
+        ' Report501 reads the header from StPathfileSend and the wage lines from StPathfileSend2.
+        StPathfileSend2 = StPathfileSend
         FrmTviaaLmiluiem.ShowDialog()
     End Sub
 End Class

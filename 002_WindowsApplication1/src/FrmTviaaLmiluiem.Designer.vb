@@ -425,6 +425,7 @@ Partial Class FrmTviaaLmiluiem
         '
         Me.ReserveServiceType.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
         Me.ReserveServiceType.FillWeight = 130.0!
+        Me.ReserveServiceType.Items.AddRange(New Object() {"1 - רגיל", "2 - שירות במשק לשעת חירום", "3 - חצי יום שירות"})
         Me.ReserveServiceType.HeaderText = "סוג שירות"
         Me.ReserveServiceType.Name = "ReserveServiceType"
         Me.ReserveServiceType.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
@@ -465,6 +466,7 @@ Partial Class FrmTviaaLmiluiem
         '
         'ClaimType
         '
+        Me.ClaimType.Items.AddRange(New Object() {"1 - מקור"})
         Me.ClaimType.HeaderText = "סוג תביעה"
         Me.ClaimType.Name = "ClaimType"
         Me.ClaimType.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
@@ -473,6 +475,7 @@ Partial Class FrmTviaaLmiluiem
         'Resolution
         '
         Me.Resolution.FillWeight = 120.0!
+        Me.Resolution.Items.AddRange(New Object() {"1 - אישור", "2 - ביטול"})
         Me.Resolution.HeaderText = "החלטה"
         Me.Resolution.Name = "Resolution"
         Me.Resolution.Resizable = System.Windows.Forms.DataGridViewTriState.[True]

@@ -2904,6 +2904,15 @@ Namespace ServiceReference1
         <System.NonSerializedAttribute()>  _
         Private extensionDataField As System.Runtime.Serialization.ExtensionDataObject
         
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ErrorInfoField As WindowsApplication1.ServiceReference1.ErrorInfo
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReportDataField As WindowsApplication1.ServiceReference1.ReportData
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReporterField As WindowsApplication1.ServiceReference1.Reporter
+        
         <Global.System.ComponentModel.BrowsableAttribute(false)>  _
         Public Property ExtensionData() As System.Runtime.Serialization.ExtensionDataObject Implements System.Runtime.Serialization.IExtensibleDataObject.ExtensionData
             Get
@@ -2911,6 +2920,45 @@ Namespace ServiceReference1
             End Get
             Set
                 Me.extensionDataField = value
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ErrorInfo() As WindowsApplication1.ServiceReference1.ErrorInfo
+            Get
+                Return Me.ErrorInfoField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.ErrorInfoField, value) <> true) Then
+                    Me.ErrorInfoField = value
+                    Me.RaisePropertyChanged("ErrorInfo")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReportData() As WindowsApplication1.ServiceReference1.ReportData
+            Get
+                Return Me.ReportDataField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.ReportDataField, value) <> true) Then
+                    Me.ReportDataField = value
+                    Me.RaisePropertyChanged("ReportData")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property Reporter() As WindowsApplication1.ServiceReference1.Reporter
+            Get
+                Return Me.ReporterField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.ReporterField, value) <> true) Then
+                    Me.ReporterField = value
+                    Me.RaisePropertyChanged("Reporter")
+                End If
             End Set
         End Property
         

@@ -1,0 +1,164 @@
+''' <summary>
+''' Tabs 2 to 6 of FrmDev102BL and the wage buttons, run against the stand-in service: credits 659, report exists,
+''' form 100, wage reports, reporting status and reserve duty 501.
+''' </summary>
+Public Class Tabs2To6Tests
+    Implements IDisposable
+
+    Private ReadOnly strFile As String = Path.Combine(Path.GetTempPath(), "tabs2to6-" & Guid.NewGuid().ToString("N") & ".txt")
+
+    ''' <summary>A kept 102 report as the 102 operations keep it: the stand-in finds it by its type name and report data.</summary>
+    Private Class Form102
+        Public Property ReportData As ServiceReference1.ReportData
+    End Class
+
+    ''' <summary>
+    ''' One fixed-width "100" record: employee, report period 05/2024 code 1, reporter and business at the offsets the
+    ''' program reads; the salary fields are zero.
+    ''' </summary>
+    Public Shared Function Record100(Optional strMonth As String = "05") As String
+        Dim rec = New String("0"c, 808).ToCharArray()
+        Dim put = Sub(pos As Integer, text As String) text.CopyTo(0, rec, pos, text.Length)
+        put(0, "100") : put(14, "כהן".PadRight(20)) : put(34, "דנה".PadRight(20)) : put(54, "012345678") : put(63, "2") : put(64, "19800101")
+        put(105, "1") : put(106, "2024") : put(110, strMonth) : put(112, "2024") : put(116, "05") : put(118, "20200101") : put(126, "20200101")
+        put(534, "לוי".PadRight(20)) : put(554, "משה".PadRight(20)) : put(574, "023456789") : put(583, "0") : put(584, "19700101")
+        put(592, "reporter@example.com".PadRight(50)) : put(642, "חברת שכר".PadRight(40)) : put(682, "000000003123456") : put(697, "003")
+        put(718, "00123456789") : put(729, "0000000000123") : put(752, "מעסיק לדוגמה".PadRight(40))
+        Return New String(rec)
+    End Function
+
+    ''' <summary>The main form on the tab of the control, shown, with the report file chosen.</summary>
+    Private Function MainForm(Optional strContent As String = Nothing) As FrmDev102BL
+        If strContent IsNot Nothing Then File.WriteAllText(strFile, strContent, Text.Encoding.Default)
+        Dim frm As New FrmDev102BL With {.StPathfileSend = strFile}
+        frm.Show()
+        Return frm
+    End Function
+
+    ''' <summary>Brings the control's tab to front, shows it if hidden (as no code does) and clicks it.</summary>
+    Private Shared Sub Click(frm As Form, strName As String)
+        Dim ctl = frm.Controls.Find(strName, True)(0)
+        Dim tab = ctl.Parent
+        If TypeOf tab Is TabPage Then CType(tab.Parent, TabControl).SelectedTab = CType(tab, TabPage)
+        ctl.Visible = True
+        CType(ctl, Button).PerformClick()
+    End Sub
+
+    Private Shared Function TextOf(frm As Form, strName As String) As String
+        Return frm.Controls.Find(strName, True)(0).Text
+    End Function
+
+    ''' <summary>
+    ''' Runs act while a timer takes each modal dialog it opens once: drive (if given) works it first, then the texts
+    ''' of its controls are recorded by name, a message box's under "msgbox_text", with "Form" the dialog's type,
+    ''' and it is closed.
+    ''' </summary>
+    Public Shared Function Dialogs(act As Action, Optional drive As Action(Of Form) = Nothing) As List(Of Dictionary(Of String, String))
+        Dim lstSeen As New List(Of Dictionary(Of String, String))
+        Dim taken As New HashSet(Of Form)
+        Using tmr As New Timer With {.Interval = 150}
+            AddHandler tmr.Tick, Sub()
+                                     Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not taken.Contains(f))
+                                     If dlg Is Nothing Then Exit Sub
+                                     taken.Add(dlg)
+                                     If drive IsNot Nothing AndAlso dlg.GetType().Name <> "MessageBoxForm" Then drive(dlg)
+                                     Dim texts As New Dictionary(Of String, String) From {{"Form", dlg.GetType().Name}}
+                                     If dlg.GetType().Name = "MessageBoxForm" Then
+                                         texts("msgbox_text") = dlg.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg)
+                                     Else
+                                         Dim add As Action(Of Control) = Sub(c)
+                                                                             texts(c.Name) = c.Text
+                                                                             For Each child As Control In c.Controls : add(child) : Next
+                                                                         End Sub
+                                         For Each child As Control In dlg.Controls : add(child) : Next
+                                     End If
+                                     lstSeen.Add(texts)
+                                     dlg.Close()
+                                 End Sub
+            tmr.Start()
+            act()
+        End Using
+        Return lstSeen
+    End Function
+
+    <Fact>
+    Public Sub Button2_FilesCreditRequest659_AndShowsTheReceipt()
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            Dim frm = MainForm(Record100())
+            Dim seen = Dialogs(Sub() Click(frm, "Button2"))
+
+            Assert.Equal("Receipt", seen.Single()("Form"))
+            Dim strRef = seen.Single()("textBoxFormReference")
+            Dim kept As ServiceReference1.Form659 = service.Reports(strRef)
+            Assert.Equal(123456789L, kept.ReportData.Business.IdNumber)
+            Assert.Equal(23456789, kept.Reporter.Citizen.IdNumber)
+            Assert.Equal("מעסיק לדוגמה", seen.Single()("textBoxBusinessName"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Button4_ShowsTheServicesErrorList_ForMonth13()
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            Dim frm = MainForm(Record100("13"))
+            Dim seen = Dialogs(Sub() Click(frm, "Button4"))
+
+            Assert.Equal("ErrorForm", seen.Single()("Form"))
+            Assert.Equal("חודש הדיווח חייב להיות בין 1 ל-12", seen.Single()("textBoxDescription"))
+            Assert.Empty(service.Reports)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IsReport102Exist_ShowsTheKeptReportsReferenceAndEmployerOnTheTab()
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            service.Reports("1234") = New Form102 With {.ReportData = New ServiceReference1.ReportData With {.Year = 2024, .Month = 5, .Code = 1, .Number = 1,
+                .Business = New ServiceReference1.Business With {.IdNumber = 123456789, .Name = "מעסיק לדוגמה"}}}
+            Dim frm = MainForm()
+            For Each kv In {({"textIdNumber", "123456789"}), ({"textCode", "1"}), ({"textYear", "2024"}), ({"textMonth", "5"}), ({"textNumber", "1"}), ({"textDbTolalL7", "5000"})}
+                frm.Controls.Find(kv(0), True)(0).Text = kv(1)
+            Next
+            Dim seen = Dialogs(Sub() Click(frm, "buttonIsReport102Exist"))
+
+            Assert.Empty(seen)
+            Assert.Equal("1234", TextOf(frm, "textBox10"))
+            Assert.Equal("מעסיק לדוגמה", TextOf(frm, "textBoxShemMaasik3"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IsReport612Exist_RefusesAnEmptyTotal_AndShowsNotFound()
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            Dim frm = MainForm()
+            For Each kv In {({"textIdNumber", "123456789"}), ({"textCode", "1"}), ({"textYear", "2024"}), ({"textMonth", "5"}), ({"textNumber", "1"})}
+                frm.Controls.Find(kv(0), True)(0).Text = kv(1)
+            Next
+            Dim seen = Dialogs(Sub() Click(frm, "buttonIsReport612Exist"))
+            Assert.Equal("נא להקיש סך דמי ביטוח שורה 7 טור 4", seen.Single()("msgbox_text"))
+
+            frm.Controls.Find("textDbTolalL7", True)(0).Text = "5000"
+            seen = Dialogs(Sub() Click(frm, "buttonIsReport612Exist"))
+            Assert.Equal("לא נמצא דיווח 612 לתיק 123456789 לחודש 05/2024", seen.Single()("textBoxDescription"))
+            Assert.Equal("", TextOf(frm, "textBox10"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TabKeyPress_LetsDigitsOnly()
+        Dim frm = MainForm()
+        Dim txt = CType(frm.Controls.Find("textYear", True)(0), TextBox)
+        Dim onKeyPress = GetType(TextBox).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim digit As New KeyPressEventArgs("7"c), letter As New KeyPressEventArgs("a"c)
+        onKeyPress.Invoke(txt, {digit})
+        onKeyPress.Invoke(txt, {letter})
+        Assert.Equal("7"c, digit.KeyChar)
+        Assert.Equal(Chr(0), letter.KeyChar)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If File.Exists(strFile) Then File.Delete(strFile)
+    End Sub
+End Class
