@@ -402,7 +402,7 @@ Public Class FormWageTest
   ''' Builds one TYPE=100 record per month from firstDay to lastDay inclusive. AddMonths(1) from the
   ''' first to the twelfth month gives 12 tab-separated records, each ending in CRLF.
   ''' </summary>
-  Private Function createDataSringOnDemand() As String
+  Friend Shared Function createDataSringOnDemand() As String
     Dim strData As New StringBuilder
 
     Dim firstDay As New DateTime(2020, 1, 1)

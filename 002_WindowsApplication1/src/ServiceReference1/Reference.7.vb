@@ -2876,6 +2876,12 @@ Namespace ServiceReference1
         <System.NonSerializedAttribute()>  _
         Private extensionDataField As System.Runtime.Serialization.ExtensionDataObject
         
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private FileBufferField() As Byte
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ReportDataField As WindowsApplication1.ServiceReference1.ReportData
+        
         <Global.System.ComponentModel.BrowsableAttribute(false)>  _
         Public Property ExtensionData() As System.Runtime.Serialization.ExtensionDataObject Implements System.Runtime.Serialization.IExtensibleDataObject.ExtensionData
             Get
@@ -2883,6 +2889,32 @@ Namespace ServiceReference1
             End Get
             Set
                 Me.extensionDataField = value
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property FileBuffer() As Byte()
+            Get
+                Return Me.FileBufferField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.FileBufferField, value) <> true) Then
+                    Me.FileBufferField = value
+                    Me.RaisePropertyChanged("FileBuffer")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ReportData() As WindowsApplication1.ServiceReference1.ReportData
+            Get
+                Return Me.ReportDataField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.ReportDataField, value) <> true) Then
+                    Me.ReportDataField = value
+                    Me.RaisePropertyChanged("ReportData")
+                End If
             End Set
         End Property
         
