@@ -9,7 +9,7 @@ Partial Public Class Service
     Private Shared Function Employees126(form126 As ServiceReference1.Form126) As Dictionary(Of Long, Integer)
         Dim dicEmployees As New Dictionary(Of Long, Integer)
         Dim lngBusiness As Long = -1
-        For Each strLine In Text.Encoding.Default.GetString(If(form126.FileBuffer, New Byte() {})).Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        For Each strLine In New IO.StreamReader(New IO.MemoryStream(If(form126.FileBuffer, New Byte() {})), Text.Encoding.Default).ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
             If strLine.StartsWith("0000000001") AndAlso strLine.Length >= 21 AndAlso Long.TryParse(strLine.Substring(10, 11), lngBusiness) Then
                 dicEmployees(lngBusiness) = 0
             ElseIf dicEmployees.ContainsKey(lngBusiness) Then

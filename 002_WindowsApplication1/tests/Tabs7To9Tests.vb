@@ -1,0 +1,341 @@
+Imports System.Reflection
+
+''' <summary>
+''' Tabs 7 to 9 of the program's main form (report 126 and its feedback, unpaid leave 613, the
+''' monthly feedback and requests pool forms, the receipts), run against the stand-in service.
+''' The main form is the program's default instance, as FrmPrteCredit and the tab 9 buttons reach
+''' it that way.
+''' </summary>
+Public Class Tabs7To9Tests
+    Implements IDisposable
+
+    Private ReadOnly strDocs As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+    Private ReadOnly strInput As String = Path.GetTempFileName()
+    Private ReadOnly frm As FrmDev102BL
+    Private service As ReportingService.Service
+    Private ReadOnly host As IDisposable
+
+    Public Sub New()
+        ' A host opened under the UI thread's synchronization context would run the calls on that
+        ' thread, which waits on them.
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+        Threading.ThreadPool.SetMinThreads(32, 32)
+        host = StartService(service)
+        For Each strName In Directory.GetFiles(strDocs, "Mashov126_*").Concat(Directory.GetFiles(strDocs, "Receipt*.pdf")).Concat({ResultFile, ResultFile2})
+            File.Delete(strName)
+        Next
+        Dim forms = GetType(FrmDev102BL).Assembly.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        frm = forms.GetType().GetProperty("FrmDev102BL").GetValue(forms)
+        frm.StPathfileSend = strInput
+        frm.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        frm.Close()
+        Dim servicePoint = Net.ServicePointManager.FindServicePoint(CType(host, ServiceModel.ServiceHost).Description.Endpoints(0).Address.Uri)
+        host.Dispose()
+        ' A kept-alive connection to this host would otherwise carry the next test's first call, unanswered.
+        servicePoint.CloseConnectionGroup("")
+        File.Delete(strInput)
+    End Sub
+
+    Private ReadOnly Property ResultFile As String
+        Get
+            Return Path.Combine(strDocs, "FileResult.Txt")
+        End Get
+    End Property
+
+    ''' <summary>FrmFeedBack and FrmRequest join the documents folder and file name without a separator.</summary>
+    Private ReadOnly Property ResultFile2 As String
+        Get
+            Return strDocs & "FileResult2.Txt"
+        End Get
+    End Property
+
+    Private Function Results() As String
+        Return If(File.Exists(ResultFile), File.ReadAllText(ResultFile, Text.Encoding.Default), "")
+    End Function
+
+    Private Function Ctl(owner As Control, strName As String) As Control
+        Return owner.Controls.Find(strName, True)(0)
+    End Function
+
+    ''' <summary>Selects the tab, as the user does, and clicks the button on it (shown first if hidden).</summary>
+    Private Sub ClickOn(strTab As String, strButton As String)
+        CType(Ctl(frm, "Tabcontrol1"), TabControl).SelectedTab = Ctl(frm, strTab)
+        Ctl(frm, strButton).Visible = True
+        CType(Ctl(frm, strButton), Button).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Runs act while a timer answers each dialog once: a message box gets its first button and its
+    ''' text is kept; a form named in answers gets that answer (posted, so that the dialogs it opens
+    ''' are answered too: Mono does not fire a timer again while its tick runs); any other is
+    ''' closed. Type names of the forms are kept too.
+    ''' </summary>
+    Private Function Drive(act As Action, Optional answers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
+        Dim lstSeen As New List(Of String)
+        Dim lstDone As New List(Of Form) From {frm}
+        Using tmr As New Timer With {.Interval = 100}
+            AddHandler tmr.Tick, Sub()
+                                     For Each dlg In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso Not lstDone.Contains(f)).ToList()
+                                         lstDone.Add(dlg)
+                                         Dim strType = dlg.GetType().Name
+                                         If strType = "MessageBoxForm" Then
+                                             lstSeen.Add(dlg.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg))
+                                             CType(dlg.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), Button())(0).PerformClick()
+                                         ElseIf answers IsNot Nothing AndAlso answers.ContainsKey(strType) Then
+                                             lstSeen.Add(strType)
+                                             dlg.BeginInvoke(Sub() answers(strType)(dlg))
+                                         Else
+                                             lstSeen.Add(strType)
+                                             dlg.Close()
+                                         End If
+                                     Next
+                                 End Sub
+            tmr.Start()
+            act()
+        End Using
+        Return lstSeen
+    End Function
+
+    ''' <summary>A 126 file: per business its "0000000001" record (id, notebook, name) and its employee lines.</summary>
+    Private Sub Write126(ParamArray businesses() As Tuple(Of Long, String, Integer))
+        Dim lstLines As New List(Of String)
+        For Each b In businesses
+            lstLines.Add("0000000001" & b.Item1.ToString("00000000000") & "1234567".PadRight(13) & Space(10) & b.Item2.PadRight(40))
+            For i = 1 To b.Item3
+                lstLines.Add("0000000002" & i.ToString("000000000") & " עובד")
+            Next
+        Next
+        File.WriteAllLines(strInput, lstLines, Text.Encoding.Default)
+    End Sub
+
+    ''' <summary>A 613 file: the first line at FrmPrteCredit's offsets, then one line per employee on unpaid leave.</summary>
+    Private Sub Write613(lngBusiness As Long, intEmployees As Integer)
+        Dim strFirst = Space(256) & "00098765432" & "00000000001" & lngBusiness.ToString("00000000000") & "1234567".PadRight(13) & Space(10) & "חברת חלת".PadRight(40)
+        Dim lstLines As New List(Of String) From {strFirst.PadRight(438) & "000000000001"}
+        For i = 1 To intEmployees
+            lstLines.Add(i.ToString("000000000") & " עובד בחל""ת")
+        Next
+        File.WriteAllLines(strInput, lstLines, Text.Encoding.Default)
+    End Sub
+
+    Private Sub SetFeedbackFields(strYear As String, intPeriod As Integer)
+        Ctl(frm, "TxtShanaLadevoah").Text = strYear
+        CType(Ctl(frm, "comboTkufa"), ComboBox).SelectedIndex = intPeriod - 1
+        Ctl(frm, "TxtMsprDoch").Text = "1"
+    End Sub
+
+    <Fact>
+    Public Sub SendForm126_ReportsTheFileAndLogsItsReference()
+        Write126(Tuple.Create(111111111L, "חברה א", 2), Tuple.Create(222222222L, "חברה ב", 1))
+        ClickOn("TabPage7", "btnSendForm126")
+        Assert.Contains("*** שודר 126 בהצלחה ***", Results())
+        Assert.Contains("אסמכתא: 1001", Results())
+        Assert.Equal(111111111L, CType(service.Reports("1001"), WindowsApplication1.ServiceReference1.Form126).ReportData.Business.IdNumber)
+    End Sub
+
+    <Fact>
+    Public Sub SendForm126_FileWithoutBusinessRecord_LogsTheRuleBroken()
+        File.WriteAllText(strInput, "0000000002000000001 עובד")
+        ClickOn("TabPage7", "btnSendForm126")
+        Assert.Contains("*** תקלה ***", Results())
+        Assert.Contains("הקובץ אינו מכיל רשומת מעסיק", Results())
+        Assert.Empty(service.Reports)
+    End Sub
+
+    <Fact>
+    Public Sub GetFeedback126Out_SavesAFeedbackFilePerBusinessOfTheFile_AndTheListShowsThem()
+        Write126(Tuple.Create(111111111L, "חברה א", 2), Tuple.Create(222222222L, "חברה ב", 1))
+        ClickOn("TabPage7", "btnSendForm126")
+        SetFeedbackFields(Today.Year.ToString(), 2)
+        ClickOn("TabPage7", "btnGetFeedback126Out")
+        Assert.Contains("מספר עובדים: 2", File.ReadAllText(Path.Combine(strDocs, "Mashov126_111111111_1001.txt"), Text.Encoding.Default))
+        Assert.Contains("מספר עובדים: 1", File.ReadAllText(Path.Combine(strDocs, "Mashov126_222222222_1001.txt"), Text.Encoding.Default))
+        Dim lstSeen = Drive(Sub() ClickOn("TabPage7", "ButtonShowMashovFiles"))
+        Assert.Contains("Mashov126_111111111_1001.txt" & vbCrLf & "Mashov126_222222222_1001.txt", lstSeen.Single())
+    End Sub
+
+    <Fact>
+    Public Sub GetFeedback126Out_WithoutPeriod_LogsTheRuleAndSavesNothing()
+        Write126(Tuple.Create(111111111L, "חברה א", 2))
+        ClickOn("TabPage7", "btnSendForm126")
+        Ctl(frm, "TxtShanaLadevoah").Text = Today.Year.ToString()
+        ClickOn("TabPage7", "btnGetFeedback126Out")
+        Assert.Contains("יש לבחור תקופה 1 עד 3", Results())
+        Assert.Empty(Directory.GetFiles(strDocs, "Mashov126_*"))
+    End Sub
+
+    <Fact>
+    Public Sub GetFeedback126_ForTheTypedBusiness_SavesItsFeedback()
+        Write126(Tuple.Create(111111111L, "חברה א", 2), Tuple.Create(222222222L, "חברה ב", 1))
+        ClickOn("TabPage7", "btnSendForm126")
+        Ctl(frm, "TxtNumTikBl").Text = "222222222"
+        Ctl(frm, "TextNameMaasik").Text = "חברה ב"
+        SetFeedbackFields(Today.Year.ToString(), 1)
+        ClickOn("TabPage7", "btnGetFeedback126")
+        Assert.Equal({"Mashov126_222222222_1001.txt"}, Directory.GetFiles(strDocs, "Mashov126_*").Select(Function(f) Path.GetFileName(f)))
+    End Sub
+
+    <Fact>
+    Public Sub GetFeedback126_ForABusinessNotReported_LogsNotFound()
+        Write126(Tuple.Create(111111111L, "חברה א", 2))
+        ClickOn("TabPage7", "btnSendForm126")
+        Ctl(frm, "TxtNumTikBl").Text = "333333333"
+        SetFeedbackFields(Today.Year.ToString(), 1)
+        ClickOn("TabPage7", "btnGetFeedback126")
+        Assert.Contains("לא נמצא דיווח 126 מספר 1 לתיק 333333333", Results())
+        Assert.Empty(Directory.GetFiles(strDocs, "Mashov126_*"))
+    End Sub
+
+    <Fact>
+    Public Sub ShowMashovFiles_NoneSaved_SaysSo()
+        Assert.Equal({"לא נמצאו קבצי משוב"}, Drive(Sub() ClickOn("TabPage7", "ButtonShowMashovFiles")))
+    End Sub
+
+    <Fact>
+    Public Sub Halat613ReportNoPay_ReportsTheFile_ShowsAndSavesTheReceipt()
+        Write613(123456789, 2)
+        Dim lstSeen = Drive(Sub() ClickOn("TabPage8", "buttonHalatReportNoPay"))
+        Assert.Equal({"Receipt"}, lstSeen)
+        Dim form613 = CType(service.Reports("1001"), WindowsApplication1.ServiceReference1.Form613_v2)
+        Assert.Equal(123456789L, form613.ReportData.Business.IdNumber)
+        Assert.Equal(2, form613.TotalNumberOfEmployeesToBePay)
+        Assert.Contains("אסמכתת דיווח של ביטוח לאומי" & vbCrLf & "1001", Results())
+        Assert.StartsWith("%PDF", File.ReadAllText(Path.Combine(strDocs, "Receipt1001.pdf")))
+    End Sub
+
+    <Fact>
+    Public Sub Halat613ReportNoPay_FileWithoutEmployees_LogsTheRuleBroken()
+        Write613(123456789, 0)
+        ClickOn("TabPage8", "buttonHalatReportNoPay")
+        Assert.Contains("הדוח אינו מכיל עובדים בחל""ת", Results())
+        Assert.Empty(service.Reports)
+    End Sub
+
+    <Fact>
+    Public Sub Halat613Amount_ShowsTheSumTheServiceComputes()
+        Write613(123456789, 2)
+        ClickOn("TabPage8", "ButtonHalatSkumTsAshray")
+        Assert.Equal("371", Ctl(frm, "TextBoxHalatSkumTsAshray").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Halat613Amount_WithoutBusinessNumber_LogsTheRuleAndLeavesTheSum()
+        Write613(0, 2)
+        ClickOn("TabPage8", "ButtonHalatSkumTsAshray")
+        Assert.Contains("מספר תיק ניכויים חייב להיות בן 1 עד 9 ספרות", Results())
+        Assert.Equal("", Ctl(frm, "TextBoxHalatSkumTsAshray").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Halat613BankAndPay_ReportsAndLogsTheBankDealUnpaid()
+        Write613(123456789, 2)
+        Ctl(frm, "textHalatCliBank102").Text = "55"
+        Drive(Sub() ClickOn("TabPage8", "buttonHalatBankAndPay"))
+        Assert.Contains("אסמכתת המשתמש: 55", Results())
+        Assert.Contains("סכום התשלום: 371", Results())
+        Assert.Contains("התשלום לא בוצע", Results())
+    End Sub
+
+    <Fact>
+    Public Sub Halat613BankAndPay_WithoutClientReference_LogsTheRuleBroken()
+        Write613(123456789, 2)
+        ClickOn("TabPage8", "buttonHalatBankAndPay")
+        Assert.Contains("חסרה אסמכתת המשתמש להעברה הבנקאית", Results())
+        Assert.Empty(service.Reports)
+    End Sub
+
+    Private ReadOnly FillCard As New Dictionary(Of String, Action(Of Form)) From {{"FrmPrteCredit", Sub(f)
+                                                                                                      Ctl(f, "textBoxCreditNo").Text = "4580123412341234"
+                                                                                                      Ctl(f, "textBoxCreditMonth").Text = "12"
+                                                                                                      Ctl(f, "textBoxCreditYear").Text = (Today.Year + 1).ToString()
+                                                                                                      Ctl(f, "TextCvv").Text = "123"
+                                                                                                      Ctl(f, "textBoxCreditIdHolder").Text = "123456782"
+                                                                                                      Ctl(f, "tBox_CreditlastName").Text = "כהן"
+                                                                                                      Ctl(f, "tBox_CreditFirstName").Text = "דנה"
+                                                                                                      CType(Ctl(f, "ButEshur"), Button).PerformClick()
+                                                                                                  End Sub}}
+
+    <Fact>
+    Public Sub Halat613ByCard_ThroughFrmPrteCredit_ReportsAndLogsThePayment()
+        Write613(123456789, 2)
+        service.PaymentsPaid = True
+        Ctl(frm, "TextBoxHalatAsmaktaAshray").Text = "77"
+        Ctl(frm, "TextBoxHalatSkumTsAshray").Text = "371"
+        Assert.Equal({"FrmPrteCredit", "Receipt"}, Drive(Sub() ClickOn("TabPage8", "ButtonHalatTsAshray"), FillCard))
+        Assert.Contains("אסמכתת המשתמש: 77", Results())
+        Assert.Contains("ארבע ספרות אחרונות של מספר כרטיס: 1234", Results())
+        Assert.Contains("סכום התשלום: 371", Results())
+    End Sub
+
+    <Fact>
+    Public Sub Halat613ByCard_PaymentServiceUnpaid_ReportIsKeptWithTheCaution()
+        Write613(123456789, 2)
+        Ctl(frm, "TextBoxHalatAsmaktaAshray").Text = "77"
+        Ctl(frm, "TextBoxHalatSkumTsAshray").Text = "371"
+        Drive(Sub() ClickOn("TabPage8", "ButtonHalatTsAshray"), FillCard)
+        Assert.Contains("התשלום לא בוצע", Results())
+        Assert.DoesNotContain("אסמכתת תשלום של ביטוח לאומי", Results())
+    End Sub
+
+    <Fact>
+    Public Sub Halat613PayOnlyByBank_HiddenButton_SendsReportCode12()
+        Write613(123456789, 1)
+        Ctl(frm, "textHalatCliBank102").Text = "56"
+        Drive(Sub() ClickOn("TabPage8", "ButtonHalatTsOnlyBank"))
+        Assert.Equal(12S, CType(service.Reports("1001"), WindowsApplication1.ServiceReference1.Form613_v2).ReportData.Code)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptsManager_ListsTheReceiptsDisplayReceiptSaved()
+        Write613(123456789, 2)
+        Drive(Sub() ClickOn("TabPage8", "buttonHalatReportNoPay"))
+        Assert.Contains("Receipt1001.pdf", Drive(Sub() CType(Ctl(frm, "buttonReceiptsManager"), Button).PerformClick()).Single())
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptsManager_NoneSaved_SaysSo()
+        Assert.Equal({"לא נמצאו אישורים"}, Drive(Sub() ClickOn("TabPage9", "buttonReceiptsManager102")))
+    End Sub
+
+    <Fact>
+    Public Sub FeedbackForm_FromItsButton_ShowsAndSavesTheMonthlyFeedback_AndClearsTheResultsFile()
+        File.WriteAllText(strInput, "<ReporterId=123456782><ReporterFirstName=דנה><ReporterLastName=כהן><EmployerId=987654321><MonthFrom=1><YearFrom=2020><MonthTo=12><YearTo=2020>")
+        Dim strShown As String = Nothing
+        Dim lstSeen = Drive(Sub() ClickOn("TabPage9", "CmdFeedback100Monthly"), New Dictionary(Of String, Action(Of Form)) From {{"FrmFeedBack", Sub(f)
+                                                                                                                                                  CType(Ctl(f, "Feedback_New"), Button).PerformClick()
+                                                                                                                                                  strShown = Ctl(f, "textBoxResults").Text
+                                                                                                                                                  CType(Ctl(f, "ButNikuyResultFile"), Button).PerformClick()
+                                                                                                                                                  f.Close()
+                                                                                                                                              End Sub}})
+        Assert.Contains("ReportingId: ", strShown)
+        Assert.Contains("? האם את/ה בטוח/ה שברצונך למחוק קובץ תוצאות", lstSeen)
+        Assert.False(File.Exists(ResultFile2))
+    End Sub
+
+    <Fact>
+    Public Sub RequestForm_FromItsButton_ShowsThePool_AndViewWithoutResultsFileSaysSo()
+        File.WriteAllText(strInput, "<ReporterId=123456782><SoftwareBTLCode=1><EmployerId=987654321>")
+        Dim strShown As String = Nothing
+        Dim lstSeen = Drive(Sub() ClickOn("TabPage9", "CmdRequest100Demand"), New Dictionary(Of String, Action(Of Form)) From {{"FrmRequest", Sub(f)
+                                                                                                                                                CType(Ctl(f, "ButViewResultFile"), Button).PerformClick()
+                                                                                                                                                CType(Ctl(f, "btnPoolRequest"), Button).PerformClick()
+                                                                                                                                                strShown = Ctl(f, "textBoxResults").Text
+                                                                                                                                                f.Close()
+                                                                                                                                            End Sub}})
+        Assert.Contains(" קובץ לא קיים", lstSeen)
+        Assert.NotEqual("", strShown)
+        Assert.Equal(strShown.Trim(), File.ReadAllText(ResultFile2, Text.Encoding.Default).Trim())
+    End Sub
+
+    <Fact>
+    Public Sub FeedbackForm_AddDataOnDemand_ShowsTheOnDemandSampleRecords()
+        Dim frmFeedBack As New FrmFeedBack
+        frmFeedBack.Show()
+        CType(Ctl(frmFeedBack, "btnAddDataOnDemand"), Button).PerformClick()
+        Assert.Equal(12, Ctl(frmFeedBack, "textBoxData").Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Count(Function(l) l.StartsWith("TYPE=100")))
+        frmFeedBack.Close()
+    End Sub
+End Class
