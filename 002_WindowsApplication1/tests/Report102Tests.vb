@@ -3,21 +3,40 @@
 ''' Sample102.txt and Sample612.txt beside this file.
 ''' </summary>
 Public Class Report102Tests
-    Implements IDisposable
+    Implements IDisposable, IClassFixture(Of Report102Tests.ServiceFixture)
+
+    ''' <summary>
+    ''' One stand-in service for the whole class: Mono's client would send a call down the connection kept to a closed
+    ''' service, which no longer reads it. Connections kept from an earlier class are dropped first.
+    ''' </summary>
+    Public Class ServiceFixture
+        Implements IDisposable
+        Public service As ReportingService.Service
+        Private ReadOnly host As IDisposable
+
+        Public Sub New()
+            Dim sp = Net.ServicePointManager.FindServicePoint(New Uri(Xml.Linq.XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("endpoint").First().Attribute("address").Value))
+            sp.MaxIdleTime = 0
+            Threading.Thread.Sleep(300)
+            sp.MaxIdleTime = 100000
+            host = StartService(service)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            host.Dispose()
+        End Sub
+    End Class
 
     Private ReadOnly frm As FrmDev102BL
+    Private ReadOnly service As ReportingService.Service
     Private ReadOnly strResultFile As String = Path.GetTempFileName()
     Private ReadOnly lstShown As New List(Of String)
 
-    ''' <summary>
-    ''' The program's own main form (the default instance the other forms read), shown, with a fresh results file. Mono's
-    ''' client would send the first call down the connection kept to the last test's service, which no longer reads it:
-    ''' each test starts with no kept connection.
-    ''' </summary>
-    Public Sub New()
-        Dim sp = Net.ServicePointManager.FindServicePoint(New Uri(Xml.Linq.XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("endpoint").First().Attribute("address").Value))
-        sp.CloseConnectionGroup("")
-        sp.MaxIdleTime = 0
+    ''' <summary>The program's own main form (the default instance the other forms read), shown; a fresh results file; the service unpaid and empty.</summary>
+    Public Sub New(fixture As ServiceFixture)
+        service = fixture.service
+        service.Reports.Clear()
+        service.PaymentsPaid = False
         Dim asm = GetType(FrmDev102BL).Assembly
         Dim forms = asm.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
         frm = forms.GetType().GetProperty("FrmDev102BL").GetValue(forms)
@@ -48,7 +67,6 @@ Public Class Report102Tests
     ''' </summary>
     Private Sub Click(strButton As String, strFile As String, Optional answer As Action(Of Form) = Nothing)
         frm.StPathfileSend = strFile
-        Console.WriteLine("DBG start " & strButton)
         Dim btn = Ctl(strButton)
         CType(btn.Parent.Parent, TabControl).SelectedTab = btn.Parent
         Dim setAnswered As New HashSet(Of Form)
@@ -56,13 +74,11 @@ Public Class Report102Tests
             AddHandler tmr.Tick, Sub()
                                      For Each f In Application.OpenForms.Cast(Of Form).ToList()
                                          If f Is frm OrElse f.GetType().Name = "MessageBoxForm" OrElse TypeOf f Is ErrorForm OrElse Not f.Visible OrElse Not setAnswered.Add(f) Then Continue For
-                                         Console.WriteLine("DBG form " & f.GetType().Name)
                                          answer(f)
                                      Next
                                  End Sub
             If answer IsNot Nothing Then tmr.Start()
             lstShown.AddRange(AnswerMessages(Sub() CType(btn, Button).PerformClick()))
-            Console.WriteLine("DBG " & strButton & ": " & String.Join(" || ", lstShown))
         End Using
     End Sub
 
@@ -89,10 +105,7 @@ Public Class Report102Tests
     <InlineData("ButScumPay102", "102", "4800", "LblNameHvr102")>
     <InlineData("ButScumPay612", "612", "1750", "LblNameHvr612")>
     Public Sub AmountToPay_FillsAmountAndEmployer(strButton As String, strType As String, strAmount As String, strLabel As String)
-        Dim service As ReportingService.Service = Nothing
-        Using StartService(service)
-            Click(strButton, SampleFile(strType))
-        End Using
+        Click(strButton, SampleFile(strType))
         Assert.Empty(lstShown)
         Assert.Equal(strAmount, Ctl("textToPay" & strType).Text)
         Assert.Equal("חברת דוגמה בע""מ", Ctl(strLabel).Text)
@@ -104,10 +117,7 @@ Public Class Report102Tests
     <InlineData("button10", "102")>
     <InlineData("button21", "612")>
     Public Sub ReportWithoutPayment_KeepsReportAndLogsReference(strButton As String, strType As String)
-        Dim service As ReportingService.Service = Nothing
-        Using StartService(service)
-            Click(strButton, SampleFile(strType))
-        End Using
+        Click(strButton, SampleFile(strType))
         Assert.Empty(lstShown)
         Dim kept = service.Reports.Single()
         Assert.Equal(11, CObj(kept.Value).ReportData.Month)
@@ -118,13 +128,10 @@ Public Class Report102Tests
     <InlineData("button9", "102", "4800")>
     <InlineData("button22", "612", "1750")>
     Public Sub ReportAndPayByBank_LogsBankPayment(strButton As String, strType As String, strAmount As String)
-        Dim service As ReportingService.Service = Nothing
-        Using StartService(service)
-            service.PaymentsPaid = True
-            Ctl("textToPay" & strType).Text = strAmount
-            Ctl("textCliBank" & strType).Text = "77"
-            Click(strButton, SampleFile(strType))
-        End Using
+        service.PaymentsPaid = True
+        Ctl("textToPay" & strType).Text = strAmount
+        Ctl("textCliBank" & strType).Text = "77"
+        Click(strButton, SampleFile(strType))
         Assert.Empty(lstShown)
         Dim strLog = ResultLog()
         Assert.Contains(service.Reports.Single().Key, strLog)
@@ -135,12 +142,9 @@ Public Class Report102Tests
 
     <Fact>
     Public Sub PayOnlyByBank_SendsReportCode12()
-        Dim service As ReportingService.Service = Nothing
-        Using StartService(service)
-            service.PaymentsPaid = True
-            Ctl("textToPay102").Text = "4800"
-            Click("Button6", SampleFile("102"))
-        End Using
+        service.PaymentsPaid = True
+        Ctl("textToPay102").Text = "4800"
+        Click("Button6", SampleFile("102"))
         Assert.Equal(12S, CObj(service.Reports.Single().Value).ReportData.Code)
         Assert.Contains("קוד דיווח: 12", ResultLog())
     End Sub
@@ -149,14 +153,11 @@ Public Class Report102Tests
     <InlineData("button8", "102", "4800")>
     <InlineData("button23", "612", "1750")>
     Public Sub ReportAndPayByCredit_ShowsReceiptAndLogsCardPayment(strButton As String, strType As String, strAmount As String)
-        Dim service As ReportingService.Service = Nothing
         Dim dicReceipt As New Dictionary(Of String, String)
-        Using StartService(service)
-            service.PaymentsPaid = True
-            Ctl("textToPay" & strType).Text = strAmount
-            Ctl("textCliID" & strType).Text = "55"
-            Click(strButton, SampleFile(strType), CardAndReceipt(dicReceipt))
-        End Using
+        service.PaymentsPaid = True
+        Ctl("textToPay" & strType).Text = strAmount
+        Ctl("textCliID" & strType).Text = "55"
+        Click(strButton, SampleFile(strType), CardAndReceipt(dicReceipt))
         Assert.Empty(lstShown)
         Dim strReference = service.Reports.Single().Key
         Assert.Equal(strReference, dicReceipt("textBoxFormReference"))
@@ -168,13 +169,10 @@ Public Class Report102Tests
 
     <Fact>
     Public Sub PayOnlyByCredit_SendsReportCode12()
-        Dim service As ReportingService.Service = Nothing
         Dim dicReceipt As New Dictionary(Of String, String)
-        Using StartService(service)
-            service.PaymentsPaid = True
-            Ctl("textToPay102").Text = "4800"
-            Click("button5", SampleFile("102"), CardAndReceipt(dicReceipt))
-        End Using
+        service.PaymentsPaid = True
+        Ctl("textToPay102").Text = "4800"
+        Click("button5", SampleFile("102"), CardAndReceipt(dicReceipt))
         Assert.Equal(12S, CObj(service.Reports.Single().Value).ReportData.Code)
         Assert.Equal(service.Reports.Single().Key, dicReceipt("textBoxFormReference"))
     End Sub
@@ -211,10 +209,7 @@ Public Class Report102Tests
         Dim strFile = Path.GetTempFileName()
         Dim strRecord = File.ReadAllLines(SampleFile("102"))(1)
         File.WriteAllText(strFile, strRecord.Substring(0, 17) & "13" & strRecord.Substring(19))
-        Dim service As ReportingService.Service = Nothing
-        Using StartService(service)
-            Click("button10", strFile)
-        End Using
+        Click("button10", strFile)
         File.Delete(strFile)
         Assert.Contains("חודש הדיווח חייב להיות בין 1 ל-12", Assert.Single(lstShown))
         Assert.Empty(service.Reports)
@@ -223,11 +218,8 @@ Public Class Report102Tests
 
     <Fact>
     Public Sub UnpaidBankPayment_IsShownAndLogged()
-        Dim service As ReportingService.Service = Nothing
-        Using StartService(service)
-            Ctl("textToPay102").Text = "4800"
-            Click("button9", SampleFile("102"))
-        End Using
+        Ctl("textToPay102").Text = "4800"
+        Click("button9", SampleFile("102"))
         Assert.Contains("התשלום לא בוצע", Assert.Single(lstShown))
         Assert.Single(service.Reports)
         Assert.DoesNotContain("ארבע ספרות אחרונות של מספר חשבון", ResultLog())
@@ -235,15 +227,12 @@ Public Class Report102Tests
 
     <Fact>
     Public Sub NumberOfPaymentsOutOfRange_IsRefused()
-        Dim service As ReportingService.Service = Nothing
         Dim dicReceipt As New Dictionary(Of String, String)
-        Using StartService(service)
-            service.PaymentsPaid = True
-            Ctl("textToPay102").Text = "4800"
-            Ctl("comboBoxPaymentsCode102").Text = "8 - תשלומים"
-            Ctl("textBoxNumberOfPayments102").Text = "20"
-            Click("button8", SampleFile("102"), CardAndReceipt(dicReceipt))
-        End Using
+        service.PaymentsPaid = True
+        Ctl("textToPay102").Text = "4800"
+        Ctl("comboBoxPaymentsCode102").Text = "8 - תשלומים"
+        Ctl("textBoxNumberOfPayments102").Text = "20"
+        Click("button8", SampleFile("102"), CardAndReceipt(dicReceipt))
         Assert.Contains("מספר התשלומים חייב להיות מ 3 עד 18", Assert.Single(lstShown))
         Assert.Empty(service.Reports)
         Assert.Empty(dicReceipt)
