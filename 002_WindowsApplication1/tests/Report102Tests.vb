@@ -188,6 +188,7 @@ Public Class Report102Tests
                   Next
                   f.Close()
               End Sub)
+        Assert.True(lstShown.Count = 0, String.Join(" | ", lstShown))
         Assert.Equal({"912345678", "חברת דוגמה בע""מ", "123456782", "1750", "11"}, dicShown.Values.ToArray())
     End Sub
 
