@@ -33,53 +33,37 @@ Partial Public Class Service
     End Function
 
     ''' <summary>
-    ''' Checks, keeps and answers one report with its payment. A refused report or deal is not kept. A deal comes back
-    ''' unpaid (its ErrorInfo says so) unless PaymentsPaid is set.
+    ''' Checks, keeps and answers one report with its payment. A refused report, account or card is not kept. A deal
+    ''' comes back unpaid (its ErrorInfo says so) unless PaymentsPaid is set; a card deal of code 8 (instalments) needs
+    ''' 3 to 18 payments.
     ''' </summary>
     Private Function Filed(strForm As String, report As Object, strBroken As String, lngAmount As Long,
                            bankDeal As ServiceReference1.BankDeal, creditDeal As ServiceReference1.CreditDeal) As ServiceReference1.ReportReference
         Dim answer As New ServiceReference1.ReportReference With {.FormName = strForm, .DebitAmount = lngAmount, .ReportDateTime = Now}
-        If strBroken Is Nothing AndAlso bankDeal IsNot Nothing Then
-            If bankDeal.DebitBankAccount Is Nothing OrElse bankDeal.DebitBankAccount.Account <= 0 Then strBroken = "חסר חשבון בנק לחיוב"
-        End If
+        If strBroken Is Nothing AndAlso bankDeal IsNot Nothing Then strBroken = If(bankDeal.DebitBankAccount Is Nothing, "חסר חשבון בנק לחיוב", AccountBroken(bankDeal.DebitBankAccount))
         If strBroken Is Nothing AndAlso creditDeal IsNot Nothing Then
-            Dim card = creditDeal.CreditCardToDebbit
-            If card Is Nothing OrElse card.Number <= 0 Then
-                strBroken = "חסר מספר כרטיס אשראי"
-            ElseIf card.Month < 1 OrElse card.Month > 12 OrElse New Date(If(card.Year < 100, 2000 + card.Year, card.Year), card.Month, 1).AddMonths(1) <= Today Then
-                strBroken = "תוקף כרטיס האשראי עבר או אינו תקין"
-            ElseIf creditDeal.PaymentsCode = 8 AndAlso (creditDeal.NumberOfPayments < 3 OrElse creditDeal.NumberOfPayments > 18) Then
-                strBroken = "מספר התשלומים חייב להיות מ 3 עד 18"
-            End If
+            strBroken = If(creditDeal.CreditCardToDebbit Is Nothing, "חסרים פרטי כרטיס אשראי", CardBroken(creditDeal.CreditCardToDebbit))
+            If strBroken Is Nothing AndAlso creditDeal.PaymentsCode = 8 AndAlso (creditDeal.NumberOfPayments < 3 OrElse creditDeal.NumberOfPayments > 18) Then strBroken = "מספר התשלומים חייב להיות מ 3 עד 18"
         End If
-        Dim dblPayment As Double = If(bankDeal IsNot Nothing, bankDeal.Payment, If(creditDeal IsNot Nothing, creditDeal.Payment, 1))
-        If strBroken Is Nothing AndAlso dblPayment <= 0 Then strBroken = "סכום התשלום חייב להיות חיובי"
         answer.ErrorInfo = Checked(strBroken)
         If strBroken IsNot Nothing Then Return answer
 
         answer.CloseReference = Keep(report)
-        Dim strNotPaid As String = If(PaymentsPaid, Nothing, "התשלום לא בוצע")
         If bankDeal IsNot Nothing Then
-            bankDeal.ErrorInfo = Checked(strNotPaid)
-            If PaymentsPaid Then
-                bankDeal.BTLPaymentReference = "P" & answer.CloseReference
-                bankDeal.PaymentDate = Now
+            bankDeal.ErrorInfo = Checked(If(bankDeal.Payment <= 0, "סכום התשלום חייב להיות גדול מאפס", If(PaymentsPaid, Nothing, "התשלום לא בוצע: שירות התשלומים אינו זמין")))
+            If Not bankDeal.ErrorInfo.Exists Then
+                bankDeal.BTLPaymentReference = "B" & answer.CloseReference
                 bankDeal.Last4Digits = Right(bankDeal.DebitBankAccount.Account.ToString(), 4)
+                bankDeal.PaymentDate = Now
             End If
             answer.BankDeal = bankDeal
         End If
         If creditDeal IsNot Nothing Then
-            creditDeal.ErrorInfo = Checked(strNotPaid)
-            If PaymentsPaid Then
-                Dim intPayments = If(creditDeal.PaymentsCode = 8, creditDeal.NumberOfPayments, 1)
-                creditDeal.BTLPaymentReference = "P" & answer.CloseReference
-                creditDeal.CreditPaymentReference = "C" & answer.CloseReference
-                creditDeal.Last4Digits = Right(creditDeal.CreditCardToDebbit.Number.ToString(), 4)
-                creditDeal.PaymentDate = Now
-                creditDeal.RestOfPayments = Math.Floor(creditDeal.Payment / intPayments)
-                creditDeal.FirstPayment = creditDeal.Payment - creditDeal.RestOfPayments * (intPayments - 1)
+            answer.CreditDeal = Charge(creditDeal, strForm)
+            If creditDeal.PaymentsCode = 8 AndAlso Not creditDeal.ErrorInfo.Exists Then
+                creditDeal.RestOfPayments = Math.Floor(creditDeal.Payment / creditDeal.NumberOfPayments)
+                creditDeal.FirstPayment = creditDeal.Payment - creditDeal.RestOfPayments * (creditDeal.NumberOfPayments - 1)
             End If
-            answer.CreditDeal = creditDeal
         End If
         Return answer
     End Function
