@@ -158,6 +158,32 @@ Public Class Tabs2To6Tests
         Assert.Equal(Chr(0), letter.KeyChar)
     End Sub
 
+    <Fact>
+    Public Sub BtnReport100_ChecksAndFilesForm100_AndShowsItsReceipt()
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            Dim frm = MainForm(Record100())
+            Dim seen = Dialogs(Sub() Click(frm, "BtnReport100"))
+
+            Assert.Equal("Receipt100Form", seen.Single()("Form"))
+            Dim kept As ServiceReference1.Form100 = service.Reports(seen.Single()("textBoxFormReference"))
+            Assert.Equal(12345678, kept.Citizen.IdNumber)
+            Assert.Equal("05/2024", seen.Single()("textBoxFirstMonth"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ButtonWage_OpensTheMonthlyWageFormOnTheChosenFile()
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll>" & vbCrLf)
+            Dim seen = Dialogs(Sub() Click(frm, "ButtonWage"), Sub(dlg) CType(dlg.Controls.Find("btnHello", True)(0), Button).PerformClick())
+
+            Assert.Equal("FormWageTest", seen.Single()("Form"))
+            Assert.Contains("Hello from BTL", seen.Single()("textBoxResults"))
+        End Using
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If File.Exists(strFile) Then File.Delete(strFile)
     End Sub
