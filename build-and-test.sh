@@ -14,14 +14,17 @@ for proj in */tests/Tests.vbproj; do
     failed=$((failed+1)); status=1; continue
   fi
   out="$(dirname "$proj")/bin/Release/net48"
-  xml="/tmp/xunit-$part.xml"; rm -f "$xml"
-  (cd "$out" && xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" Tests.dll -parallel none -noshadow -xml "$xml") || status=1
-  if [ -f "$xml" ]; then
-    p=$(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9); f=$(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)
-    passed=$((passed+${p:-0})); failed=$((failed+${f:-0}))
-  else
-    failed=$((failed+1)); status=1
-  fi
+  # Each test class in a process of its own: the forms keep shared state (open forms, the results file) in a process.
+  for cls in $(grep -ho '^Public Class [A-Za-z0-9_]*Tests' "$(dirname "$proj")"/*.vb | awk '{print $3}'); do
+    xml="/tmp/xunit-$part-$cls.xml"; rm -f "$xml"
+    (cd "$out" && timeout 600 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" Tests.dll -parallel none -noshadow -class "Tests.$cls" -xml "$xml") || status=1
+    if [ -f "$xml" ]; then
+      p=$(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9); f=$(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)
+      passed=$((passed+${p:-0})); failed=$((failed+${f:-0}))
+    else
+      failed=$((failed+1)); status=1
+    fi
+  done
 done
 echo "$passed passed, $failed failed"
 [ "$failed" -eq 0 ] && exit $status || exit 1

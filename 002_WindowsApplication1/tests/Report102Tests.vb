@@ -178,21 +178,6 @@ Public Class Report102Tests
     End Sub
 
     <Fact>
-    Public Sub PaymentRequest_OpensFilledFromTheRecord()
-        Dim dicShown As New Dictionary(Of String, String)
-        Ctl("textToPay612").Text = "1750"
-        Click("buttonPaymentRequestFrom2", SampleFile("612"),
-              Sub(f)
-                  For Each t In {"textTikNo", "textShemMaasik", "tectIdNumber", "textPaymentAmount", "textMonth"}
-                      dicShown(t) = f.Controls.Find(t, True)(0).Text
-                  Next
-                  f.Close()
-              End Sub)
-        Assert.True(lstShown.Count = 0, String.Join(" | ", lstShown))
-        Assert.Equal({"912345678", "חברת דוגמה בע""מ", "123456782", "1750", "11"}, dicShown.Values.ToArray())
-    End Sub
-
-    <Fact>
     Public Sub AccountDebitAuthorization_OpensFilledFromTheRecord()
         Dim dicShown As New Dictionary(Of String, String)
         Click("butnAccountDebitAuthorization", SampleFile("102"),

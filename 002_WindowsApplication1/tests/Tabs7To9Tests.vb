@@ -16,11 +16,8 @@ Public Class Tabs7To9Tests
     Private ReadOnly host As IDisposable
 
     Public Sub New()
-        ' A host opened under the UI thread's synchronization context would run the calls on that
-        ' thread, which waits on them.
-        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
-        Threading.ThreadPool.SetMinThreads(32, 32)
         host = StartService(service)
+        GetType(FrmDev102BL).Assembly.GetType("WindowsApplication1.Module1").GetField("FileResult").SetValue(Nothing, ResultFile)
         For Each strName In Directory.GetFiles(strDocs, "Mashov126_*").Concat(Directory.GetFiles(strDocs, "Receipt*.pdf")).Concat({ResultFile, ResultFile2})
             File.Delete(strName)
         Next
@@ -75,7 +72,7 @@ Public Class Tabs7To9Tests
     ''' </summary>
     Private Function Drive(act As Action, Optional answers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
         Dim lstSeen As New List(Of String)
-        Dim lstDone As New List(Of Form) From {frm}
+        Dim lstDone As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
         Using tmr As New Timer With {.Interval = 100}
             AddHandler tmr.Tick, Sub()
                                      For Each dlg In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso Not lstDone.Contains(f)).ToList()

@@ -10,6 +10,10 @@ Public Module TestSupport
     Public Function StartService(ByRef service As ReportingService.Service) As IDisposable
         Dim doc = XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
         Dim intPort = New Uri(doc.Descendants("endpoint").First().Attribute("address").Value).Port
+        ' Mono's web client resumes its calls on the caller's synchronization context; a form's would wait for the
+        ' very thread the test's click blocks, so the tests' forms get none.
+        WindowsFormsSynchronizationContext.AutoInstall = False
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
         service = New ReportingService.Service()
         Return ReportingService.Program.OpenHost(service, intPort)
     End Function
