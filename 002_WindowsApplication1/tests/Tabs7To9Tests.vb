@@ -29,10 +29,7 @@ Public Class Tabs7To9Tests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         frm.Close()
-        Dim servicePoint = Net.ServicePointManager.FindServicePoint(CType(host, ServiceModel.ServiceHost).Description.Endpoints(0).Address.Uri)
         host.Dispose()
-        ' A kept-alive connection to this host would otherwise carry the next test's first call, unanswered.
-        servicePoint.CloseConnectionGroup("")
         File.Delete(strInput)
     End Sub
 
