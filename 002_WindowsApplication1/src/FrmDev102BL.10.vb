@@ -6,12 +6,12 @@ Partial Public Class FrmDev102BL
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' The user every call of these tabs signs in with, filled as the other handlers fill it.
+    ''' The user the added handlers sign in with, from Module1's constants.
     ''' </summary>
     Private Function NewBTLUserReq() As BTLUser
-        Return New BTLUser With {.LoginName = "YOUR_LOGIN_NAME", .Password = "YOUR_PASSWORD", .LoginId = "YOUR_LOGIN_ID",
-                                 .IsProduction = IsProduction, .CheckSum = "", .SoftwareDescription = "תוכנת שכר לדוגמה",
-                                 .SoftwareVersion = "1.39", .CompanySoftwareName = "חברת תוכנה לדוגמה בע''מ", .SoftwareCodeId = "SOFTWARE_CODE_ID"}
+        Return New BTLUser With {.LoginName = ConstLoginName, .Password = ConstPassword, .LoginId = ConstLoginId, .IsProduction = IsProduction,
+                                 .CheckSum = ConstCheckSum, .SoftwareDescription = ConstSoftwareDescription, .SoftwareVersion = ConstAppVersion,
+                                 .CompanySoftwareName = ConstCompanySoftwareName, .SoftwareCodeId = ConstSoftwareCodeId}
     End Function
 
     ''' <summary>
@@ -129,15 +129,6 @@ Partial Public Class FrmDev102BL
             Me.Cursor = Cursors.Default
             CloseServiceClient(client)
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' Tag holds the allowed characters, as in FrmPrteCredit; Backspace also passes.
-    ''' </summary>
-    Private Sub textIdNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles textIdNumber.KeyPress, textCode.KeyPress, textYear.KeyPress, textMonth.KeyPress, textNumber.KeyPress, textNotebookId.KeyPress, textDbTolalL7.KeyPress
-        If InStr(1, sender.Tag, e.KeyChar) Then Exit Sub
-        If e.KeyChar = ChrW(Keys.Back) Then Exit Sub
-        e.KeyChar = Chr(0)
     End Sub
 
     ''' <summary>

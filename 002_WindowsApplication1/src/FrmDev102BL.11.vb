@@ -10,17 +10,6 @@ Partial Public Class FrmDev102BL
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Signs in with the program's constants. The user the service returns is the one every later
-    ''' call gets.
-    ''' </summary>
-    Private Function SignIn126And613(ByVal client As ServiceClient) As BTLUser
-        Dim user As New BTLUser With {.LoginName = ConstLoginName, .Password = ConstPassword, .LoginId = ConstLoginId, .IsProduction = IsProduction,
-                                      .CheckSum = ConstCheckSum, .SoftwareDescription = ConstSoftwareDescription, .SoftwareVersion = ConstAppVersion,
-                                      .CompanySoftwareName = ConstCompanySoftwareName, .SoftwareCodeId = ConstSoftwareCodeId}
-        Return client.CheckBTLUser(user)
-    End Function
-
-    ''' <summary>
     ''' The businesses of the 126 file: each "0000000001" record, read at the offsets
     ''' btnGetRequestsList reads (id at 10, notebook at 21, name at 44).
     ''' </summary>
@@ -44,7 +33,7 @@ Partial Public Class FrmDev102BL
         reporttypeDev = "126"
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim user As BTLUser = SignIn126And613(client)
+            Dim user As BTLUser = client.CheckBTLUser(NewBTLUserReq())
             If user.ErrorInfo.Exists Then
                 DisplayErrorInfo(user.ErrorInfo, Nothing)
                 Exit Try
@@ -90,7 +79,7 @@ Partial Public Class FrmDev102BL
         reporttypeDev = "126"
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim user As BTLUser = SignIn126And613(client)
+            Dim user As BTLUser = client.CheckBTLUser(NewBTLUserReq())
             If user.ErrorInfo.Exists Then
                 DisplayErrorInfo(user.ErrorInfo, Nothing)
                 Exit Try
@@ -156,7 +145,7 @@ Partial Public Class FrmDev102BL
         DevoahCredit = If(shCode = 12, "תשלום בלבד", "דיווח ותשלום")
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim user As BTLUser = SignIn126And613(client)
+            Dim user As BTLUser = client.CheckBTLUser(NewBTLUserReq())
             If user.ErrorInfo.Exists Then
                 DisplayErrorInfo(user.ErrorInfo, Nothing)
                 Exit Try

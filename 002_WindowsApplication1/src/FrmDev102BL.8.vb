@@ -11,17 +11,7 @@ Partial Class FrmDev102BL
         Try
             Cursor = Cursors.WaitCursor
             myService.TestConnection(New DummyEnumClass)
-            Dim myUser As New BTLUser
-            myUser.LoginName = ConstLoginName
-            myUser.Password = ConstPassword
-            myUser.LoginId = ConstLoginId
-            myUser.IsProduction = IsProduction
-            myUser.CheckSum = ConstCheckSum
-            myUser.SoftwareDescription = ConstSoftwareDescription
-            myUser.SoftwareVersion = ConstAppVersion
-            myUser.CompanySoftwareName = ConstCompanySoftwareName
-            myUser.SoftwareCodeId = ConstSoftwareCodeId
-            myUser = myService.CheckBTLUser(myUser)
+            Dim myUser As BTLUser = myService.CheckBTLUser(NewBTLUserReq())
             CloseServiceClient(myService)
             Cursor = Cursors.Default
             If myUser.ErrorInfo.Exists Then

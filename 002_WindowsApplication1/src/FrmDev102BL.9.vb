@@ -139,9 +139,7 @@ Partial Public Class FrmDev102BL
         Dim myService As New ServiceClient
         Try
             Cursor = Cursors.WaitCursor
-            Dim myUser As New BTLUser With {.LoginName = ConstLoginName, .Password = ConstPassword, .LoginId = ConstLoginId, .IsProduction = IsProduction, .CheckSum = ConstCheckSum,
-                                            .SoftwareDescription = ConstSoftwareDescription, .SoftwareVersion = ConstAppVersion, .CompanySoftwareName = ConstCompanySoftwareName, .SoftwareCodeId = ConstSoftwareCodeId}
-            myUser = myService.CheckBTLUser(myUser)
+            Dim myUser As BTLUser = myService.CheckBTLUser(NewBTLUserReq())
             If myUser.ErrorInfo.Exists Then
                 DisplayErrorInfo(myUser.ErrorInfo, Nothing)
                 Exit Sub
