@@ -17,7 +17,7 @@ Public Class PaymentRequestFrm
         Me.tectIdNumber.Text = Convert.ToInt32(FrmDev102BL.IntNumIdSend)
         Me.textLastName.Text = FrmDev102BL.StLastNameSend
         Me.textFirstName.Text = FrmDev102BL.StFirstNameSend
-        Me.textBirthDay.Text = Convert.ToDateTime(FrmDev102BL.DtBirthDaySend)
+        Me.textBirthDay.Value = Convert.ToDateTime(FrmDev102BL.DtBirthDaySend)
         Me.textGender.Text = FrmDev102BL.StGenderSend
         Me.textCompanyName.Text = FrmDev102BL.StCompanyNameSend
         Me.textMonth.Text = Convert.ToInt32(FrmDev102BL.IntMonthDoch)
@@ -136,7 +136,7 @@ Public Class PaymentRequestFrm
             paymentRequest.Reporter.Citizen.FirstName = textFirstName.Text
             paymentRequest.Reporter.Citizen.IdNumber = tectIdNumber.Text
             paymentRequest.Reporter.Citizen.Gender = textGender.Text
-            paymentRequest.Reporter.Citizen.BirthDay = Convert.ToDateTime(textBirthDay.Text)
+            paymentRequest.Reporter.Citizen.BirthDay = textBirthDay.Value
             paymentRequest.Reporter.CompanyName = textCompanyName.Text
 
             paymentRequest.Reporter.ClarificationPhone = New Phone()

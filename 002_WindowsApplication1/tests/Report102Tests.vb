@@ -178,6 +178,24 @@ Public Class Report102Tests
     End Sub
 
     <Fact>
+    Public Sub PaymentRequest_SendsSmsFilledFromTheRecord()
+        service.PaymentsPaid = True
+        Ctl("textToPay612").Text = "1750"
+        Ctl("textConfirmationSMSPhonePrefix").Text = "050"
+        Ctl("textConfirmationSMSPhoneNumber").Text = "5551234"
+        Click("buttonPaymentRequestFrom2", SampleFile("612"),
+              Sub(f)
+                  CType(f.Controls.Find("buttonSendSms", True)(0), Button).PerformClick()
+                  f.Close()
+              End Sub)
+        Dim kept = service.Reports.Single()
+        Dim request As ServiceReference1.PaymentRequest = kept.Value
+        Assert.Contains(kept.Key, Assert.Single(lstShown))
+        Assert.Equal({"912345678", "1750", "5551234", "1980-01-15"}, {request.ReportData.Business.IdNumber.ToString(), request.Payment.ToString(), request.SendToSmsPhone.Number.ToString(), request.Reporter.Citizen.BirthDay.ToString("yyyy-MM-dd")})
+        Assert.Contains("1750", request.PaymentMessage)
+    End Sub
+
+    <Fact>
     Public Sub AccountDebitAuthorization_OpensFilledFromTheRecord()
         Dim dicShown As New Dictionary(Of String, String)
         Click("butnAccountDebitAuthorization", SampleFile("102"),
