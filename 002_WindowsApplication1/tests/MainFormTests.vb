@@ -26,6 +26,18 @@ Public Class MainFormTests
         End Using
     End Sub
 
+    ''' <summary>Runs act, answering the print dialog it opens with "print to file" into stPrinted.</summary>
+    Friend Shared Sub PrintToFile(act As Action, stPrinted As String)
+        AnswerDialog(Of CommonDialog)(act,
+                     Sub(dlg As CommonDialog)
+                         ' Printing to a file asks for its name once the pages are drawn.
+                         If TypeOf dlg Is SaveFileDialog Then ChooseFile(dlg, stPrinted) : Exit Sub
+                         Dim dlgPrint = CType(dlg, PrintDialog)
+                         CType(GetType(PrintDialog).GetField("chkbox_print", AnyInstance).GetValue(dlgPrint), CheckBox).Checked = True
+                         CType(GetType(PrintDialog).GetField("accept_button", AnyInstance).GetValue(dlgPrint), Button).PerformClick()
+                     End Sub)
+    End Sub
+
     ''' <summary>Types stFile into a file dialog's name box and presses its Open/Save button.</summary>
     Private Shared Sub ChooseFile(dlg As FileDialog, stFile As String)
         Dim fldOf = Function(stField As String) GetType(FileDialog).GetField(stField, AnyInstance).GetValue(dlg)
@@ -111,14 +123,7 @@ Public Class MainFormTests
             Assert.Throws(Of ComponentModel.Win32Exception)(Sub() CType(Ctl(frm, "ButViewResultFile"), Button).PerformClick())
 
             ' Mono prints only when a printer is installed (CUPS); without one the program says so, and that fails here.
-            Assert.Empty(AnswerMessages(Sub() AnswerDialog(Of CommonDialog)(Sub() CType(Ctl(frm, "ButPrintResultFile"), Button).PerformClick(),
-                         Sub(dlg As CommonDialog)
-                             ' Printing to a file asks for its name once the pages are drawn.
-                             If TypeOf dlg Is SaveFileDialog Then ChooseFile(dlg, stPrinted) : Exit Sub
-                             Dim dlgPrint = CType(dlg, PrintDialog)
-                             CType(GetType(PrintDialog).GetField("chkbox_print", AnyInstance).GetValue(dlgPrint), CheckBox).Checked = True
-                             CType(GetType(PrintDialog).GetField("accept_button", AnyInstance).GetValue(dlgPrint), Button).PerformClick()
-                         End Sub)))
+            Assert.Empty(AnswerMessages(Sub() PrintToFile(Sub() CType(Ctl(frm, "ButPrintResultFile"), Button).PerformClick(), stPrinted)))
             Dim intPages = CInt(GetType(FrmDev102BL).GetField("NumPage", AnyInstance).GetValue(frm))
             Assert.Equal(120, CInt(GetType(FrmDev102BL).GetField("NumRec", AnyInstance).GetValue(frm)))
             Assert.True(intPages >= 2)

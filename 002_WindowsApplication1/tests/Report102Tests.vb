@@ -37,10 +37,8 @@ Public Class Report102Tests
         service = fixture.service
         service.Reports.Clear()
         service.PaymentsPaid = False
-        Dim asm = GetType(FrmDev102BL).Assembly
-        Dim forms = asm.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        frm = forms.GetType().GetProperty("FrmDev102BL").GetValue(forms)
-        asm.GetType("WindowsApplication1.Module1").GetField("FileResult").SetValue(Nothing, strResultFile)
+        frm = DefaultMainForm()
+        GetType(FrmDev102BL).Assembly.GetType("WindowsApplication1.Module1").GetField("FileResult").SetValue(Nothing, strResultFile)
         frm.Show()
     End Sub
 

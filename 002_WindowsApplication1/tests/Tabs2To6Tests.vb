@@ -7,11 +7,6 @@ Public Class Tabs2To6Tests
 
     Private ReadOnly strFile As String = Path.Combine(Path.GetTempPath(), "tabs2to6-" & Guid.NewGuid().ToString("N") & ".txt")
 
-    ''' <summary>A kept 102 report as the 102 operations keep it: the stand-in finds it by its type name and report data.</summary>
-    Private Class Form102
-        Public Property ReportData As ServiceReference1.ReportData
-    End Class
-
     ''' <summary>
     ''' One fixed-width "100" record: employee, report period 05/2024 code 1, reporter and business at the offsets the
     ''' program reads; the salary fields are zero.
@@ -49,13 +44,14 @@ Public Class Tabs2To6Tests
     End Function
 
     ''' <summary>
-    ''' Runs act while a timer takes each modal dialog it opens once: drive (if given) works it first, then the texts
+    ''' Runs act while a timer takes each modal dialog it opens once (a dialog that drive opens needs a Dialogs of its
+    ''' own, as a timer does not tick inside its own handler): drive (if given) works it first, then the texts
     ''' of its controls are recorded by name, a message box's under "msgbox_text", with "Form" the dialog's type,
     ''' and it is closed.
     ''' </summary>
     Public Shared Function Dialogs(act As Action, Optional drive As Action(Of Form) = Nothing) As List(Of Dictionary(Of String, String))
         Dim lstSeen As New List(Of Dictionary(Of String, String))
-        Dim taken As New HashSet(Of Form)
+        Dim taken As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
         Using tmr As New Timer With {.Interval = 150}
             AddHandler tmr.Tick, Sub()
                                      Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not taken.Contains(f))
@@ -114,7 +110,7 @@ Public Class Tabs2To6Tests
     Public Sub IsReport102Exist_ShowsTheKeptReportsReferenceAndEmployerOnTheTab()
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
-            service.Reports("1234") = New Form102 With {.ReportData = New ServiceReference1.ReportData With {.Year = 2024, .Month = 5, .Code = 1, .Number = 1,
+            service.Reports("1234") = New ServiceReference1.Form102 With {.InsuranceFee1 = 3000, .InsuranceFee3 = 2000, .ReportData = New ServiceReference1.ReportData With {.Year = 2024, .Month = 5, .Code = 1, .Number = 1,
                 .Business = New ServiceReference1.Business With {.IdNumber = 123456789, .Name = "מעסיק לדוגמה"}}}
             Dim frm = MainForm()
             For Each kv In {({"textIdNumber", "123456789"}), ({"textCode", "1"}), ({"textYear", "2024"}), ({"textMonth", "5"}), ({"textNumber", "1"}), ({"textDbTolalL7", "5000"})}
@@ -181,6 +177,125 @@ Public Class Tabs2To6Tests
 
             Assert.Equal("FormWageTest", seen.Single()("Form"))
             Assert.Contains("Hello from BTL", seen.Single()("textBoxResults"))
+        End Using
+    End Sub
+
+    ''' <summary>The header record of the status report: "0000000001", business 123456789, notebook and name.</summary>
+    Private Const Header0000000001 = "0000000001" & "00123456789" & "0000000000123          " & "מעסיק לדוגמה                            "
+
+    <Fact>
+    Public Sub BtnReportStatus_ShowsTheBusinessReports_AndPrintsThem()
+        Dim service As ReportingService.Service = Nothing
+        Dim strPrinted = strFile & ".ps"
+        Using StartService(service)
+            service.Reports("1234") = New ServiceReference1.Form102 With {.ReportData = New ServiceReference1.ReportData With {.Year = 2024, .Month = 5, .Code = 1, .Number = 1,
+                .Business = New ServiceReference1.Business With {.IdNumber = 123456789}}}
+            Dim frm = MainForm(Header0000000001 & vbCrLf)
+            Dim lstRows As New List(Of String)
+            Using tmr As New Timer With {.Interval = 150}
+                AddHandler tmr.Tick, Sub()
+                                         Dim frmStatus = Application.OpenForms.OfType(Of StatementStatusReportForm)().FirstOrDefault(Function(f) f.Visible)
+                                         If frmStatus Is Nothing Then Exit Sub
+                                         tmr.Stop()
+                                         ' Printed from the form's own message loop, not inside this tick, so that the print dialogs get answered.
+                                         frmStatus.BeginInvoke(Sub()
+                                                                   For Each row As DataGridViewRow In CType(frmStatus.Controls.Find("dataGridView1", True)(0), DataGridView).Rows
+                                                                       lstRows.Add(row.Cells("CodeDescription").Value & " " & row.Cells("MonthYear").Value)
+                                                                   Next
+                                                                   CType(frmStatus.Controls.Find("printButton", True)(0), Button).PerformClick()
+                                                                   frmStatus.Close()
+                                                               End Sub)
+                                     End Sub
+                tmr.Start()
+                MainFormTests.PrintToFile(Sub() Click(frm, "btnReportStatus"), strPrinted)
+            End Using
+
+            Assert.Equal({"דוח 102 אסמכתא 1234 2024 / 05"}, lstRows)
+            Assert.Contains("%%Pages: 1", File.ReadAllText(strPrinted))
+            File.Delete(strPrinted)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BtnReportStatus_ShowsTheServicesError_ForAFileWithoutHeader()
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            Dim frm = MainForm("8102 no header record" & vbCrLf)
+            Dim seen = Dialogs(Sub() Click(frm, "btnReportStatus"))
+
+            Assert.Equal("ErrorForm", seen.Single()("Form"))
+            Assert.Equal("מספר תיק ניכויים חייב להיות בן 1 עד 9 ספרות", seen.Single()("textBoxDescription"))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Reserve duty 501 from the program's own main form, on a file of its "100" record and the wage lines the claim
+    ''' carries: FrmTviaaLmiluiem gets a credit account and the periods given, then strButton is clicked. Returns the
+    ''' dialogs that click opens.
+    ''' </summary>
+    Private Function ReserveDutyClaim(strButton As String, ParamArray periods As Object()()) As List(Of Dictionary(Of String, String))
+        File.WriteAllText(strFile, Record100() & vbCrLf & "<ReporterId=023456789><SoftwareName=Payroll>" & vbCrLf &
+                          "TYPE=100" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=5" & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf, Text.Encoding.Default)
+        Dim frm = DefaultMainForm()
+        frm.StPathfileSend = strFile
+        frm.Show()
+        Dim seen As List(Of Dictionary(Of String, String)) = Nothing
+        Try
+            Dialogs(Sub() Click(frm, "BtnTviaaLmiluiem"),
+                    Sub(dlg)
+                        For Each kv In {({"textBoxBankId", "12"}), ({"textBoxBankBranchId", "345"}), ({"textBoxAccount", "123456"})}
+                            dlg.Controls.Find(kv(0), True)(0).Text = kv(1)
+                        Next
+                        Dim grid = CType(dlg.Controls.Find("dataGridReservePeriod501", True)(0), DataGridView)
+                        For Each period In periods
+                            grid.Rows(grid.Rows.Add()).SetValues(period)
+                        Next
+                        seen = Dialogs(Sub() CType(dlg.Controls.Find(strButton, True)(0), Button).PerformClick())
+                    End Sub)
+        Finally
+            frm.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub BtnTviaaLmiluiem_FilesTheReserveDutyClaim_AndShowsTheReceipt()
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            Dim seen = ReserveDutyClaim("buttonReport501", New Object() {"1 - רגיל", "01/05/2024", "10/05/2024", Nothing, "1 - מקור", "1 - אישור", "5000"})
+
+            Assert.Equal("Receipt", seen.Single()("Form"))
+            Dim kept As ServiceReference1.Form501New = service.Reports(seen.Single()("textBoxFormReference"))
+            Assert.Equal(12345678, kept.Citizen.IdNumber)
+            Assert.Equal(5000, kept.ReservePeriods501Array.Single().EstimateClaimAmount)
+            Assert.Contains("MEZH=012345678", kept.Form100Wage.Data.Single().Record)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReserveDutyCheck_ShowsTheServicesError_WithNoPeriod()
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            Dim seen = ReserveDutyClaim("buttonCheckReport501")
+
+            Assert.Equal("לא צוינו תקופות שירות", seen.Single()("textBoxDescription"))
+            Assert.Empty(service.Reports)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("5", "ReportingId: 1")>
+    <InlineData("13", "חודש השכר חייב להיות בין 1 ל-12")>
+    Public Sub ButtonT100Demand_ReportsOnDemand_AndShowsTheAnswer(strMonth As String, strShown As String)
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll><SoftwareUserId=user>" & vbCrLf &
+                               "TYPE=100" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=" & strMonth & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
+            Dim seen = Dialogs(Sub() Click(frm, "ButtonT100Demand"), Sub(dlg) CType(dlg.Controls.Find("btnReportT100", True)(0), Button).PerformClick())
+
+            Assert.Equal("Form100_21", seen.Single()("Form"))
+            Assert.Contains(strShown, seen.Single()("textBoxResults"))
+            Assert.Equal(If(strMonth = "5", 1, 0), service.Reports.Count)
         End Using
     End Sub
 

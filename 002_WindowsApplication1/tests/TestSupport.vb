@@ -18,6 +18,12 @@ Public Module TestSupport
         Return ReportingService.Program.OpenHost(service, intPort)
     End Function
 
+    ''' <summary>The program's own main form: the default instance (My.Forms) that the other forms read.</summary>
+    Public Function DefaultMainForm() As FrmDev102BL
+        Dim forms = GetType(FrmDev102BL).Assembly.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Return forms.GetType().GetProperty("FrmDev102BL").GetValue(forms)
+    End Function
+
     ''' <summary>
     ''' Runs act on the UI thread while a timer answers each modal message box (Mono's MessageBoxForm) with its
     ''' first button and records its text, and closes each ErrorForm recording its text boxes' texts. Returns the

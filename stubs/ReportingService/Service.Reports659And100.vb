@@ -21,8 +21,9 @@ Partial Public Class Service
     End Function
 
     ''' <summary>
-    ''' Looks among the kept reports of one form for the business, year, month, code and number asked about. Found: the
-    ''' answer carries the report's reference number in SuggestedSolution and the business name it was filed with.
+    ''' Looks among the kept reports of one form for the business, year, month, code and number asked about, whose
+    ''' insurance fees total what was typed. Found: the answer carries the report's reference number in SuggestedSolution
+    ''' and the business name it was filed with.
     ''' </summary>
     Private Function ReportExists(strForm As String, reportData As ServiceReference1.ReportData, intTotal As Integer) As ServiceReference1.ReportData
         Dim strBroken = ReportDataBroken(reportData)
@@ -32,7 +33,7 @@ Partial Public Class Service
                 If kv.Value.GetType().Name <> strForm Then Continue For
                 Dim kept As ServiceReference1.ReportData = kv.Value.ReportData
                 If kept.Business.IdNumber = reportData.Business.IdNumber AndAlso kept.Year = reportData.Year AndAlso kept.Month = reportData.Month AndAlso
-                   kept.Code = reportData.Code AndAlso kept.Number = reportData.Number Then
+                   kept.Code = reportData.Code AndAlso kept.Number = reportData.Number AndAlso intTotal = If(strForm = "Form102", Amount102(kv.Value), Amount612(kv.Value)) Then
                     reportData.Business.Name = kept.Business.Name
                     reportData.ErrorInfo = Checked()
                     reportData.ErrorInfo.SuggestedSolution = kv.Key
