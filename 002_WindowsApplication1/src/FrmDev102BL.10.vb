@@ -133,6 +133,7 @@ Partial Public Class FrmDev102BL
 
     ''' <summary>
     ''' The wage forms read the tag file from StPathfileSend2: they get the file chosen on the main form.
+    ''' FormWageTest sends its batches to the service only as DevKind "MONTHLY".
     ''' </summary>
     Private Sub ButtonWage_Click(sender As Object, e As EventArgs) Handles ButtonWage.Click, ButtonT100Demand.Click
         If Not File.Exists(StPathfileSend) Then
@@ -140,7 +141,12 @@ Partial Public Class FrmDev102BL
             Exit Sub
         End If
         StPathfileSend2 = StPathfileSend
-        If sender Is ButtonWage Then FormWageTest.ShowDialog(Me) Else Form100_21.ShowDialog(Me)
+        If sender Is ButtonWage Then
+            DevKind = "MONTHLY"
+            FormWageTest.ShowDialog(Me)
+        Else
+            Form100_21.ShowDialog(Me)
+        End If
     End Sub
 
     ''' <summary>

@@ -168,15 +168,29 @@ Public Class Tabs2To6Tests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub ButtonWage_OpensTheMonthlyWageFormOnTheChosenFile()
+    <Theory>
+    <InlineData("5", "ReportingId: 1")>
+    <InlineData("13", "חודש השכר חייב להיות בין 1 ל-12")>
+    Public Sub ButtonWage_ChecksAndReportsTheMonthlyWage_AndShowsTheAnswer(strMonth As String, strShown As String)
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
-            Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll>" & vbCrLf)
-            Dim seen = Dialogs(Sub() Click(frm, "ButtonWage"), Sub(dlg) CType(dlg.Controls.Find("btnHello", True)(0), Button).PerformClick())
+            Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll><SoftwareUserId=user>" & vbCrLf &
+                               "TYPE=101" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=" & strMonth & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
+            Dim strHello As String = Nothing, strChecked As String = Nothing
+            Dim seen = Dialogs(Sub() Click(frm, "ButtonWage"),
+                               Sub(dlg)
+                                   CType(dlg.Controls.Find("btnHello", True)(0), Button).PerformClick()
+                                   strHello = TextOf(dlg, "textBoxResults")
+                                   CType(dlg.Controls.Find("ButtonChkReport100Monthly", True)(0), Button).PerformClick()
+                                   strChecked = TextOf(dlg, "textBoxResults")
+                                   CType(dlg.Controls.Find("btnReportMonthly", True)(0), Button).PerformClick()
+                               End Sub)
 
             Assert.Equal("FormWageTest", seen.Single()("Form"))
-            Assert.Contains("Hello from BTL", seen.Single()("textBoxResults"))
+            Assert.Contains("Hello from BTL", strHello)
+            Assert.Contains(If(strMonth = "5", "ReportingId: " & vbCrLf, strShown), strChecked)
+            Assert.Contains(strShown, seen.Single()("textBoxResults"))
+            Assert.Equal(If(strMonth = "5", 1, 0), service.Reports.Count)
         End Using
     End Sub
 
