@@ -176,7 +176,7 @@ Public Class Tabs2To6Tests
         Using StartService(service)
             Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll><SoftwareUserId=user>" & vbCrLf &
                                "TYPE=101" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=" & strMonth & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
-            Dim strHello As String = Nothing, strChecked As String = Nothing
+            Dim strHello As String = Nothing, strChecked As String = Nothing, strReported As String = Nothing
             Dim seen = Dialogs(Sub() Click(frm, "ButtonWage"),
                                Sub(dlg)
                                    CType(dlg.Controls.Find("btnHello", True)(0), Button).PerformClick()
@@ -184,12 +184,15 @@ Public Class Tabs2To6Tests
                                    CType(dlg.Controls.Find("ButtonChkReport100Monthly", True)(0), Button).PerformClick()
                                    strChecked = TextOf(dlg, "textBoxResults")
                                    CType(dlg.Controls.Find("btnReportMonthly", True)(0), Button).PerformClick()
+                                   strReported = TextOf(dlg, "textBoxResults")
+                                   CType(dlg.Controls.Find("Feedback_New", True)(0), Button).PerformClick()
                                End Sub)
 
             Assert.Equal("FormWageTest", seen.Single()("Form"))
             Assert.Contains("Hello from BTL", strHello)
             Assert.Contains(If(strMonth = "5", "ReportingId: " & vbCrLf, strShown), strChecked)
-            Assert.Contains(strShown, seen.Single()("textBoxResults"))
+            Assert.Contains(strShown, strReported)
+            Assert.Contains(If(strMonth = "5", "התקבל בדיווח 1", "לא נמצא דיווח שכר למעסיק"), seen.Single()("textBoxResults"))
             Assert.Equal(If(strMonth = "5", 1, 0), service.Reports.Count)
         End Using
     End Sub
