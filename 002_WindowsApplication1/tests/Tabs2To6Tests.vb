@@ -300,19 +300,35 @@ Public Class Tabs2To6Tests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' An employer with one pending on-demand request for the worker: the on-demand report answers it, so the pool
+    ''' shows it only while the report is refused.
+    ''' </summary>
     <Theory>
     <InlineData("5", "ReportingId: 1")>
     <InlineData("13", "חודש השכר חייב להיות בין 1 ל-12")>
-    Public Sub ButtonT100Demand_ReportsOnDemand_AndShowsTheAnswer(strMonth As String, strShown As String)
+    Public Sub ButtonT100Demand_ReportsOnDemand_AndShowsTheAnswerAndThePool(strMonth As String, strShown As String)
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
+            service.PendingRequests.Add(New ServiceReference1.ReportRequestsList With {.Business = New ServiceReference1.Business With {.IdNumber = 123456789},
+                .ListOfReportRequests = {New ServiceReference1.ReportRequest With {.IdNumber = 12345678, .Number = 7, .Purpose = "דמי לידה"}}})
             Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll><SoftwareUserId=user>" & vbCrLf &
                                "TYPE=100" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=" & strMonth & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
-            Dim seen = Dialogs(Sub() Click(frm, "ButtonT100Demand"), Sub(dlg) CType(dlg.Controls.Find("btnReportT100", True)(0), Button).PerformClick())
+            Dim strHello As String = Nothing, strReported As String = Nothing
+            Dim seen = Dialogs(Sub() Click(frm, "ButtonT100Demand"),
+                               Sub(dlg)
+                                   CType(dlg.Controls.Find("btnHello", True)(0), Button).PerformClick()
+                                   strHello = TextOf(dlg, "textBoxResults")
+                                   CType(dlg.Controls.Find("btnReportT100", True)(0), Button).PerformClick()
+                                   strReported = TextOf(dlg, "textBoxResults")
+                                   CType(dlg.Controls.Find("btnPoolRequest", True)(0), Button).PerformClick()
+                               End Sub)
 
             Assert.Equal("Form100_21", seen.Single()("Form"))
-            Assert.Contains(strShown, seen.Single()("textBoxResults"))
+            Assert.Contains("Hello from BTL", strHello)
+            Assert.Contains(strShown, strReported)
             Assert.Equal(If(strMonth = "5", 1, 0), service.Reports.Count)
+            Assert.Equal(strMonth <> "5", seen.Single()("textBoxResults").Contains("WorkerId: 12345678"))
         End Using
     End Sub
 
