@@ -106,6 +106,15 @@ Partial Public Class FrmDev102BL
             setText("textBoxFirstPayment", reportReference.CreditDeal.FirstPayment.ToString("#,##0.00"))
             setText("textBoxRestOfPayments", reportReference.CreditDeal.RestOfPayments.ToString("#,##0.00"))
             setText("textBoxCreditErrorDescription", reportReference.CreditDeal.ErrorInfo.Description)
+            setText("textBoxNumberOfPayments", reportReference.CreditDeal.NumberOfPayments.ToString())
+            setText("textBoxPaymentsCodeDescription", reportReference.CreditDeal.PaymentsCode.ToString())
+            setText("textBoxEveryPaymentAmount", reportReference.CreditDeal.RestOfPayments.ToString("#,##0.00"))
+            With reportReference.CreditDeal.CreditCardToDebbit
+                setText("textBoxMonthYear", String.Format("{0:00}/{1}", .Month, .Year))
+                setText("textBoxCreditCardCompanyName", .CreditCardCompanyName)
+                setText("textBoxOnerId", .OnerId.IdNumber.ToString())
+                setText("textBoxOnerName", .OnerId.FirstName & " " & .OnerId.LastName)
+            End With
         End If
 
         receipt.Controls.Find("groupBoxBank", True)(0).Visible = reportReference.BankDeal IsNot Nothing

@@ -91,7 +91,7 @@ Public Class Report102Tests
                        Next
                        CType(f.Controls.Find("ButEshur", True)(0), Button).PerformClick()
                    ElseIf TypeOf f Is Receipt Then
-                       For Each t In {"textBoxFormReference", "textBoxBTLPaymentReference", "textBoxAmount", "textBoxCreditErrorDescription"}
+                       For Each t In {"textBoxFormReference", "textBoxBTLPaymentReference", "textBoxAmount", "textBoxCreditErrorDescription", "textBoxOnerName"}
                            dicReceipt(t) = f.Controls.Find(t, True)(0).Text
                        Next
                        f.Close()
@@ -160,6 +160,7 @@ Public Class Report102Tests
         Dim strReference = service.Reports.Single().Key
         Assert.Equal(strReference, dicReceipt("textBoxFormReference"))
         Assert.NotEqual("", dicReceipt("textBoxBTLPaymentReference"))
+        Assert.Equal("דנה כהן", dicReceipt("textBoxOnerName"))
         Dim strLog = ResultLog()
         Assert.Contains("אסמכתת תשלום של ביטוח לאומי: " & dicReceipt("textBoxBTLPaymentReference"), strLog)
         Assert.Contains("ארבע ספרות אחרונות של מספר כרטיס: 1234", strLog)
