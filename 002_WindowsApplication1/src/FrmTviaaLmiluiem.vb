@@ -3,10 +3,12 @@ Public Class FrmTviaaLmiluiem
     ''' <summary>
     ''' Runs on every paint of every cell. The three combo cells of any row still empty get their
     ''' first option here, so each displayed row always carries a service type, claim type and
-    ''' resolution.
+    ''' resolution. A value written here repaints its cell and runs this again, so the new row (whose values do
+    ''' not stay) is left alone and the day count is written only when it changes.
     ''' </summary>
     Private Sub dataGridReservePeriod501_CellFormatting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dataGridReservePeriod501.CellFormatting
         Dim myRow As DataGridViewRow = dataGridReservePeriod501.Rows(e.RowIndex)
+        If myRow.IsNewRow Then Exit Sub
         If (myRow.Cells("ReserveServiceType").Value Is Nothing) Then
             myRow.Cells("ReserveServiceType").Value = "1 - רגיל"
         End If
@@ -66,7 +68,7 @@ Public Class FrmTviaaLmiluiem
                     End Try
                     ' A failed parse leaves Date.MinValue, which equals Nothing, so no count is
                     ' written and the old one stays.
-                    If (Not tempToDate = Nothing) AndAlso (Not tempFromDate = Nothing) Then
+                    If (Not tempToDate = Nothing) AndAlso (Not tempFromDate = Nothing) AndAlso myRow.Cells("PeriodDays").Value <> ((tempToDate - tempFromDate).Days + 1).ToString() Then
                         ' Both ends count: 01/05/2023 to 10/05/2023 gives 9 + 1 = 10 days. A
                         ' ToDate before FromDate yields zero or less.
                         myRow.Cells("PeriodDays").Value = ((tempToDate - tempFromDate).Days + 1).ToString()
@@ -74,7 +76,7 @@ Public Class FrmTviaaLmiluiem
                     e.FormattingApplied = True
                 Else
                     ' Either date missing clears the day count.
-                    myRow.Cells("PeriodDays").Value = Nothing
+                    If myRow.Cells("PeriodDays").Value IsNot Nothing Then myRow.Cells("PeriodDays").Value = Nothing
                     e.FormattingApplied = False
                 End If
             End If
