@@ -290,6 +290,28 @@ Public Class Tabs2To6Tests
     End Sub
 
     <Fact>
+    Public Sub ReserveDutyGrid_FillsThePeriodRow_AndThenStopsFormatting()
+        Dim frm As New FrmTviaaLmiluiem
+        frm.Show()
+        Dim grid = CType(frm.Controls.Find("dataGridReservePeriod501", True)(0), DataGridView)
+        grid.Rows(grid.Rows.Add()).SetValues(Nothing, "01/05/2024", "10/05/2024", Nothing, Nothing, Nothing, "5000")
+        Dim pump = Sub()
+                       For i = 1 To 30
+                           Application.DoEvents()
+                           Threading.Thread.Sleep(10)
+                       Next
+                   End Sub
+        pump()
+        Dim intFormatted = 0
+        AddHandler grid.CellFormatting, Sub() intFormatted += 1
+        pump()
+
+        Assert.Equal({"1 - רגיל", "10", "1 - מקור", "1 - אישור"}, {grid.Rows(0).Cells("ReserveServiceType").Value, grid.Rows(0).Cells("PeriodDays").Value, grid.Rows(0).Cells("ClaimType").Value, grid.Rows(0).Cells("Resolution").Value})
+        Assert.Equal(0, intFormatted)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub ReserveDutyCheck_ShowsTheServicesError_WithNoPeriod()
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
