@@ -80,8 +80,11 @@ Public Class Report102Tests
         End Using
     End Sub
 
-    ''' <summary>Fills FrmPrteCredit with a valid card and confirms; keeps the receipt's texts and closes it.</summary>
-    Private Function CardAndReceipt(dicReceipt As Dictionary(Of String, String)) As Action(Of Form)
+    ''' <summary>
+    ''' Fills FrmPrteCredit with a valid card and confirms; keeps the receipt's texts and closes it, after printing it
+    ''' from its own message loop when strPrinted is given (the print dialogs are then answered by PrintToFile).
+    ''' </summary>
+    Private Function CardAndReceipt(dicReceipt As Dictionary(Of String, String), Optional strPrinted As String = Nothing) As Action(Of Form)
         Return Sub(f)
                    If TypeOf f Is FrmPrteCredit Then
                        Dim strFields() As String = {"textBoxCreditNo", "4580123412341234", "textBoxCreditYear", (Today.Year + 2).ToString(), "textBoxCreditMonth", "12", "TextCvv", "123",
@@ -91,10 +94,17 @@ Public Class Report102Tests
                        Next
                        CType(f.Controls.Find("ButEshur", True)(0), Button).PerformClick()
                    ElseIf TypeOf f Is Receipt Then
-                       For Each t In {"textBoxFormReference", "textBoxBTLPaymentReference", "textBoxAmount", "textBoxCreditErrorDescription", "textBoxOnerName"}
+                       For Each t In {"textBoxFormReference", "textBoxBTLPaymentReference", "textBoxAmount", "textBoxCreditErrorDescription", "textBoxOnerName", "textBoxReceiptFileName"}
                            dicReceipt(t) = f.Controls.Find(t, True)(0).Text
                        Next
-                       f.Close()
+                       If strPrinted Is Nothing Then
+                           f.Close()
+                       Else
+                           f.BeginInvoke(Sub()
+                                             CType(f.Controls.Find("printButton", True)(0), Button).PerformClick()
+                                             f.Close()
+                                         End Sub)
+                       End If
                    End If
                End Sub
     End Function
@@ -155,8 +165,13 @@ Public Class Report102Tests
         service.PaymentsPaid = True
         Ctl("textToPay" & strType).Text = strAmount
         Ctl("textCliID" & strType).Text = "55"
-        Click(strButton, SampleFile(strType), CardAndReceipt(dicReceipt))
+        Dim strPrinted = strResultFile & ".ps"
+        MainFormTests.PrintToFile(Sub() Click(strButton, SampleFile(strType), CardAndReceipt(dicReceipt, strPrinted)), strPrinted)
         Assert.Empty(lstShown)
+        Assert.True(File.Exists(dicReceipt("textBoxReceiptFileName")), dicReceipt("textBoxReceiptFileName"))
+        Assert.Contains("%%Pages: 1", File.ReadAllText(strPrinted))
+        File.Delete(strPrinted)
+        File.Delete(dicReceipt("textBoxReceiptFileName"))
         Dim strReference = service.Reports.Single().Key
         Assert.Equal(strReference, dicReceipt("textBoxFormReference"))
         Assert.NotEqual("", dicReceipt("textBoxBTLPaymentReference"))

@@ -35,7 +35,7 @@ Partial Public Class Service
     ''' <summary>
     ''' Checks, keeps and answers one report with its payment. A refused report, account or card is not kept. A deal
     ''' comes back unpaid (its ErrorInfo says so) unless PaymentsPaid is set; a card deal of code 8 (instalments) needs
-    ''' 3 to 18 payments.
+    ''' 3 to 18 payments. A reporter who asks for a receipt gets it as a PDF.
     ''' </summary>
     Private Function Filed(strForm As String, report As Object, strBroken As String, lngAmount As Long,
                            bankDeal As ServiceReference1.BankDeal, creditDeal As ServiceReference1.CreditDeal) As ServiceReference1.ReportReference
@@ -49,6 +49,9 @@ Partial Public Class Service
         If strBroken IsNot Nothing Then Return answer
 
         answer.CloseReference = Keep(report)
+        If report.Reporter IsNot Nothing AndAlso report.Reporter.GenerateReceiptToReportReference Then
+            answer.PaymentReceiptOrVoucherBuffer = ReceiptPdf("Report " & strForm & " - reference " & answer.CloseReference, "Business " & report.ReportData.Business.IdNumber, "Amount " & lngAmount, Now.ToString("dd/MM/yyyy HH:mm:ss"))
+        End If
         If bankDeal IsNot Nothing Then
             bankDeal.ErrorInfo = Checked(If(bankDeal.Payment <= 0, "סכום התשלום חייב להיות גדול מאפס", If(PaymentsPaid, Nothing, "התשלום לא בוצע: שירות התשלומים אינו זמין")))
             If Not bankDeal.ErrorInfo.Exists Then
