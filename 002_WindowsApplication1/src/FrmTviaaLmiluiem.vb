@@ -68,10 +68,11 @@ Public Class FrmTviaaLmiluiem
                     End Try
                     ' A failed parse leaves Date.MinValue, which equals Nothing, so no count is
                     ' written and the old one stays.
-                    If (Not tempToDate = Nothing) AndAlso (Not tempFromDate = Nothing) AndAlso myRow.Cells("PeriodDays").Value <> ((tempToDate - tempFromDate).Days + 1).ToString() Then
+                    If (Not tempToDate = Nothing) AndAlso (Not tempFromDate = Nothing) Then
                         ' Both ends count: 01/05/2023 to 10/05/2023 gives 9 + 1 = 10 days. A
                         ' ToDate before FromDate yields zero or less.
-                        myRow.Cells("PeriodDays").Value = ((tempToDate - tempFromDate).Days + 1).ToString()
+                        Dim strDays As String = ((tempToDate - tempFromDate).Days + 1).ToString()
+                        If myRow.Cells("PeriodDays").Value <> strDays Then myRow.Cells("PeriodDays").Value = strDays
                     End If
                     e.FormattingApplied = True
                 Else
