@@ -4,6 +4,8 @@
 set -u
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+# The programs are written for Hebrew Windows (dates day/month/year); Mono takes its culture from LANG.
+export LANG=he_IL.UTF-8
 passed=0; failed=0; status=0
 nuget="${NUGET_PACKAGES:-$HOME/.nuget/packages}"
 runner="$nuget/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"

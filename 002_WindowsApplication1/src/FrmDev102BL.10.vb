@@ -20,10 +20,7 @@ Partial Public Class FrmDev102BL
     ''' "100" header, read as for form 100, and are checked one by one as Report501 checks them.
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click, Button3.Click, Button4.Click
-        If Not File.Exists(StPathfileSend) Then
-            MessageBox.Show(" : קובץ דיווח לא קיים" & StPathfileSend, "", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
-            Exit Sub
-        End If
+        If Not ReportFileExists() Then Exit Sub
         Dim client As New ServiceClient
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -155,10 +152,7 @@ Partial Public Class FrmDev102BL
     ''' </summary>
     Private Sub btnCheckForm100_Click(sender As Object, e As EventArgs) Handles btnCheckForm100.Click, BtnReport100.Click
         reporttypeDev = "100"
-        If Not File.Exists(StPathfileSend) Then
-            MessageBox.Show(" : קובץ דיווח לא קיים" & StPathfileSend, "", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
-            Exit Sub
-        End If
+        If Not ReportFileExists() Then Exit Sub
         ChkmyReport100(sender Is BtnReport100)
     End Sub
 

@@ -29,6 +29,7 @@ Partial Public Class FrmDev102BL
     ''' Sends the whole 126 file under its first business and logs the answer in the results file.
     ''' </summary>
     Private Sub btnSendForm126_Click(sender As Object, e As EventArgs) Handles btnSendForm126.Click
+        If Not ReportFileExists() Then Exit Sub
         Dim client As New ServiceClient
         reporttypeDev = "126"
         Try
@@ -58,7 +59,7 @@ Partial Public Class FrmDev102BL
     ''' The feedback on a sent 126 file for each business in the imported file.
     ''' </summary>
     Private Sub btnGetFeedback126Out_Click(sender As Object, e As EventArgs) Handles btnGetFeedback126Out.Click
-        GetFeedback126(Nothing)
+        If ReportFileExists() Then GetFeedback126(Nothing)
     End Sub
 
     ''' <summary>
@@ -138,6 +139,7 @@ Partial Public Class FrmDev102BL
     ''' </summary>
     Private Sub Halat613_Click(sender As Object, e As EventArgs) Handles buttonHalatReportNoPay.Click, buttonHalatBankAndPay.Click, ButtonHalatTsAshray.Click,
                                                                          ButtonHalatSkumTsAshray.Click, ButtonHalatTsOnlyBank.Click, ButtonHalatTsOnlyAshray.Click
+        If Not ReportFileExists() Then Exit Sub
         Dim client As New ServiceClient
         reporttypeDev = "613"
         SugDevoah = "613"
@@ -171,11 +173,8 @@ Partial Public Class FrmDev102BL
                     reportReference = client.Report613_v2AndPayByBank(user, form613, New BankDeal With {.ClientReference = Val(textHalatCliBank102.Text), .PayeeId = frmCredit.StTikNekuyemDoch})
                 Else
                     If frmCredit.ShowDialog(Me) <> DialogResult.OK Then Exit Try
-                    Dim creditDeal As New CreditDeal With {.ClientReference = Val(TextBoxHalatAsmaktaAshray.Text), .Payment = Val(TextBoxHalatSkumTsAshray.Text),
-                                                           .PayeeId = frmCredit.StTikNekuyemDoch, .PaymentsCode = Val(ComboBoxOfiHalatTsAshray.Text)}
-                    creditDeal.CreditCardToDebbit = New CreditCard With {.Number = Val(frmCredit.textBoxCreditNo.Text), .Month = Val(frmCredit.textBoxCreditMonth.Text),
-                        .Year = Val(frmCredit.textBoxCreditYear.Text), .CCV = Val(frmCredit.TextCvv.Text), .OnerId = New Citizen With {.IdNumber = Val(frmCredit.textBoxCreditIdHolder.Text),
-                        .LastName = frmCredit.tBox_CreditlastName.Text, .FirstName = frmCredit.tBox_CreditFirstName.Text, .BirthDay = frmCredit.tBox_CreditBirthDay.Value.Date, .Gender = frmCredit.textCreditGender.Text}}
+                    Dim creditDeal As New CreditDeal With {.ClientReference = Val(TextBoxHalatAsmaktaAshray.Text), .Payment = Val(TextBoxHalatSkumTsAshray.Text), .PayeeId = frmCredit.StTikNekuyemDoch,
+                                                           .PaymentsCode = Val(ComboBoxOfiHalatTsAshray.Text), .NumberOfPayments = Val(TextBoxHalatNumTsAshray.Text), .CreditCardToDebbit = CreditCardOf(frmCredit)}
                     reportReference = client.Report613_v2AndPayByCredit(user, form613, creditDeal)
                 End If
 

@@ -80,6 +80,8 @@ Partial Public Class FrmDev102BL
     ''' direction); the page number goes at the foot. NumRec counts the lines printed, NumPage the pages.
     ''' </summary>
     Private Sub docToPrint_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles docToPrint.PrintPage
+        ' MarginBounds is in hundredths of an inch; Mono's printer graphics draw in points, so there the page is scaled to it.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         Dim sngLineHeight As Single = drawFont.GetHeight(e.Graphics)
         Dim intLinesPerPage As Integer = CInt(Math.Floor(e.MarginBounds.Height / sngLineHeight)) - 1
         Dim stLine As String = Nothing

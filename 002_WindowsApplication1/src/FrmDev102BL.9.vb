@@ -64,6 +64,13 @@ Partial Public Class FrmDev102BL
     Private Function File102612Ready(ByVal sender As Object) As Boolean
         SugDevoah = If(CType(sender, Control).Parent Is TabPage0, "102", "612")
         reporttypeDev = SugDevoah
+        Return ReportFileExists()
+    End Function
+
+    ''' <summary>
+    ''' Says whether the chosen payroll file exists, and when it does not, says so to the user.
+    ''' </summary>
+    Private Function ReportFileExists() As Boolean
         If File.Exists(StPathfileSend) Then Return True
         MessageBox.Show(" : קובץ דיווח לא קיים" & StPathfileSend, "", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         Return False
@@ -124,6 +131,16 @@ Partial Public Class FrmDev102BL
             IntZikyDmeBetoah612_3 = fig(11) : SngTshlumBfoal612 = fig(12)
         End If
         Return True
+    End Function
+
+    ''' <summary>
+    ''' The card typed in FrmPrteCredit, with its holder.
+    ''' </summary>
+    Private Shared Function CreditCardOf(ByVal frmCredit As FrmPrteCredit) As CreditCard
+        Return New CreditCard With {.Number = Convert.ToInt64(frmCredit.textBoxCreditNo.Text.Trim), .Month = Convert.ToByte(frmCredit.textBoxCreditMonth.Text.Trim),
+            .Year = Convert.ToInt16(frmCredit.textBoxCreditYear.Text.Trim), .CCV = Convert.ToInt32(frmCredit.TextCvv.Text.Trim),
+            .OnerId = New Citizen With {.IdNumber = Convert.ToInt32(frmCredit.textBoxCreditIdHolder.Text), .FirstName = frmCredit.tBox_CreditFirstName.Text, .LastName = frmCredit.tBox_CreditlastName.Text,
+                                        .BirthDay = frmCredit.tBox_CreditBirthDay.Value, .Gender = frmCredit.textCreditGender.Text}}
     End Function
 
     ''' <summary>
@@ -214,11 +231,8 @@ Partial Public Class FrmDev102BL
                 Using frmCredit As New FrmPrteCredit
                     If frmCredit.ShowDialog() <> DialogResult.OK Then Exit Sub
                     creditDeal = New CreditDeal With {.ClientReference = Val(If(is102, textCliID102, textCliID612).Text), .Payment = Val(textToPay.Text), .PayeeId = StTikNekuyemDoch,
-                        .PaymentsCode = Val(If(is102, comboBoxPaymentsCode102, comboBoxPaymentsCode612).Text), .NumberOfPayments = Val(If(is102, textBoxNumberOfPayments102, textBoxNumberOfPayments612).Text)}
-                    creditDeal.CreditCardToDebbit = New CreditCard With {.Number = Convert.ToInt64(frmCredit.textBoxCreditNo.Text.Trim), .Month = Convert.ToByte(frmCredit.textBoxCreditMonth.Text.Trim),
-                        .Year = Convert.ToInt16(frmCredit.textBoxCreditYear.Text.Trim), .CCV = Convert.ToInt32(frmCredit.TextCvv.Text.Trim),
-                        .OnerId = New Citizen With {.IdNumber = Convert.ToInt32(frmCredit.textBoxCreditIdHolder.Text), .FirstName = frmCredit.tBox_CreditFirstName.Text, .LastName = frmCredit.tBox_CreditlastName.Text,
-                                                    .BirthDay = frmCredit.tBox_CreditBirthDay.Value, .Gender = frmCredit.textCreditGender.Text}}
+                        .PaymentsCode = Val(If(is102, comboBoxPaymentsCode102, comboBoxPaymentsCode612).Text), .NumberOfPayments = Val(If(is102, textBoxNumberOfPayments102, textBoxNumberOfPayments612).Text),
+                        .CreditCardToDebbit = CreditCardOf(frmCredit)}
                 End Using
             End If
 

@@ -69,12 +69,12 @@ Module Module1
     Public Const ConstCompanySoftwareName = "חברת דוגמה"
     Public Const ConstSoftwareCodeId = "<SOFTWARE-CODE-ID>"
 
-    Public mydocpath As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+    Public mydocpath As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & Path.DirectorySeparatorChar
     ''' <summary>
     ''' Fixed once, when the module is first used, from the user's Documents folder. Every Display
     ''' method that logs appends to this one file.
     ''' </summary>
-    Public FileResult As String = mydocpath & "\FileResult.Txt"
+    Public FileResult As String = mydocpath & "FileResult.Txt"
     Public DevoahCredit As String = ""
     Public ApplicationExecutablePath As String = ""
     Public DevKind As String = ""

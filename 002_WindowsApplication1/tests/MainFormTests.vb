@@ -128,6 +128,11 @@ Public Class MainFormTests
             Assert.Equal(120, CInt(GetType(FrmDev102BL).GetField("NumRec", AnyInstance).GetValue(frm)))
             Assert.True(intPages >= 2)
             Assert.Contains("%%Pages: " & intPages, File.ReadAllText(stPrinted))
+            ' Ghostscript reads the printed text back: every line, in order, and each page's footer "עמוד N".
+            Dim arPrinted = PrintedLines(stPrinted)
+            Dim numberOf = Function(l As String) CInt(Text.RegularExpressions.Regex.Match(l, "\d+").Value)
+            Assert.Equal(Enumerable.Range(1, 120), arPrinted.Where(Function(l) l.Contains("***")).Select(numberOf))
+            Assert.Equal(Enumerable.Range(1, intPages), arPrinted.Where(Function(l) Not l.Contains("***")).Select(numberOf))
 
             Dim lstTexts As New List(Of String)
             Using tmr As New Timer With {.Interval = 200}
@@ -151,6 +156,17 @@ Public Class MainFormTests
             File.Delete(stPrinted)
         End Try
     End Sub
+
+    ''' <summary>The text lines of a printed PostScript file, as Ghostscript's text device gives them.</summary>
+    Private Shared Function PrintedLines(stPrinted As String) As String()
+        Dim psi As New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & stPrinted & """") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
+        Using prc = Process.Start(psi)
+            Dim stText = prc.StandardOutput.ReadToEnd()
+            prc.WaitForExit()
+            Return stText.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim()).Where(Function(l) l <> "").ToArray()
+        End Using
+    End Function
 
     <Fact>
     Public Sub DigitFields_TakeDigitsOnly()

@@ -279,12 +279,13 @@ Public Class Tabs2To6Tests
     Public Sub BtnTviaaLmiluiem_FilesTheReserveDutyClaim_AndShowsTheReceipt()
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
-            Dim seen = ReserveDutyClaim("buttonReport501", New Object() {"1 - רגיל", "01/05/2024", "10/05/2024", Nothing, "1 - מקור", "1 - אישור", "5000"})
+            Dim seen = ReserveDutyClaim("buttonReport501", New Object() {"1 - רגיל", "02/05/2024", "15/05/2024", Nothing, "1 - מקור", "1 - אישור", "5000"})
 
             Assert.Equal("Receipt", seen.Single()("Form"))
             Dim kept As ServiceReference1.Form501New = service.Reports(seen.Single()("textBoxFormReference"))
             Assert.Equal(12345678, kept.Citizen.IdNumber)
             Assert.Equal(5000, kept.ReservePeriods501Array.Single().EstimateClaimAmount)
+            Assert.Equal(New Date(2024, 5, 15), kept.ReservePeriods501Array.Single().ToPeriodDate)
             Assert.Contains("MEZH=012345678", kept.Form100Wage.Data.Single().Record)
         End Using
     End Sub
@@ -323,8 +324,8 @@ Public Class Tabs2To6Tests
     End Sub
 
     ''' <summary>
-    ''' An employer with one pending on-demand request for the worker: the on-demand report answers it, so the pool
-    ''' shows it only while the report is refused.
+    ''' An employer with one pending on-demand request for the worker, from the stand-in's requests file: the pool shows
+    ''' it, and the on-demand report answers it, so the pool shows it afterwards only when the report was refused.
     ''' </summary>
     <Theory>
     <InlineData("5", "ReportingId: 1")>
@@ -332,15 +333,19 @@ Public Class Tabs2To6Tests
     Public Sub ButtonT100Demand_ReportsOnDemand_AndShowsTheAnswerAndThePool(strMonth As String, strShown As String)
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
-            service.PendingRequests.Add(New ServiceReference1.ReportRequestsList With {.Business = New ServiceReference1.Business With {.IdNumber = 123456789},
-                .ListOfReportRequests = {New ServiceReference1.ReportRequest With {.IdNumber = 12345678, .Number = 7, .Purpose = "דמי לידה"}}})
+            Dim strRequests = Path.GetTempFileName()
+            File.WriteAllText(strRequests, "123456789, 12345678, 01/05/2024, 31/05/2024, דמי לידה" & vbLf)
+            ReportingService.Program.LoadRequests(service, strRequests)
+            File.Delete(strRequests)
             Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll><SoftwareUserId=user>" & vbCrLf &
                                "TYPE=100" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=" & strMonth & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
-            Dim strHello As String = Nothing, strReported As String = Nothing
+            Dim strHello As String = Nothing, strPool As String = Nothing, strReported As String = Nothing
             Dim seen = Dialogs(Sub() Click(frm, "ButtonT100Demand"),
                                Sub(dlg)
                                    CType(dlg.Controls.Find("btnHello", True)(0), Button).PerformClick()
                                    strHello = TextOf(dlg, "textBoxResults")
+                                   CType(dlg.Controls.Find("btnPoolRequest", True)(0), Button).PerformClick()
+                                   strPool = TextOf(dlg, "textBoxResults")
                                    CType(dlg.Controls.Find("btnReportT100", True)(0), Button).PerformClick()
                                    strReported = TextOf(dlg, "textBoxResults")
                                    CType(dlg.Controls.Find("btnPoolRequest", True)(0), Button).PerformClick()
@@ -348,6 +353,8 @@ Public Class Tabs2To6Tests
 
             Assert.Equal("Form100_21", seen.Single()("Form"))
             Assert.Contains("Hello from BTL", strHello)
+            Assert.Contains("WorkerId: 12345678", strPool)
+            Assert.Contains("FromDate: 01/05/2024", strPool)
             Assert.Contains(strShown, strReported)
             Assert.Equal(If(strMonth = "5", 1, 0), service.Reports.Count)
             Assert.Equal(strMonth <> "5", seen.Single()("textBoxResults").Contains("WorkerId: 12345678"))

@@ -39,10 +39,10 @@ Public Class Tabs7To9Tests
         End Get
     End Property
 
-    ''' <summary>FrmFeedBack and FrmRequest join the documents folder and file name without a separator.</summary>
+    ''' <summary>The wage forms' results file, in the documents folder.</summary>
     Private ReadOnly Property ResultFile2 As String
         Get
-            Return strDocs & "FileResult2.Txt"
+            Return Path.Combine(strDocs, "FileResult2.Txt")
         End Get
     End Property
 
@@ -223,14 +223,29 @@ Public Class Tabs7To9Tests
         Assert.Equal("", Ctl(frm, "TextBoxHalatSkumTsAshray").Text)
     End Sub
 
+    ''' <summary>Keeps the texts of the named boxes of the receipt when it is shown, and closes it.</summary>
+    Private Function ReadReceipt(dicReceipt As Dictionary(Of String, String), ParamArray strNames() As String) As Dictionary(Of String, Action(Of Form))
+        Return New Dictionary(Of String, Action(Of Form)) From {{"Receipt", Sub(f)
+                                                                             For Each strName In strNames
+                                                                                 dicReceipt(strName) = Ctl(f, strName).Text
+                                                                             Next
+                                                                             f.Close()
+                                                                         End Sub}}
+    End Function
+
     <Fact>
-    Public Sub Halat613BankAndPay_ReportsAndLogsTheBankDealUnpaid()
+    Public Sub Halat613BankAndPay_ReportsAndLogsTheBankDealUnpaid_TheReceiptShowsTheAuthorizedAccount()
         Write613(123456789, 2)
+        service.Reports("1") = New WindowsApplication1.ServiceReference1.AccountDebitAuthorization With {.Business = New WindowsApplication1.ServiceReference1.Business With {.IdNumber = 123456789},
+            .BankAccount = New WindowsApplication1.ServiceReference1.BankAccount With {.Account = 123456, .BankBranch = New WindowsApplication1.ServiceReference1.BankBranch With {.Id = 345, .Bank = New WindowsApplication1.ServiceReference1.Bank With {.Id = 12}}}}
         Ctl(frm, "textHalatCliBank102").Text = "55"
-        Drive(Sub() ClickOn("TabPage8", "buttonHalatBankAndPay"))
+        Dim dicReceipt As New Dictionary(Of String, String)
+        Drive(Sub() ClickOn("TabPage8", "buttonHalatBankAndPay"), ReadReceipt(dicReceipt, "textBoxAccountNo", "textBoxBarCodeNote"))
         Assert.Contains("אסמכתת המשתמש: 55", Results())
         Assert.Contains("סכום התשלום: 371", Results())
         Assert.Contains("התשלום לא בוצע", Results())
+        Assert.Equal("12-345-123456", dicReceipt("textBoxAccountNo"))
+        Assert.Equal("", dicReceipt("textBoxBarCodeNote"))
     End Sub
 
     <Fact>
@@ -252,16 +267,34 @@ Public Class Tabs7To9Tests
                                                                                                       CType(Ctl(f, "ButEshur"), Button).PerformClick()
                                                                                                   End Sub}}
 
+    ''' <summary>Code 8 with 6 payments: the deal carries the count, and the receipt shows it with the first payment.</summary>
     <Fact>
-    Public Sub Halat613ByCard_ThroughFrmPrteCredit_ReportsAndLogsThePayment()
+    Public Sub Halat613ByCard_ThroughFrmPrteCredit_ReportsAndLogsThePayment_InInstalments()
         Write613(123456789, 2)
         service.PaymentsPaid = True
         Ctl(frm, "TextBoxHalatAsmaktaAshray").Text = "77"
         Ctl(frm, "TextBoxHalatSkumTsAshray").Text = "371"
-        Assert.Equal({"FrmPrteCredit", "Receipt"}, Drive(Sub() ClickOn("TabPage8", "ButtonHalatTsAshray"), FillCard))
+        Ctl(frm, "ComboBoxOfiHalatTsAshray").Text = "8 - תשלומים"
+        Ctl(frm, "TextBoxHalatNumTsAshray").Text = "6"
+        Dim dicReceipt As New Dictionary(Of String, String)
+        Dim answers = ReadReceipt(dicReceipt, "textBoxNumberOfPayments", "textBoxFirstPayment")
+        answers.Add("FrmPrteCredit", FillCard("FrmPrteCredit"))
+        Assert.Equal({"FrmPrteCredit", "Receipt"}, Drive(Sub() ClickOn("TabPage8", "ButtonHalatTsAshray"), answers))
         Assert.Contains("אסמכתת המשתמש: 77", Results())
         Assert.Contains("ארבע ספרות אחרונות של מספר כרטיס: 1234", Results())
         Assert.Contains("סכום התשלום: 371", Results())
+        Assert.Equal("6", dicReceipt("textBoxNumberOfPayments"))
+        Assert.Equal("66.00", dicReceipt("textBoxFirstPayment"))
+    End Sub
+
+    ''' <summary>With no payroll file chosen, the tab 7 and 8 jobs say so and call no service.</summary>
+    <Fact>
+    Public Sub Tabs7And8_WithoutPayrollFile_SayTheFileIsMissing()
+        frm.StPathfileSend = Nothing
+        For Each strJob In {"TabPage7:btnSendForm126", "TabPage7:btnGetFeedback126Out", "TabPage8:buttonHalatReportNoPay"}
+            Assert.Equal({" : קובץ דיווח לא קיים"}, Drive(Sub() ClickOn(strJob.Split(":"c)(0), strJob.Split(":"c)(1))))
+        Next
+        Assert.Equal("", Results())
     End Sub
 
     <Fact>

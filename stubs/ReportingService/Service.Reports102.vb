@@ -34,17 +34,14 @@ Partial Public Class Service
 
     ''' <summary>
     ''' Checks, keeps and answers one report with its payment. A refused report, account or card is not kept. A deal
-    ''' comes back unpaid (its ErrorInfo says so) unless PaymentsPaid is set; a card deal of code 8 (instalments) needs
-    ''' 3 to 18 payments. A reporter who asks for a receipt gets it as a PDF.
+    ''' comes back unpaid (its ErrorInfo says so) unless PaymentsPaid is set. A reporter who asks for a receipt gets it
+    ''' as a PDF.
     ''' </summary>
     Private Function Filed(strForm As String, report As Object, strBroken As String, lngAmount As Long,
                            bankDeal As ServiceReference1.BankDeal, creditDeal As ServiceReference1.CreditDeal) As ServiceReference1.ReportReference
         Dim answer As New ServiceReference1.ReportReference With {.FormName = strForm, .DebitAmount = lngAmount, .ReportDateTime = Now}
         If strBroken Is Nothing AndAlso bankDeal IsNot Nothing Then strBroken = If(bankDeal.DebitBankAccount Is Nothing, "חסר חשבון בנק לחיוב", AccountBroken(bankDeal.DebitBankAccount))
-        If strBroken Is Nothing AndAlso creditDeal IsNot Nothing Then
-            strBroken = If(creditDeal.CreditCardToDebbit Is Nothing, "חסרים פרטי כרטיס אשראי", CardBroken(creditDeal.CreditCardToDebbit))
-            If strBroken Is Nothing AndAlso creditDeal.PaymentsCode = 8 AndAlso (creditDeal.NumberOfPayments < 3 OrElse creditDeal.NumberOfPayments > 18) Then strBroken = "מספר התשלומים חייב להיות מ 3 עד 18"
-        End If
+        If strBroken Is Nothing AndAlso creditDeal IsNot Nothing Then strBroken = DealBroken(creditDeal)
         answer.ErrorInfo = Checked(strBroken)
         If strBroken IsNot Nothing Then Return answer
 
@@ -63,10 +60,6 @@ Partial Public Class Service
         End If
         If creditDeal IsNot Nothing Then
             answer.CreditDeal = Charge(creditDeal, strForm)
-            If creditDeal.PaymentsCode = 8 AndAlso Not creditDeal.ErrorInfo.Exists Then
-                creditDeal.RestOfPayments = Math.Floor(creditDeal.Payment / creditDeal.NumberOfPayments)
-                creditDeal.FirstPayment = creditDeal.Payment - creditDeal.RestOfPayments * (creditDeal.NumberOfPayments - 1)
-            End If
         End If
         Return answer
     End Function

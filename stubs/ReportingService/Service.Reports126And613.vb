@@ -99,12 +99,16 @@ Partial Public Class Service
         Return Keep613(form613_v2, Nothing)
     End Function
 
-    ''' <summary>The bank debit is a billing service: unpaid unless a test has set PaymentsPaid.</summary>
+    ''' <summary>
+    ''' The bank debit is a billing service: unpaid unless a test has set PaymentsPaid. The account debited is the one of
+    ''' the business's latest debit authorization, when there is one.
+    ''' </summary>
     Public Function Report613_v2AndPayByBank(ByVal btlUser As ServiceReference1.BTLUser, ByVal form613_v2 As ServiceReference1.Form613_v2, ByVal bankDeal As ServiceReference1.BankDeal) As ServiceReference1.ReportReference Implements ServiceReference1.IService.Report613_v2AndPayByBank
         Dim check = Check613(form613_v2)
         If check.ErrorInfo.Exists Then Return check
         If bankDeal.ClientReference <= 0 Then Return New ServiceReference1.ReportReference With {.FormName = "613", .ErrorInfo = Checked("חסרה אסמכתת המשתמש להעברה הבנקאית")}
         bankDeal.Payment = check.DebitAmount
+        bankDeal.DebitBankAccount = Reports.Values.OfType(Of ServiceReference1.AccountDebitAuthorization).Where(Function(a) a.Business.IdNumber = form613_v2.ReportData.Business.IdNumber).Select(Function(a) a.BankAccount).LastOrDefault()
         bankDeal.ErrorInfo = Checked(If(PaymentsPaid, Nothing, "התשלום לא בוצע: שירות התשלומים אינו זמין"))
         If PaymentsPaid Then
             intLastReference += 1
@@ -119,6 +123,8 @@ Partial Public Class Service
     Public Function Report613_v2AndPayByCredit(ByVal btlUser As ServiceReference1.BTLUser, ByVal form613 As ServiceReference1.Form613_v2, ByVal creditDeal As ServiceReference1.CreditDeal) As ServiceReference1.ReportReference Implements ServiceReference1.IService.Report613_v2AndPayByCredit
         Dim check = Check613(form613)
         If check.ErrorInfo.Exists Then Return check
+        Dim strBroken = DealBroken(creditDeal)
+        If strBroken IsNot Nothing Then Return New ServiceReference1.ReportReference With {.FormName = "613", .ErrorInfo = Checked(strBroken)}
         creditDeal = Charge(creditDeal, "613")
         Dim reportReference = Keep613(form613, creditDeal.ErrorInfo)
         reportReference.CreditDeal = creditDeal

@@ -2,7 +2,7 @@
 ' service (Wage1.IWCFReporting): sign-in, connection test, the checks of business, citizen, reporter, card and bank
 ' account, the debit authorization form, forms 501 and 100, statement status, pending requests, SMS payment requests and
 ' the wage operations. Payments stay unpaid unless a test sets PaymentsPaid; pending requests come from a test
-' (PendingRequests).
+' (PendingRequests) or from the file given at start (Program.LoadRequests).
 ''' <summary>
 ''' The stand-in service. One instance serves every call (the host is given it), so what it keeps lasts while it runs.
 ''' </summary>
@@ -38,10 +38,11 @@ Partial Public Class Service
 
     ''' <summary>
     ''' Charges a card deal for a report of the given type. The deal comes back unpaid, said in its ErrorInfo, unless a
-    ''' test has set PaymentsPaid; a paid deal gets payment references and is kept for CheckExistCreditDeal.
+    ''' test has set PaymentsPaid; a paid deal gets payment references, its instalments for code 8, and is kept for
+    ''' CheckExistCreditDeal.
     ''' </summary>
     Public Function Charge(creditDeal As ServiceReference1.CreditDeal, strType As String) As ServiceReference1.CreditDeal
-        Dim strBroken = If(creditDeal.CreditCardToDebbit Is Nothing, "חסרים פרטי כרטיס אשראי", CardBroken(creditDeal.CreditCardToDebbit))
+        Dim strBroken = DealBroken(creditDeal)
         If strBroken Is Nothing AndAlso creditDeal.Payment <= 0 Then strBroken = "סכום התשלום חייב להיות גדול מאפס"
         If strBroken Is Nothing AndAlso Not PaymentsPaid Then strBroken = "התשלום לא בוצע: שירות התשלומים אינו זמין"
         creditDeal.ErrorInfo = Checked(strBroken)
@@ -52,9 +53,20 @@ Partial Public Class Service
             creditDeal.Last4Digits = Right(creditDeal.CreditCardToDebbit.Number.ToString(), 4)
             creditDeal.PaymentDate = Now
             creditDeal.FirstPayment = creditDeal.Payment
+            If creditDeal.PaymentsCode = 8 Then
+                creditDeal.RestOfPayments = Math.Floor(creditDeal.Payment / creditDeal.NumberOfPayments)
+                creditDeal.FirstPayment = creditDeal.Payment - creditDeal.RestOfPayments * (creditDeal.NumberOfPayments - 1)
+            End If
             CreditDeals.Add(Tuple.Create(strType, creditDeal))
         End If
         Return creditDeal
+    End Function
+
+    ''' <summary>The card of a deal, and for code 8 (instalments) its 3 to 18 payments.</summary>
+    Private Shared Function DealBroken(creditDeal As ServiceReference1.CreditDeal) As String
+        Dim strBroken = If(creditDeal.CreditCardToDebbit Is Nothing, "חסרים פרטי כרטיס אשראי", CardBroken(creditDeal.CreditCardToDebbit))
+        If strBroken Is Nothing AndAlso creditDeal.PaymentsCode = 8 AndAlso (creditDeal.NumberOfPayments < 3 OrElse creditDeal.NumberOfPayments > 18) Then strBroken = "מספר התשלומים חייב להיות מ 3 עד 18"
+        Return strBroken
     End Function
 
     Private Shared Function CitizenBroken(citizen As ServiceReference1.Citizen) As String
@@ -89,7 +101,7 @@ Partial Public Class Service
         Return a.Account = b.Account AndAlso a.BankBranch.Id = b.BankBranch.Id AndAlso a.BankBranch.Bank.Id = b.BankBranch.Bank.Id
     End Function
 
-    ''' <summary>On-demand requests pending per business; a test adds them. ReportOnDemand answers them.</summary>
+    ''' <summary>On-demand requests pending per business; a test or the requests file adds them. ReportOnDemand answers them.</summary>
     Public ReadOnly PendingRequests As New List(Of ServiceReference1.ReportRequestsList)
 
     ''' <summary>The rules a form 100 must hold; Nothing when all hold.</summary>
