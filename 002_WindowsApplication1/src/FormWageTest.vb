@@ -402,7 +402,7 @@ Public Class FormWageTest
   ''' Builds one TYPE=100 record per month from firstDay to lastDay inclusive. AddMonths(1) from the
   ''' first to the twelfth month gives 12 tab-separated records, each ending in CRLF.
   ''' </summary>
-  Friend Shared Function createDataSringOnDemand() As String
+  Private Function createDataSringOnDemand() As String
     Dim strData As New StringBuilder
 
     Dim firstDay As New DateTime(2020, 1, 1)
@@ -682,24 +682,6 @@ Public Class FormWageTest
     errorInfo.Source = ex.Source
     errorInfo.SystemErrors = _
         _BuildSystemErrorsMessage(ex)
-    Return errorInfo
-  End Function
-
-
-  ''' <summary>
-  ''' A validation fault is the service refusing its input, so each broken rule becomes a line
-  ''' of the description and its key a line of Source; no system error is recorded.
-  ''' </summary>
-  Public Shared Function AssignErrorToErrorInfo(
-    ByVal validationFault As ServiceReference1.ValidationFault) As ServiceReference1.ErrorInfo
-
-    Dim errorInfo As New ServiceReference1.ErrorInfo()
-    errorInfo.ErrorDateTime = DateTime.Now
-    errorInfo.Exists = True
-    For Each detail As ServiceReference1.ValidationDetail In If(validationFault.Details, {})
-      errorInfo.Description &= detail.Message & vbCrLf
-      errorInfo.Source &= detail.Key & vbCrLf
-    Next
     Return errorInfo
   End Function
 

@@ -58,7 +58,6 @@ Partial Public Class FrmDev102BL
                 Exit Sub
             End If
             Dim reportReference = If(sender Is Button2, client.Report659(btluserReq, form659), client.CheckReport659(btluserReq, form659))
-            CloseServiceClient(client)
             If reportReference.ErrorInfo.Exists Then
                 DisplayErrorInfo(reportReference.ErrorInfo, Nothing)
             Else
@@ -137,7 +136,6 @@ Partial Public Class FrmDev102BL
             MsgBox("קובץ קשר לא נמצא", MsgBoxStyle.MsgBoxRight, "")
             Exit Sub
         End If
-        StPathfileSend2 = StPathfileSend
         If sender Is ButtonWage Then
             DevKind = "MONTHLY"
             FormWageTest.ShowDialog(Me)

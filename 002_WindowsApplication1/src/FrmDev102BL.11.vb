@@ -185,7 +185,6 @@ Partial Public Class FrmDev102BL
                 DisplayReportRef(reportReference, form613.ReportData)
                 If reportReference.BankDeal IsNot Nothing Then DisplayBankRef(reportReference)
                 If reportReference.CreditDeal IsNot Nothing Then DisplayCreditRef(reportReference)
-                Me.Cursor = Cursors.Default
                 DisplayReceipt(reportReference, form613.ReportData)
             End Using
         Catch ex As FaultException(Of ValidationFault)

@@ -530,8 +530,6 @@ Partial Public Class FrmDev102BL
             MsgBox("קובץ קשר לא נמצא", MsgBoxStyle.MsgBoxRight, "")
             Exit Sub
         End If
-        ' Report501 reads the header from StPathfileSend and the wage lines from StPathfileSend2.
-        StPathfileSend2 = StPathfileSend
         FrmTviaaLmiluiem.ShowDialog()
     End Sub
 End Class

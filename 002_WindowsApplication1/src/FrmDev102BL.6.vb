@@ -21,8 +21,17 @@ Partial Public Class FrmDev102BL
         Return FormWageTest.AssignErrorToErrorInfo(ex)
     End Function
 
+    ''' <summary>
+    ''' A validation fault is the service refusing its input, so each broken rule becomes a line
+    ''' of the description and its key a line of Source; no system error is recorded.
+    ''' </summary>
     Public Shared Function AssignErrorToErrorInfo(ByVal validationFault As ValidationFault) As ErrorInfo
-        Return FormWageTest.AssignErrorToErrorInfo(validationFault)
+        Dim errorInfo As New ErrorInfo With {.ErrorDateTime = DateTime.Now, .Exists = True}
+        For Each detail As ValidationDetail In If(validationFault.Details, {})
+            errorInfo.Description &= detail.Message & vbCrLf
+            errorInfo.Source &= detail.Key & vbCrLf
+        Next
+        Return errorInfo
     End Function
 
     ''' <summary>

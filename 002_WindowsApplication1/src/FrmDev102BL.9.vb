@@ -249,8 +249,6 @@ Partial Public Class FrmDev102BL
             Else
                 reportReference = myService.Report612(myUser, form612)
             End If
-            CloseServiceClient(myService)
-            Cursor = Cursors.Default
 
             If reportReference.ErrorInfo.Exists Then
                 DisplayErrFrm(reportReference.ErrorInfo, reportData)
@@ -269,10 +267,8 @@ Partial Public Class FrmDev102BL
             If creditDeal IsNot Nothing Then DisplayReceipt(reportReference, reportData)
 
         Catch ex As FaultException(Of ValidationFault)
-            Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex.Detail), Nothing)
         Catch ex As Exception
-            Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex), Nothing)
         Finally
             Cursor = Cursors.Default

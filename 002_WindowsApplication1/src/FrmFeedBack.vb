@@ -307,15 +307,5 @@ Public Class FrmFeedBack
         Next
     End Sub
 
-    ''' <summary>
-    ''' Joined as on FormWageTest: the report-data and monthly buttons add nothing, and the on-demand
-    ''' button shows FormWageTest's sample TYPE=100 records in the data box.
-    ''' </summary>
-    Private Sub btnAddMeta_Click(sender As Object, e As EventArgs) Handles btnAddMeta.Click, btnAddDataMonthly.Click
-    End Sub
-
-    Private Sub btnAddDataOnDemand_Click(sender As Object, e As EventArgs) Handles btnAddDataOnDemand.Click
-        textBoxData.Text = FormWageTest.createDataSringOnDemand()
-    End Sub
 
 End Class

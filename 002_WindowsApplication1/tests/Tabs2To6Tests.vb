@@ -25,7 +25,8 @@ Public Class Tabs2To6Tests
     ''' <summary>The main form on the tab of the control, shown, with the report file chosen.</summary>
     Private Function MainForm(Optional strContent As String = Nothing) As FrmDev102BL
         If strContent IsNot Nothing Then File.WriteAllText(strFile, strContent, Text.Encoding.Default)
-        Dim frm As New FrmDev102BL With {.StPathfileSend = strFile}
+        Dim frm As New FrmDev102BL
+        ChooseReportFile(frm, strFile)
         frm.Show()
         Return frm
     End Function
@@ -254,7 +255,7 @@ Public Class Tabs2To6Tests
         File.WriteAllText(strFile, Record100() & vbCrLf & "<ReporterId=023456789><SoftwareName=Payroll>" & vbCrLf &
                           "TYPE=100" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=5" & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf, Text.Encoding.Default)
         Dim frm = DefaultMainForm()
-        frm.StPathfileSend = strFile
+        ChooseReportFile(frm, strFile)
         frm.Show()
         Dim seen As List(Of Dictionary(Of String, String)) = Nothing
         Try

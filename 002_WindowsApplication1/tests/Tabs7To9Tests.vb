@@ -23,7 +23,7 @@ Public Class Tabs7To9Tests
         Next
         Dim forms = GetType(FrmDev102BL).Assembly.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         frm = forms.GetType().GetProperty("FrmDev102BL").GetValue(forms)
-        frm.StPathfileSend = strInput
+        ChooseReportFile(frm, strInput)
         frm.Show()
     End Sub
 
@@ -355,14 +355,5 @@ Public Class Tabs7To9Tests
         Assert.Contains(" קובץ לא קיים", lstSeen)
         Assert.NotEqual("", strShown)
         Assert.Equal(strShown.Trim(), File.ReadAllText(ResultFile2, Text.Encoding.Default).Trim())
-    End Sub
-
-    <Fact>
-    Public Sub FeedbackForm_AddDataOnDemand_ShowsTheOnDemandSampleRecords()
-        Dim frmFeedBack As New FrmFeedBack
-        frmFeedBack.Show()
-        CType(Ctl(frmFeedBack, "btnAddDataOnDemand"), Button).PerformClick()
-        Assert.Equal(12, Ctl(frmFeedBack, "textBoxData").Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Count(Function(l) l.StartsWith("TYPE=100")))
-        frmFeedBack.Close()
     End Sub
 End Class

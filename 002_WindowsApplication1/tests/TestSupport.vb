@@ -24,6 +24,12 @@ Public Module TestSupport
         Return forms.GetType().GetProperty("FrmDev102BL").GetValue(forms)
     End Function
 
+    ''' <summary>The payroll file chosen as ButPath102File chooses it: the report jobs' field and the wage forms' one.</summary>
+    Public Sub ChooseReportFile(frm As FrmDev102BL, strFile As String)
+        frm.StPathfileSend = strFile
+        GetType(FrmDev102BL).Assembly.GetType("WindowsApplication1.Module1").GetField("StPathfileSend2").SetValue(Nothing, strFile)
+    End Sub
+
     ''' <summary>
     ''' Runs act on the UI thread while a timer answers each modal message box (Mono's MessageBoxForm) with its
     ''' first button and records its text, and closes each ErrorForm recording its text boxes' texts. Returns the

@@ -22,6 +22,10 @@ Partial Public Class Service
         Throw NotOffered()
     End Function
 
+    Public Function CheckReport102(ByVal btlUser As ServiceReference1.BTLUser, ByVal form102 As ServiceReference1.Form102, ByVal employeesSalary102() As ServiceReference1.EmployeeSalary102) As ServiceReference1.ReportReference Implements ServiceReference1.IService.CheckReport102
+        Throw NotOffered()
+    End Function
+
     Public Function CheckReport501(ByVal btlUser As ServiceReference1.BTLUser, ByVal form501 As ServiceReference1.Form501) As ServiceReference1.ReportReference Implements ServiceReference1.IService.CheckReport501
         Throw NotOffered()
     End Function

@@ -70,10 +70,6 @@ Partial Public Class Service
         Return form102
     End Function
 
-    Public Function CheckReport102(ByVal btlUser As ServiceReference1.BTLUser, ByVal form102 As ServiceReference1.Form102, ByVal employeesSalary102() As ServiceReference1.EmployeeSalary102) As ServiceReference1.ReportReference Implements ServiceReference1.IService.CheckReport102
-        Return New ServiceReference1.ReportReference With {.FormName = "102", .DebitAmount = Amount102(form102), .ErrorInfo = Checked(BrokenReportData(form102.ReportData, form102.Reporter, Figures102(form102)))}
-    End Function
-
     Public Function CheckReport612(ByVal btlUser As ServiceReference1.BTLUser, ByVal form612 As ServiceReference1.Form612) As ServiceReference1.ReportReference Implements ServiceReference1.IService.CheckReport612
         Return New ServiceReference1.ReportReference With {.FormName = "612", .DebitAmount = Amount612(form612), .ErrorInfo = Checked(BrokenReportData(form612.ReportData, form612.Reporter, Figures612(form612)))}
     End Function

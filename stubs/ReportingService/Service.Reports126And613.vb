@@ -68,11 +68,8 @@ Partial Public Class Service
         ElseIf form613.TotalNumberOfEmployeesToBePay < 1 Then
             strBroken = "הדוח אינו מכיל עובדים בחל""ת"
         End If
-        form613.EmployeeMinimumWage = MinimumWage613
-        form613.DBEmployeeRate = DBRate613
-        form613.TotalSalaryToCalculateDB = form613.TotalNumberOfEmployeesToBePay * MinimumWage613
-        form613.TotalDB = CInt(Math.Round(form613.TotalSalaryToCalculateDB * DBRate613 / 100))
-        Return New ServiceReference1.ReportReference With {.FormName = "613", .ReportDateTime = Now, .DebitAmount = form613.TotalDB,
+        Dim intTotalDB = CInt(Math.Round(form613.TotalNumberOfEmployeesToBePay * MinimumWage613 * DBRate613 / 100))
+        Return New ServiceReference1.ReportReference With {.FormName = "613", .ReportDateTime = Now, .DebitAmount = intTotalDB,
                                                            .NoOfEmployees = form613.TotalNumberOfEmployeesToBePay, .ErrorInfo = Checked(strBroken)}
     End Function
 
