@@ -1,10 +1,10 @@
 ''' <summary>The connection test (ButBdiktConnection) against the stand-in service, up and down.</summary>
 Public Class ConnectionTests
 
-    Private Shared Function ClickConnection() As List(Of String)
+    Private Shared Function ClickConnection() As Dictionary(Of String, String)
         Using frm As New FrmDev102BL
             frm.Show()
-            Return AnswerMessages(Sub() CType(frm.Controls.Find("ButBdiktConnection", True)(0), Button).PerformClick())
+            Return Answer(Sub() CType(Ctl(frm, "ButBdiktConnection"), Button).PerformClick()).Single()
         End Using
     End Function
 
@@ -12,17 +12,15 @@ Public Class ConnectionTests
     Public Sub ConnectionTest_ServiceUp_ReportsSuccess()
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
-            Dim lstTexts = ClickConnection()
-            Assert.Equal(1, lstTexts.Count)
-            Assert.Contains("עבר בהצלחה", lstTexts(0))
+            Assert.Contains("עבר בהצלחה", ClickConnection()("msgbox_text"))
         End Using
     End Sub
 
     <Fact>
     Public Sub ConnectionTest_ServiceDown_ShowsFailureInErrorForm()
-        Dim lstTexts = ClickConnection()
-        Assert.Equal(1, lstTexts.Count)
-        Assert.Contains("שגיאת מערכת", lstTexts(0))
-        Assert.Contains("ConnectFailure", lstTexts(0))
+        Dim seen = ClickConnection()
+        Assert.Equal("ErrorForm", seen("Form"))
+        Assert.Contains("שגיאת מערכת", seen("textBoxDescription"))
+        Assert.Contains("ConnectFailure", seen("textSystemErrorsDes"))
     End Sub
 End Class

@@ -1,4 +1,3 @@
-Imports System.Drawing.Printing
 Imports System.Reflection
 
 ''' <summary>
@@ -6,44 +5,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class MainFormTests
     Private Const AnyInstance = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-
-    Private Shared Function Ctl(frm As Form, stName As String) As Control
-        Return frm.Controls.Find(stName, True)(0)
-    End Function
-
-    ''' <summary>Runs act while a timer hands each open common dialog (Mono's DialogForm) to answer.</summary>
-    Private Shared Sub AnswerDialog(Of T As CommonDialog)(act As Action, answer As Action(Of T))
-        Using tmr As New Timer With {.Interval = 200}
-            AddHandler tmr.Tick, Sub()
-                                     Dim frmDlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
-                                     ' A dialog just shown may still be filling its boxes: answered on each tick until it closes.
-                                     If frmDlg Is Nothing Then Exit Sub
-                                     Dim dlgOwner = TryCast(frmDlg.GetType().GetField("owner", AnyInstance).GetValue(frmDlg), T)
-                                     If dlgOwner IsNot Nothing Then answer(dlgOwner)
-                                 End Sub
-            tmr.Start()
-            act()
-        End Using
-    End Sub
-
-    ''' <summary>Runs act, answering the print dialog it opens with "print to file" into stPrinted.</summary>
-    Friend Shared Sub PrintToFile(act As Action, stPrinted As String)
-        AnswerDialog(Of CommonDialog)(act,
-                     Sub(dlg As CommonDialog)
-                         ' Printing to a file asks for its name once the pages are drawn.
-                         If TypeOf dlg Is SaveFileDialog Then ChooseFile(dlg, stPrinted) : Exit Sub
-                         Dim dlgPrint = CType(dlg, PrintDialog)
-                         CType(GetType(PrintDialog).GetField("chkbox_print", AnyInstance).GetValue(dlgPrint), CheckBox).Checked = True
-                         CType(GetType(PrintDialog).GetField("accept_button", AnyInstance).GetValue(dlgPrint), Button).PerformClick()
-                     End Sub)
-    End Sub
-
-    ''' <summary>Types stFile into a file dialog's name box and presses its Open/Save button.</summary>
-    Private Shared Sub ChooseFile(dlg As FileDialog, stFile As String)
-        Dim fldOf = Function(stField As String) GetType(FileDialog).GetField(stField, AnyInstance).GetValue(dlg)
-        CType(fldOf("fileNameComboBox"), ComboBox).Text = stFile
-        CType(fldOf("openSaveButton"), Button).PerformClick()
-    End Sub
 
     ''' <summary>Types into ctl as the keyboard does: a key down for Enter, a character message for the rest.</summary>
     Private Shared Sub TypeInto(ctl As Control, stKeys As String)
@@ -92,14 +53,20 @@ Public Class MainFormTests
         End Try
     End Sub
 
+    ''' <summary>The payroll file chosen through the file dialog, then deleted after the confirmation.</summary>
     <Fact>
-    Public Sub ButPath102File_SetsPathAndFileBox()
+    Public Sub PayrollFile_ChosenThenDeleted()
         Dim stFile = Path.GetTempFileName()
         Dim frm As FrmDev102BL = NewMainForm()
         Try
-            AnswerDialog(Sub() CType(Ctl(frm, "ButPath102File"), Button).PerformClick(), Sub(dlg As OpenFileDialog) ChooseFile(dlg, stFile))
+            Answer(Sub() CType(Ctl(frm, "ButPath102File"), Button).PerformClick(), Sub(dlg As Form) ChooseFile(DialogOf(dlg), stFile))
             Assert.Equal(stFile, frm.StPathfileSend)
             Assert.Equal(stFile, Ctl(frm, "TxtPath102File").Text)
+
+            Dim seen = Answer(Sub() CType(Ctl(frm, "ButNikuySkrFile"), Button).PerformClick())
+            Assert.Equal("? האם את/ה בטוח/ה שברצונך למחוק קובץ מיובא", seen.Single()("msgbox_text"))
+            Assert.False(File.Exists(stFile))
+            Assert.Equal("", Ctl(frm, "TxtPath102File").Text)
         Finally
             frm.Close()
             File.Delete(stFile)
@@ -117,13 +84,13 @@ Public Class MainFormTests
         File.WriteAllLines(stResult, Enumerable.Range(1, 120).Select(Function(i) "*** עבר בהצלחה *** " & i), Text.Encoding.Default)
         Dim frm As FrmDev102BL = NewMainForm()
         Try
-            AnswerDialog(Sub() CType(Ctl(frm, "BtnResultDev102"), Button).PerformClick(), Sub(dlg As SaveFileDialog) ChooseFile(dlg, stResult))
+            Answer(Sub() CType(Ctl(frm, "BtnResultDev102"), Button).PerformClick(), Sub(dlg As Form) ChooseFile(DialogOf(dlg), stResult))
             Assert.Equal(stResult, Ctl(frm, "TextResultDev102").Text)
 
             Assert.Throws(Of ComponentModel.Win32Exception)(Sub() CType(Ctl(frm, "ButViewResultFile"), Button).PerformClick())
 
             ' Mono prints only when a printer is installed (CUPS); without one the program says so, and that fails here.
-            Assert.Empty(AnswerMessages(Sub() PrintToFile(Sub() CType(Ctl(frm, "ButPrintResultFile"), Button).PerformClick(), stPrinted)))
+            Assert.Equal({"DialogForm", "DialogForm"}, Answer(Sub() CType(Ctl(frm, "ButPrintResultFile"), Button).PerformClick(), PrintTo(stPrinted)).Select(Function(d) d("Form")))
             Dim intPages = CInt(GetType(FrmDev102BL).GetField("NumPage", AnyInstance).GetValue(frm))
             Assert.Equal(120, CInt(GetType(FrmDev102BL).GetField("NumRec", AnyInstance).GetValue(frm)))
             Assert.True(intPages >= 2)
@@ -134,22 +101,10 @@ Public Class MainFormTests
             Assert.Equal(Enumerable.Range(1, 120), arPrinted.Where(Function(l) l.Contains("***")).Select(numberOf))
             Assert.Equal(Enumerable.Range(1, intPages), arPrinted.Where(Function(l) Not l.Contains("***")).Select(numberOf))
 
-            Dim lstTexts As New List(Of String)
-            Using tmr As New Timer With {.Interval = 200}
-                AddHandler tmr.Tick, Sub()
-                                         Dim frmMsg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
-                                         If frmMsg Is Nothing Then Exit Sub
-                                         Dim butOk = CType(frmMsg.GetType().GetField("buttons", AnyInstance).GetValue(frmMsg), Button())?.FirstOrDefault()
-                                         If butOk Is Nothing Then Exit Sub
-                                         lstTexts.Add(frmMsg.GetType().GetField("msgbox_text", AnyInstance).GetValue(frmMsg))
-                                         butOk.PerformClick()
-                                     End Sub
-                tmr.Start()
-                CType(Ctl(frm, "ButNikuyResultFile"), Button).PerformClick()
-            End Using
-            Assert.Equal({"? האם את/ה בטוח/ה שברצונך למחוק קובץ תוצאות"}, lstTexts)
+            Dim seen = Answer(Sub() CType(Ctl(frm, "ButNikuyResultFile"), Button).PerformClick())
+            Assert.Equal("? האם את/ה בטוח/ה שברצונך למחוק קובץ תוצאות", seen.Single()("msgbox_text"))
             Assert.False(File.Exists(stResult))
-            Assert.Equal({" קובץ לא קיים"}, AnswerMessages(Sub() CType(Ctl(frm, "ButViewResultFile"), Button).PerformClick()))
+            Assert.Equal(" קובץ לא קיים", Answer(Sub() CType(Ctl(frm, "ButViewResultFile"), Button).PerformClick()).Single()("msgbox_text"))
         Finally
             frm.Close()
             File.Delete(stResult)
@@ -196,14 +151,14 @@ Public Class MainFormTests
             cmbCode.SelectedIndex = 1
             Assert.True(txtNumber.Enabled)
             txtNumber.Focus()
-            Dim lstTexts = AnswerMessages(Sub() TypeInto(txtNumber, "2" & vbCr))
-            Assert.Equal({"מספר תשלומים מ 3 עד 18"}, lstTexts)
+            Dim seen = Answer(Sub() TypeInto(txtNumber, "2" & vbCr))
+            Assert.Equal("מספר תשלומים מ 3 עד 18", seen.Single()("msgbox_text"))
             Assert.Equal(1, CType(txtNumber, TextBox).SelectionLength)
 
             txtNumber.Text = ""
-            lstTexts = AnswerMessages(Sub() TypeInto(txtNumber, "12" & vbCr))
+            seen = Answer(Sub() TypeInto(txtNumber, "12" & vbCr))
             Application.DoEvents()
-            Assert.Empty(lstTexts)
+            Assert.Empty(seen)
 
             cmbCode.SelectedIndex = 0
             Assert.False(txtNumber.Enabled)

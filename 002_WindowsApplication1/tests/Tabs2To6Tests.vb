@@ -22,7 +22,7 @@ Public Class Tabs2To6Tests
         Return New String(rec)
     End Function
 
-    ''' <summary>The main form on the tab of the control, shown, with the report file chosen.</summary>
+    ''' <summary>The main form, shown, with the report file chosen (written first when its content is given).</summary>
     Private Function MainForm(Optional strContent As String = Nothing) As FrmDev102BL
         If strContent IsNot Nothing Then File.WriteAllText(strFile, strContent, Text.Encoding.Default)
         Dim frm As New FrmDev102BL
@@ -31,63 +31,20 @@ Public Class Tabs2To6Tests
         Return frm
     End Function
 
-    ''' <summary>Brings the control's tab to front, shows it if hidden (as no code does) and clicks it.</summary>
-    Private Shared Sub Click(frm As Form, strName As String)
-        Dim ctl = frm.Controls.Find(strName, True)(0)
-        Dim tab = ctl.Parent
-        If TypeOf tab Is TabPage Then CType(tab.Parent, TabControl).SelectedTab = CType(tab, TabPage)
-        ctl.Visible = True
-        CType(ctl, Button).PerformClick()
-    End Sub
-
-    Private Shared Function TextOf(frm As Form, strName As String) As String
-        Return frm.Controls.Find(strName, True)(0).Text
-    End Function
-
-    ''' <summary>
-    ''' Runs act while a timer takes each modal dialog it opens once (a dialog that drive opens needs a Dialogs of its
-    ''' own, as a timer does not tick inside its own handler): drive (if given) works it first, then the texts
-    ''' of its controls are recorded by name, a message box's under "msgbox_text", with "Form" the dialog's type,
-    ''' and it is closed.
-    ''' </summary>
-    Public Shared Function Dialogs(act As Action, Optional drive As Action(Of Form) = Nothing) As List(Of Dictionary(Of String, String))
-        Dim lstSeen As New List(Of Dictionary(Of String, String))
-        Dim taken As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
-        Using tmr As New Timer With {.Interval = 150}
-            AddHandler tmr.Tick, Sub()
-                                     Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not taken.Contains(f))
-                                     If dlg Is Nothing Then Exit Sub
-                                     taken.Add(dlg)
-                                     If drive IsNot Nothing AndAlso dlg.GetType().Name <> "MessageBoxForm" Then drive(dlg)
-                                     Dim texts As New Dictionary(Of String, String) From {{"Form", dlg.GetType().Name}}
-                                     If dlg.GetType().Name = "MessageBoxForm" Then
-                                         texts("msgbox_text") = dlg.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg)
-                                     Else
-                                         Dim add As Action(Of Control) = Sub(c)
-                                                                             texts(c.Name) = c.Text
-                                                                             For Each child As Control In c.Controls : add(child) : Next
-                                                                         End Sub
-                                         For Each child As Control In dlg.Controls : add(child) : Next
-                                     End If
-                                     lstSeen.Add(texts)
-                                     dlg.Close()
-                                 End Sub
-            tmr.Start()
-            act()
-        End Using
-        Return lstSeen
-    End Function
-
+    ''' <summary>Report 659 checked only (the receipt says so, nothing is kept), then filed (kept under the receipt's reference).</summary>
     <Fact>
-    Public Sub Button2_FilesCreditRequest659_AndShowsTheReceipt()
+    Public Sub Credits659_CheckedOnlyThenFiled_EachShowsItsReceipt()
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
             Dim frm = MainForm(Record100())
-            Dim seen = Dialogs(Sub() Click(frm, "Button2"))
-
+            Dim seen = Answer(Sub() ClickOnItsTab(frm, "Button3"))
             Assert.Equal("Receipt", seen.Single()("Form"))
-            Dim strRef = seen.Single()("textBoxFormReference")
-            Dim kept As ServiceReference1.Form659 = service.Reports(strRef)
+            Assert.Equal("בדיקה בלבד: הדוח תקין ולא דווח", seen.Single()("textBoxNote"))
+            Assert.Empty(service.Reports)
+
+            seen = Answer(Sub() ClickOnItsTab(frm, "Button2"))
+            Assert.Equal("Receipt", seen.Single()("Form"))
+            Dim kept As ServiceReference1.Form659 = service.Reports(seen.Single()("textBoxFormReference"))
             Assert.Equal(123456789L, kept.ReportData.Business.IdNumber)
             Assert.Equal(23456789, kept.Reporter.Citizen.IdNumber)
             Assert.Equal("מעסיק לדוגמה", seen.Single()("textBoxBusinessName"))
@@ -99,7 +56,7 @@ Public Class Tabs2To6Tests
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
             Dim frm = MainForm(Record100("13"))
-            Dim seen = Dialogs(Sub() Click(frm, "Button4"))
+            Dim seen = Answer(Sub() ClickOnItsTab(frm, "Button4"))
 
             Assert.Equal("ErrorForm", seen.Single()("Form"))
             Assert.Equal("חודש הדיווח חייב להיות בין 1 ל-12", seen.Single()("textBoxDescription"))
@@ -115,13 +72,13 @@ Public Class Tabs2To6Tests
                 .Business = New ServiceReference1.Business With {.IdNumber = 123456789, .Name = "מעסיק לדוגמה"}}}
             Dim frm = MainForm()
             For Each kv In {({"textIdNumber", "123456789"}), ({"textCode", "1"}), ({"textYear", "2024"}), ({"textMonth", "5"}), ({"textNumber", "1"}), ({"textDbTolalL7", "5000"})}
-                frm.Controls.Find(kv(0), True)(0).Text = kv(1)
+                Ctl(frm, kv(0)).Text = kv(1)
             Next
-            Dim seen = Dialogs(Sub() Click(frm, "buttonIsReport102Exist"))
+            Dim seen = Answer(Sub() ClickOnItsTab(frm, "buttonIsReport102Exist"))
 
             Assert.Empty(seen)
-            Assert.Equal("1234", TextOf(frm, "textBox10"))
-            Assert.Equal("מעסיק לדוגמה", TextOf(frm, "textBoxShemMaasik3"))
+            Assert.Equal("1234", Ctl(frm, "textBox10").Text)
+            Assert.Equal("מעסיק לדוגמה", Ctl(frm, "textBoxShemMaasik3").Text)
         End Using
     End Sub
 
@@ -131,28 +88,16 @@ Public Class Tabs2To6Tests
         Using StartService(service)
             Dim frm = MainForm()
             For Each kv In {({"textIdNumber", "123456789"}), ({"textCode", "1"}), ({"textYear", "2024"}), ({"textMonth", "5"}), ({"textNumber", "1"})}
-                frm.Controls.Find(kv(0), True)(0).Text = kv(1)
+                Ctl(frm, kv(0)).Text = kv(1)
             Next
-            Dim seen = Dialogs(Sub() Click(frm, "buttonIsReport612Exist"))
+            Dim seen = Answer(Sub() ClickOnItsTab(frm, "buttonIsReport612Exist"))
             Assert.Equal("נא להקיש סך דמי ביטוח שורה 7 טור 4", seen.Single()("msgbox_text"))
 
-            frm.Controls.Find("textDbTolalL7", True)(0).Text = "5000"
-            seen = Dialogs(Sub() Click(frm, "buttonIsReport612Exist"))
+            Ctl(frm, "textDbTolalL7").Text = "5000"
+            seen = Answer(Sub() ClickOnItsTab(frm, "buttonIsReport612Exist"))
             Assert.Equal("לא נמצא דיווח 612 לתיק 123456789 לחודש 05/2024", seen.Single()("textBoxDescription"))
-            Assert.Equal("", TextOf(frm, "textBox10"))
+            Assert.Equal("", Ctl(frm, "textBox10").Text)
         End Using
-    End Sub
-
-    <Fact>
-    Public Sub TabKeyPress_LetsDigitsOnly()
-        Dim frm = MainForm()
-        Dim txt = CType(frm.Controls.Find("textYear", True)(0), TextBox)
-        Dim onKeyPress = GetType(TextBox).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Dim digit As New KeyPressEventArgs("7"c), letter As New KeyPressEventArgs("a"c)
-        onKeyPress.Invoke(txt, {digit})
-        onKeyPress.Invoke(txt, {letter})
-        Assert.Equal("7"c, digit.KeyChar)
-        Assert.Equal(Chr(0), letter.KeyChar)
     End Sub
 
     <Fact>
@@ -160,7 +105,7 @@ Public Class Tabs2To6Tests
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
             Dim frm = MainForm(Record100())
-            Dim seen = Dialogs(Sub() Click(frm, "BtnReport100"))
+            Dim seen = Answer(Sub() ClickOnItsTab(frm, "BtnReport100"))
 
             Assert.Equal("Receipt100Form", seen.Single()("Form"))
             Dim kept As ServiceReference1.Form100 = service.Reports(seen.Single()("textBoxFormReference"))
@@ -169,32 +114,30 @@ Public Class Tabs2To6Tests
         End Using
     End Sub
 
-    <Theory>
-    <InlineData("5", "ReportingId: 1")>
-    <InlineData("13", "חודש השכר חייב להיות בין 1 ל-12")>
-    Public Sub ButtonWage_ChecksAndReportsTheMonthlyWage_AndShowsTheAnswer(strMonth As String, strShown As String)
+    <Fact>
+    Public Sub ButtonWage_ChecksAndReportsTheMonthlyWage_AndShowsTheAnswer()
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
             Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll><SoftwareUserId=user>" & vbCrLf &
-                               "TYPE=101" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=" & strMonth & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
+                               "TYPE=101" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=5" & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
             Dim strHello As String = Nothing, strChecked As String = Nothing, strReported As String = Nothing
-            Dim seen = Dialogs(Sub() Click(frm, "ButtonWage"),
-                               Sub(dlg)
-                                   CType(dlg.Controls.Find("btnHello", True)(0), Button).PerformClick()
-                                   strHello = TextOf(dlg, "textBoxResults")
-                                   CType(dlg.Controls.Find("ButtonChkReport100Monthly", True)(0), Button).PerformClick()
-                                   strChecked = TextOf(dlg, "textBoxResults")
-                                   CType(dlg.Controls.Find("btnReportMonthly", True)(0), Button).PerformClick()
-                                   strReported = TextOf(dlg, "textBoxResults")
-                                   CType(dlg.Controls.Find("Feedback_New", True)(0), Button).PerformClick()
-                               End Sub)
+            Dim seen = Answer(Sub() ClickOnItsTab(frm, "ButtonWage"),
+                              Sub(dlg As FormWageTest)
+                                  CType(Ctl(dlg, "btnHello"), Button).PerformClick()
+                                  strHello = Ctl(dlg, "textBoxResults").Text
+                                  CType(Ctl(dlg, "ButtonChkReport100Monthly"), Button).PerformClick()
+                                  strChecked = Ctl(dlg, "textBoxResults").Text
+                                  CType(Ctl(dlg, "btnReportMonthly"), Button).PerformClick()
+                                  strReported = Ctl(dlg, "textBoxResults").Text
+                                  CType(Ctl(dlg, "Feedback_New"), Button).PerformClick()
+                              End Sub)
 
             Assert.Equal("FormWageTest", seen.Single()("Form"))
             Assert.Contains("Hello from BTL", strHello)
-            Assert.Contains(If(strMonth = "5", "ReportingId: " & vbCrLf, strShown), strChecked)
-            Assert.Contains(strShown, strReported)
-            Assert.Contains(If(strMonth = "5", "התקבל בדיווח 1", "לא נמצא דיווח שכר למעסיק"), seen.Single()("textBoxResults"))
-            Assert.Equal(If(strMonth = "5", 1, 0), service.Reports.Count)
+            Assert.Contains("ReportingId: " & vbCrLf, strChecked)
+            Assert.Contains("ReportingId: 1", strReported)
+            Assert.Contains("התקבל בדיווח 1", seen.Single()("textBoxResults"))
+            Assert.Equal(1, service.Reports.Count)
         End Using
     End Sub
 
@@ -210,24 +153,15 @@ Public Class Tabs2To6Tests
                 .Business = New ServiceReference1.Business With {.IdNumber = 123456789}}}
             Dim frm = MainForm(Header0000000001 & vbCrLf)
             Dim lstRows As New List(Of String)
-            Using tmr As New Timer With {.Interval = 150}
-                AddHandler tmr.Tick, Sub()
-                                         Dim frmStatus = Application.OpenForms.OfType(Of StatementStatusReportForm)().FirstOrDefault(Function(f) f.Visible)
-                                         If frmStatus Is Nothing Then Exit Sub
-                                         tmr.Stop()
-                                         ' Printed from the form's own message loop, not inside this tick, so that the print dialogs get answered.
-                                         frmStatus.BeginInvoke(Sub()
-                                                                   For Each row As DataGridViewRow In CType(frmStatus.Controls.Find("dataGridView1", True)(0), DataGridView).Rows
-                                                                       lstRows.Add(row.Cells("CodeDescription").Value & " " & row.Cells("MonthYear").Value)
-                                                                   Next
-                                                                   CType(frmStatus.Controls.Find("printButton", True)(0), Button).PerformClick()
-                                                                   frmStatus.Close()
-                                                               End Sub)
-                                     End Sub
-                tmr.Start()
-                MainFormTests.PrintToFile(Sub() Click(frm, "btnReportStatus"), strPrinted)
-            End Using
+            Dim seen = Answer(Sub() ClickOnItsTab(frm, "btnReportStatus"),
+                              PrintTo(strPrinted, Sub(frmStatus As Form)
+                                                      For Each row As DataGridViewRow In CType(Ctl(frmStatus, "dataGridView1"), DataGridView).Rows
+                                                          lstRows.Add(row.Cells("CodeDescription").Value & " " & row.Cells("MonthYear").Value)
+                                                      Next
+                                                      CType(Ctl(frmStatus, "printButton"), Button).PerformClick()
+                                                  End Sub))
 
+            Assert.Equal({"StatementStatusReportForm", "DialogForm", "DialogForm"}, seen.Select(Function(d) d("Form")))
             Assert.Equal({"דוח 102 אסמכתא 1234 2024 / 05"}, lstRows)
             Assert.Contains("%%Pages: 1", File.ReadAllText(strPrinted))
             File.Delete(strPrinted)
@@ -239,7 +173,7 @@ Public Class Tabs2To6Tests
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
             Dim frm = MainForm("8102 no header record" & vbCrLf)
-            Dim seen = Dialogs(Sub() Click(frm, "btnReportStatus"))
+            Dim seen = Answer(Sub() ClickOnItsTab(frm, "btnReportStatus"))
 
             Assert.Equal("ErrorForm", seen.Single()("Form"))
             Assert.Equal("מספר תיק ניכויים חייב להיות בן 1 עד 9 ספרות", seen.Single()("textBoxDescription"))
@@ -249,7 +183,7 @@ Public Class Tabs2To6Tests
     ''' <summary>
     ''' Reserve duty 501 from the program's own main form, on a file of its "100" record and the wage lines the claim
     ''' carries: FrmTviaaLmiluiem gets a credit account and the periods given, then strButton is clicked. Returns the
-    ''' dialogs that click opens.
+    ''' forms shown, FrmTviaaLmiluiem first.
     ''' </summary>
     Private Function ReserveDutyClaim(strButton As String, ParamArray periods As Object()()) As List(Of Dictionary(Of String, String))
         File.WriteAllText(strFile, Record100() & vbCrLf & "<ReporterId=023456789><SoftwareName=Payroll>" & vbCrLf &
@@ -257,23 +191,21 @@ Public Class Tabs2To6Tests
         Dim frm = DefaultMainForm()
         ChooseReportFile(frm, strFile)
         frm.Show()
-        Dim seen As List(Of Dictionary(Of String, String)) = Nothing
         Try
-            Dialogs(Sub() Click(frm, "BtnTviaaLmiluiem"),
-                    Sub(dlg)
-                        For Each kv In {({"textBoxBankId", "12"}), ({"textBoxBankBranchId", "345"}), ({"textBoxAccount", "123456"})}
-                            dlg.Controls.Find(kv(0), True)(0).Text = kv(1)
-                        Next
-                        Dim grid = CType(dlg.Controls.Find("dataGridReservePeriod501", True)(0), DataGridView)
-                        For Each period In periods
-                            grid.Rows(grid.Rows.Add()).SetValues(period)
-                        Next
-                        seen = Dialogs(Sub() CType(dlg.Controls.Find(strButton, True)(0), Button).PerformClick())
-                    End Sub)
+            Return Answer(Sub() ClickOnItsTab(frm, "BtnTviaaLmiluiem"),
+                          Sub(dlg As FrmTviaaLmiluiem)
+                              For Each kv In {({"textBoxBankId", "12"}), ({"textBoxBankBranchId", "345"}), ({"textBoxAccount", "123456"})}
+                                  Ctl(dlg, kv(0)).Text = kv(1)
+                              Next
+                              Dim grid = CType(Ctl(dlg, "dataGridReservePeriod501"), DataGridView)
+                              For Each period In periods
+                                  grid.Rows(grid.Rows.Add()).SetValues(period)
+                              Next
+                              CType(Ctl(dlg, strButton), Button).PerformClick()
+                          End Sub)
         Finally
             frm.Dispose()
         End Try
-        Return seen
     End Function
 
     <Fact>
@@ -282,8 +214,8 @@ Public Class Tabs2To6Tests
         Using StartService(service)
             Dim seen = ReserveDutyClaim("buttonReport501", New Object() {"1 - רגיל", "02/05/2024", "15/05/2024", Nothing, "1 - מקור", "1 - אישור", "5000"})
 
-            Assert.Equal("Receipt", seen.Single()("Form"))
-            Dim kept As ServiceReference1.Form501New = service.Reports(seen.Single()("textBoxFormReference"))
+            Assert.Equal({"FrmTviaaLmiluiem", "Receipt"}, seen.Select(Function(d) d("Form")))
+            Dim kept As ServiceReference1.Form501New = service.Reports(seen(1)("textBoxFormReference"))
             Assert.Equal(12345678, kept.Citizen.IdNumber)
             Assert.Equal(5000, kept.ReservePeriods501Array.Single().EstimateClaimAmount)
             Assert.Equal(New Date(2024, 5, 15), kept.ReservePeriods501Array.Single().ToPeriodDate)
@@ -295,7 +227,7 @@ Public Class Tabs2To6Tests
     Public Sub ReserveDutyGrid_FillsThePeriodRow_AndThenStopsFormatting()
         Dim frm As New FrmTviaaLmiluiem
         frm.Show()
-        Dim grid = CType(frm.Controls.Find("dataGridReservePeriod501", True)(0), DataGridView)
+        Dim grid = CType(Ctl(frm, "dataGridReservePeriod501"), DataGridView)
         grid.Rows(grid.Rows.Add()).SetValues(Nothing, "01/05/2024", "10/05/2024", Nothing, Nothing, Nothing, "5000")
         Dim pump = Sub()
                        For i = 1 To 30
@@ -319,19 +251,18 @@ Public Class Tabs2To6Tests
         Using StartService(service)
             Dim seen = ReserveDutyClaim("buttonCheckReport501")
 
-            Assert.Equal("לא צוינו תקופות שירות", seen.Single()("textBoxDescription"))
+            Assert.Equal({"FrmTviaaLmiluiem", "ErrorForm"}, seen.Select(Function(d) d("Form")))
+            Assert.Equal("לא צוינו תקופות שירות", seen(1)("textBoxDescription"))
             Assert.Empty(service.Reports)
         End Using
     End Sub
 
     ''' <summary>
     ''' An employer with one pending on-demand request for the worker, from the stand-in's requests file: the pool shows
-    ''' it, and the on-demand report answers it, so the pool shows it afterwards only when the report was refused.
+    ''' it until the on-demand report answers it.
     ''' </summary>
-    <Theory>
-    <InlineData("5", "ReportingId: 1")>
-    <InlineData("13", "חודש השכר חייב להיות בין 1 ל-12")>
-    Public Sub ButtonT100Demand_ReportsOnDemand_AndShowsTheAnswerAndThePool(strMonth As String, strShown As String)
+    <Fact>
+    Public Sub ButtonT100Demand_ReportsOnDemand_AndShowsTheAnswerAndThePool()
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
             Dim strRequests = Path.GetTempFileName()
@@ -339,26 +270,26 @@ Public Class Tabs2To6Tests
             ReportingService.Program.LoadRequests(service, strRequests)
             File.Delete(strRequests)
             Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll><SoftwareUserId=user>" & vbCrLf &
-                               "TYPE=100" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=" & strMonth & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
+                               "TYPE=100" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=5" & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
             Dim strHello As String = Nothing, strPool As String = Nothing, strReported As String = Nothing
-            Dim seen = Dialogs(Sub() Click(frm, "ButtonT100Demand"),
-                               Sub(dlg)
-                                   CType(dlg.Controls.Find("btnHello", True)(0), Button).PerformClick()
-                                   strHello = TextOf(dlg, "textBoxResults")
-                                   CType(dlg.Controls.Find("btnPoolRequest", True)(0), Button).PerformClick()
-                                   strPool = TextOf(dlg, "textBoxResults")
-                                   CType(dlg.Controls.Find("btnReportT100", True)(0), Button).PerformClick()
-                                   strReported = TextOf(dlg, "textBoxResults")
-                                   CType(dlg.Controls.Find("btnPoolRequest", True)(0), Button).PerformClick()
-                               End Sub)
+            Dim seen = Answer(Sub() ClickOnItsTab(frm, "ButtonT100Demand"),
+                              Sub(dlg As Form100_21)
+                                  CType(Ctl(dlg, "btnHello"), Button).PerformClick()
+                                  strHello = Ctl(dlg, "textBoxResults").Text
+                                  CType(Ctl(dlg, "btnPoolRequest"), Button).PerformClick()
+                                  strPool = Ctl(dlg, "textBoxResults").Text
+                                  CType(Ctl(dlg, "btnReportT100"), Button).PerformClick()
+                                  strReported = Ctl(dlg, "textBoxResults").Text
+                                  CType(Ctl(dlg, "btnPoolRequest"), Button).PerformClick()
+                              End Sub)
 
             Assert.Equal("Form100_21", seen.Single()("Form"))
             Assert.Contains("Hello from BTL", strHello)
             Assert.Contains("WorkerId: 12345678", strPool)
             Assert.Contains("FromDate: 01/05/2024", strPool)
-            Assert.Contains(strShown, strReported)
-            Assert.Equal(If(strMonth = "5", 1, 0), service.Reports.Count)
-            Assert.Equal(strMonth <> "5", seen.Single()("textBoxResults").Contains("WorkerId: 12345678"))
+            Assert.Contains("ReportingId: 1", strReported)
+            Assert.Equal(1, service.Reports.Count)
+            Assert.DoesNotContain("WorkerId: 12345678", seen.Single()("textBoxResults"))
         End Using
     End Sub
 

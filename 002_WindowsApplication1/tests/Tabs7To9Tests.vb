@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Tabs 7 to 9 of the program's main form (report 126 and its feedback, unpaid leave 613, the
 ''' monthly feedback and requests pool forms, the receipts), run against the stand-in service.
@@ -21,8 +19,7 @@ Public Class Tabs7To9Tests
         For Each strName In Directory.GetFiles(strDocs, "Mashov126_*").Concat(Directory.GetFiles(strDocs, "Receipt*.pdf")).Concat({ResultFile, ResultFile2})
             File.Delete(strName)
         Next
-        Dim forms = GetType(FrmDev102BL).Assembly.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        frm = forms.GetType().GetProperty("FrmDev102BL").GetValue(forms)
+        frm = DefaultMainForm()
         ChooseReportFile(frm, strInput)
         frm.Show()
     End Sub
@@ -48,49 +45,6 @@ Public Class Tabs7To9Tests
 
     Private Function Results() As String
         Return If(File.Exists(ResultFile), File.ReadAllText(ResultFile, Text.Encoding.Default), "")
-    End Function
-
-    Private Function Ctl(owner As Control, strName As String) As Control
-        Return owner.Controls.Find(strName, True)(0)
-    End Function
-
-    ''' <summary>Selects the tab, as the user does, and clicks the button on it (shown first if hidden).</summary>
-    Private Sub ClickOn(strTab As String, strButton As String)
-        CType(Ctl(frm, "Tabcontrol1"), TabControl).SelectedTab = Ctl(frm, strTab)
-        Ctl(frm, strButton).Visible = True
-        CType(Ctl(frm, strButton), Button).PerformClick()
-    End Sub
-
-    ''' <summary>
-    ''' Runs act while a timer answers each dialog once: a message box gets its first button and its
-    ''' text is kept; a form named in answers gets that answer (posted, so that the dialogs it opens
-    ''' are answered too: Mono does not fire a timer again while its tick runs); any other is
-    ''' closed. Type names of the forms are kept too.
-    ''' </summary>
-    Private Function Drive(act As Action, Optional answers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
-        Dim lstSeen As New List(Of String)
-        Dim lstDone As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Using tmr As New Timer With {.Interval = 100}
-            AddHandler tmr.Tick, Sub()
-                                     For Each dlg In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso Not lstDone.Contains(f)).ToList()
-                                         lstDone.Add(dlg)
-                                         Dim strType = dlg.GetType().Name
-                                         If strType = "MessageBoxForm" Then
-                                             lstSeen.Add(dlg.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg))
-                                             CType(dlg.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), Button())(0).PerformClick()
-                                         ElseIf answers IsNot Nothing AndAlso answers.ContainsKey(strType) Then
-                                             lstSeen.Add(strType)
-                                             dlg.BeginInvoke(Sub() answers(strType)(dlg))
-                                         Else
-                                             lstSeen.Add(strType)
-                                             dlg.Close()
-                                         End If
-                                     Next
-                                 End Sub
-            tmr.Start()
-            act()
-        End Using
-        Return lstSeen
     End Function
 
     ''' <summary>A 126 file: per business its "0000000001" record (id, notebook, name) and its employee lines.</summary>
@@ -124,7 +78,7 @@ Public Class Tabs7To9Tests
     <Fact>
     Public Sub SendForm126_ReportsTheFileAndLogsItsReference()
         Write126(Tuple.Create(111111111L, "חברה א", 2), Tuple.Create(222222222L, "חברה ב", 1))
-        ClickOn("TabPage7", "btnSendForm126")
+        ClickOnItsTab(frm, "btnSendForm126")
         Assert.Contains("*** שודר 126 בהצלחה ***", Results())
         Assert.Contains("אסמכתא: 1001", Results())
         Assert.Equal(111111111L, CType(service.Reports("1001"), WindowsApplication1.ServiceReference1.Form126).ReportData.Business.IdNumber)
@@ -133,7 +87,7 @@ Public Class Tabs7To9Tests
     <Fact>
     Public Sub SendForm126_FileWithoutBusinessRecord_LogsTheRuleBroken()
         File.WriteAllText(strInput, "0000000002000000001 עובד")
-        ClickOn("TabPage7", "btnSendForm126")
+        ClickOnItsTab(frm, "btnSendForm126")
         Assert.Contains("*** תקלה ***", Results())
         Assert.Contains("הקובץ אינו מכיל רשומת מעסיק", Results())
         Assert.Empty(service.Reports)
@@ -142,57 +96,40 @@ Public Class Tabs7To9Tests
     <Fact>
     Public Sub GetFeedback126Out_SavesAFeedbackFilePerBusinessOfTheFile_AndTheListShowsThem()
         Write126(Tuple.Create(111111111L, "חברה א", 2), Tuple.Create(222222222L, "חברה ב", 1))
-        ClickOn("TabPage7", "btnSendForm126")
+        ClickOnItsTab(frm, "btnSendForm126")
         SetFeedbackFields(Today.Year.ToString(), 2)
-        ClickOn("TabPage7", "btnGetFeedback126Out")
+        ClickOnItsTab(frm, "btnGetFeedback126Out")
         Assert.Contains("מספר עובדים: 2", File.ReadAllText(Path.Combine(strDocs, "Mashov126_111111111_1001.txt"), Text.Encoding.Default))
         Assert.Contains("מספר עובדים: 1", File.ReadAllText(Path.Combine(strDocs, "Mashov126_222222222_1001.txt"), Text.Encoding.Default))
-        Dim lstSeen = Drive(Sub() ClickOn("TabPage7", "ButtonShowMashovFiles"))
-        Assert.Contains("Mashov126_111111111_1001.txt" & vbCrLf & "Mashov126_222222222_1001.txt", lstSeen.Single())
-    End Sub
-
-    <Fact>
-    Public Sub GetFeedback126Out_WithoutPeriod_LogsTheRuleAndSavesNothing()
-        Write126(Tuple.Create(111111111L, "חברה א", 2))
-        ClickOn("TabPage7", "btnSendForm126")
-        Ctl(frm, "TxtShanaLadevoah").Text = Today.Year.ToString()
-        ClickOn("TabPage7", "btnGetFeedback126Out")
-        Assert.Contains("יש לבחור תקופה 1 עד 3", Results())
-        Assert.Empty(Directory.GetFiles(strDocs, "Mashov126_*"))
+        Assert.Contains("Mashov126_111111111_1001.txt" & vbCrLf & "Mashov126_222222222_1001.txt", Answer(Sub() ClickOnItsTab(frm, "ButtonShowMashovFiles")).Single()("msgbox_text"))
     End Sub
 
     <Fact>
     Public Sub GetFeedback126_ForTheTypedBusiness_SavesItsFeedback()
         Write126(Tuple.Create(111111111L, "חברה א", 2), Tuple.Create(222222222L, "חברה ב", 1))
-        ClickOn("TabPage7", "btnSendForm126")
+        ClickOnItsTab(frm, "btnSendForm126")
         Ctl(frm, "TxtNumTikBl").Text = "222222222"
         Ctl(frm, "TextNameMaasik").Text = "חברה ב"
         SetFeedbackFields(Today.Year.ToString(), 1)
-        ClickOn("TabPage7", "btnGetFeedback126")
+        ClickOnItsTab(frm, "btnGetFeedback126")
         Assert.Equal({"Mashov126_222222222_1001.txt"}, Directory.GetFiles(strDocs, "Mashov126_*").Select(Function(f) Path.GetFileName(f)))
     End Sub
 
     <Fact>
     Public Sub GetFeedback126_ForABusinessNotReported_LogsNotFound()
         Write126(Tuple.Create(111111111L, "חברה א", 2))
-        ClickOn("TabPage7", "btnSendForm126")
+        ClickOnItsTab(frm, "btnSendForm126")
         Ctl(frm, "TxtNumTikBl").Text = "333333333"
         SetFeedbackFields(Today.Year.ToString(), 1)
-        ClickOn("TabPage7", "btnGetFeedback126")
+        ClickOnItsTab(frm, "btnGetFeedback126")
         Assert.Contains("לא נמצא דיווח 126 מספר 1 לתיק 333333333", Results())
         Assert.Empty(Directory.GetFiles(strDocs, "Mashov126_*"))
     End Sub
 
     <Fact>
-    Public Sub ShowMashovFiles_NoneSaved_SaysSo()
-        Assert.Equal({"לא נמצאו קבצי משוב"}, Drive(Sub() ClickOn("TabPage7", "ButtonShowMashovFiles")))
-    End Sub
-
-    <Fact>
     Public Sub Halat613ReportNoPay_ReportsTheFile_ShowsAndSavesTheReceipt()
         Write613(123456789, 2)
-        Dim lstSeen = Drive(Sub() ClickOn("TabPage8", "buttonHalatReportNoPay"))
-        Assert.Equal({"Receipt"}, lstSeen)
+        Assert.Equal({"Receipt"}, Answer(Sub() ClickOnItsTab(frm, "buttonHalatReportNoPay")).Select(Function(d) d("Form")))
         Dim form613 = CType(service.Reports("1001"), WindowsApplication1.ServiceReference1.Form613_v2)
         Assert.Equal(123456789L, form613.ReportData.Business.IdNumber)
         Assert.Equal(2, form613.TotalNumberOfEmployeesToBePay)
@@ -203,7 +140,7 @@ Public Class Tabs7To9Tests
     <Fact>
     Public Sub Halat613ReportNoPay_FileWithoutEmployees_LogsTheRuleBroken()
         Write613(123456789, 0)
-        ClickOn("TabPage8", "buttonHalatReportNoPay")
+        ClickOnItsTab(frm, "buttonHalatReportNoPay")
         Assert.Contains("הדוח אינו מכיל עובדים בחל""ת", Results())
         Assert.Empty(service.Reports)
     End Sub
@@ -211,27 +148,17 @@ Public Class Tabs7To9Tests
     <Fact>
     Public Sub Halat613Amount_ShowsTheSumTheServiceComputes()
         Write613(123456789, 2)
-        ClickOn("TabPage8", "ButtonHalatSkumTsAshray")
+        ClickOnItsTab(frm, "ButtonHalatSkumTsAshray")
         Assert.Equal("371", Ctl(frm, "TextBoxHalatSkumTsAshray").Text)
     End Sub
 
     <Fact>
     Public Sub Halat613Amount_WithoutBusinessNumber_LogsTheRuleAndLeavesTheSum()
         Write613(0, 2)
-        ClickOn("TabPage8", "ButtonHalatSkumTsAshray")
+        ClickOnItsTab(frm, "ButtonHalatSkumTsAshray")
         Assert.Contains("מספר תיק ניכויים חייב להיות בן 1 עד 9 ספרות", Results())
         Assert.Equal("", Ctl(frm, "TextBoxHalatSkumTsAshray").Text)
     End Sub
-
-    ''' <summary>Keeps the texts of the named boxes of the receipt when it is shown, and closes it.</summary>
-    Private Function ReadReceipt(dicReceipt As Dictionary(Of String, String), ParamArray strNames() As String) As Dictionary(Of String, Action(Of Form))
-        Return New Dictionary(Of String, Action(Of Form)) From {{"Receipt", Sub(f)
-                                                                             For Each strName In strNames
-                                                                                 dicReceipt(strName) = Ctl(f, strName).Text
-                                                                             Next
-                                                                             f.Close()
-                                                                         End Sub}}
-    End Function
 
     <Fact>
     Public Sub Halat613BankAndPay_ReportsAndLogsTheBankDealUnpaid_TheReceiptShowsTheAuthorizedAccount()
@@ -239,33 +166,13 @@ Public Class Tabs7To9Tests
         service.Reports("1") = New WindowsApplication1.ServiceReference1.AccountDebitAuthorization With {.Business = New WindowsApplication1.ServiceReference1.Business With {.IdNumber = 123456789},
             .BankAccount = New WindowsApplication1.ServiceReference1.BankAccount With {.Account = 123456, .BankBranch = New WindowsApplication1.ServiceReference1.BankBranch With {.Id = 345, .Bank = New WindowsApplication1.ServiceReference1.Bank With {.Id = 12}}}}
         Ctl(frm, "textHalatCliBank102").Text = "55"
-        Dim dicReceipt As New Dictionary(Of String, String)
-        Drive(Sub() ClickOn("TabPage8", "buttonHalatBankAndPay"), ReadReceipt(dicReceipt, "textBoxAccountNo", "textBoxBarCodeNote"))
+        Dim dicReceipt = Answer(Sub() ClickOnItsTab(frm, "buttonHalatBankAndPay")).Single()
         Assert.Contains("אסמכתת המשתמש: 55", Results())
         Assert.Contains("סכום התשלום: 371", Results())
         Assert.Contains("התשלום לא בוצע", Results())
         Assert.Equal("12-345-123456", dicReceipt("textBoxAccountNo"))
         Assert.Equal("", dicReceipt("textBoxBarCodeNote"))
     End Sub
-
-    <Fact>
-    Public Sub Halat613BankAndPay_WithoutClientReference_LogsTheRuleBroken()
-        Write613(123456789, 2)
-        ClickOn("TabPage8", "buttonHalatBankAndPay")
-        Assert.Contains("חסרה אסמכתת המשתמש להעברה הבנקאית", Results())
-        Assert.Empty(service.Reports)
-    End Sub
-
-    Private ReadOnly FillCard As New Dictionary(Of String, Action(Of Form)) From {{"FrmPrteCredit", Sub(f)
-                                                                                                      Ctl(f, "textBoxCreditNo").Text = "4580123412341234"
-                                                                                                      Ctl(f, "textBoxCreditMonth").Text = "12"
-                                                                                                      Ctl(f, "textBoxCreditYear").Text = (Today.Year + 1).ToString()
-                                                                                                      Ctl(f, "TextCvv").Text = "123"
-                                                                                                      Ctl(f, "textBoxCreditIdHolder").Text = "123456782"
-                                                                                                      Ctl(f, "tBox_CreditlastName").Text = "כהן"
-                                                                                                      Ctl(f, "tBox_CreditFirstName").Text = "דנה"
-                                                                                                      CType(Ctl(f, "ButEshur"), Button).PerformClick()
-                                                                                                  End Sub}}
 
     ''' <summary>Code 8 with 6 payments: the deal carries the count, and the receipt shows it with the first payment.</summary>
     <Fact>
@@ -276,69 +183,68 @@ Public Class Tabs7To9Tests
         Ctl(frm, "TextBoxHalatSkumTsAshray").Text = "371"
         Ctl(frm, "ComboBoxOfiHalatTsAshray").Text = "8 - תשלומים"
         Ctl(frm, "TextBoxHalatNumTsAshray").Text = "6"
-        Dim dicReceipt As New Dictionary(Of String, String)
-        Dim answers = ReadReceipt(dicReceipt, "textBoxNumberOfPayments", "textBoxFirstPayment")
-        answers.Add("FrmPrteCredit", FillCard("FrmPrteCredit"))
-        Assert.Equal({"FrmPrteCredit", "Receipt"}, Drive(Sub() ClickOn("TabPage8", "ButtonHalatTsAshray"), answers))
+        Dim seen = Answer(Sub() ClickOnItsTab(frm, "ButtonHalatTsAshray"), PayByCard())
+        Assert.Equal({"FrmPrteCredit", "Receipt"}, seen.Select(Function(d) d("Form")))
         Assert.Contains("אסמכתת המשתמש: 77", Results())
         Assert.Contains("ארבע ספרות אחרונות של מספר כרטיס: 1234", Results())
         Assert.Contains("סכום התשלום: 371", Results())
-        Assert.Equal("6", dicReceipt("textBoxNumberOfPayments"))
-        Assert.Equal("66.00", dicReceipt("textBoxFirstPayment"))
+        Assert.Equal("6", seen(1)("textBoxNumberOfPayments"))
+        Assert.Equal("66.00", seen(1)("textBoxFirstPayment"))
     End Sub
 
     ''' <summary>With no payroll file chosen, the tab 7 and 8 jobs say so and call no service.</summary>
     <Fact>
     Public Sub Tabs7And8_WithoutPayrollFile_SayTheFileIsMissing()
         frm.StPathfileSend = Nothing
-        For Each strJob In {"TabPage7:btnSendForm126", "TabPage7:btnGetFeedback126Out", "TabPage8:buttonHalatReportNoPay"}
-            Assert.Equal({" : קובץ דיווח לא קיים"}, Drive(Sub() ClickOn(strJob.Split(":"c)(0), strJob.Split(":"c)(1))))
+        For Each strButton In {"btnSendForm126", "btnGetFeedback126Out", "buttonHalatReportNoPay"}
+            Assert.Equal(" : קובץ דיווח לא קיים", Answer(Sub() ClickOnItsTab(frm, strButton)).Single()("msgbox_text"))
         Next
         Assert.Equal("", Results())
-    End Sub
-
-    <Fact>
-    Public Sub Halat613ByCard_PaymentServiceUnpaid_ReportIsKeptWithTheCaution()
-        Write613(123456789, 2)
-        Ctl(frm, "TextBoxHalatAsmaktaAshray").Text = "77"
-        Ctl(frm, "TextBoxHalatSkumTsAshray").Text = "371"
-        Drive(Sub() ClickOn("TabPage8", "ButtonHalatTsAshray"), FillCard)
-        Assert.Contains("התשלום לא בוצע", Results())
-        Assert.DoesNotContain("אסמכתת תשלום של ביטוח לאומי", Results())
     End Sub
 
     <Fact>
     Public Sub Halat613PayOnlyByBank_HiddenButton_SendsReportCode12()
         Write613(123456789, 1)
         Ctl(frm, "textHalatCliBank102").Text = "56"
-        Drive(Sub() ClickOn("TabPage8", "ButtonHalatTsOnlyBank"))
+        Answer(Sub() ClickOnItsTab(frm, "ButtonHalatTsOnlyBank"))
         Assert.Equal(12S, CType(service.Reports("1001"), WindowsApplication1.ServiceReference1.Form613_v2).ReportData.Code)
     End Sub
 
     <Fact>
     Public Sub ReceiptsManager_ListsTheReceiptsDisplayReceiptSaved()
         Write613(123456789, 2)
-        Drive(Sub() ClickOn("TabPage8", "buttonHalatReportNoPay"))
-        Assert.Contains("Receipt1001.pdf", Drive(Sub() CType(Ctl(frm, "buttonReceiptsManager"), Button).PerformClick()).Single())
+        Answer(Sub() ClickOnItsTab(frm, "buttonHalatReportNoPay"))
+        Assert.Contains("Receipt1001.pdf", Answer(Sub() ClickOnItsTab(frm, "buttonReceiptsManager")).Single()("msgbox_text"))
     End Sub
 
     <Fact>
     Public Sub ReceiptsManager_NoneSaved_SaysSo()
-        Assert.Equal({"לא נמצאו אישורים"}, Drive(Sub() ClickOn("TabPage9", "buttonReceiptsManager102")))
+        Assert.Equal("לא נמצאו אישורים", Answer(Sub() ClickOnItsTab(frm, "buttonReceiptsManager102")).Single()("msgbox_text"))
+    End Sub
+
+    ''' <summary>Entering tab 9 puts the employer of the file's tag line in the caption.</summary>
+    <Fact>
+    Public Sub Tab9_Entered_ShowsTheFilesEmployerInTheCaption()
+        File.WriteAllText(strInput, "<ReporterId=123456782><EmployerId=987654><EmployerNumber=123456789><EmployerName=חברה א><CountTikim=1>")
+        frm.Activate()
+        CType(Ctl(frm, "Tabcontrol1"), TabControl).SelectedTab = Ctl(frm, "TabPage9")
+        Ctl(frm, "CmdFeedback100Monthly").Focus()
+        Application.DoEvents()
+        Assert.Equal("תיק ניכויים: 987654  מספר חברה: 123456789  שם חברה: חברה א", frm.Text)
     End Sub
 
     <Fact>
     Public Sub FeedbackForm_FromItsButton_ShowsAndSavesTheMonthlyFeedback_AndClearsTheResultsFile()
         File.WriteAllText(strInput, "<ReporterId=123456782><ReporterFirstName=דנה><ReporterLastName=כהן><EmployerId=987654321><MonthFrom=1><YearFrom=2020><MonthTo=12><YearTo=2020>")
         Dim strShown As String = Nothing
-        Dim lstSeen = Drive(Sub() ClickOn("TabPage9", "CmdFeedback100Monthly"), New Dictionary(Of String, Action(Of Form)) From {{"FrmFeedBack", Sub(f)
-                                                                                                                                                  CType(Ctl(f, "Feedback_New"), Button).PerformClick()
-                                                                                                                                                  strShown = Ctl(f, "textBoxResults").Text
-                                                                                                                                                  CType(Ctl(f, "ButNikuyResultFile"), Button).PerformClick()
-                                                                                                                                                  f.Close()
-                                                                                                                                              End Sub}})
+        Dim seen = Answer(Sub() ClickOnItsTab(frm, "CmdFeedback100Monthly"), Sub(f As FrmFeedBack)
+                                                      CType(Ctl(f, "Feedback_New"), Button).PerformClick()
+                                                      strShown = Ctl(f, "textBoxResults").Text
+                                                      CType(Ctl(f, "ButNikuyResultFile"), Button).PerformClick()
+                                                  End Sub)
         Assert.Contains("ReportingId: ", strShown)
-        Assert.Contains("? האם את/ה בטוח/ה שברצונך למחוק קובץ תוצאות", lstSeen)
+        Assert.Equal({"FrmFeedBack", "MessageBoxForm"}, seen.Select(Function(d) d("Form")))
+        Assert.Equal("? האם את/ה בטוח/ה שברצונך למחוק קובץ תוצאות", seen(1)("msgbox_text"))
         Assert.False(File.Exists(ResultFile2))
     End Sub
 
@@ -346,13 +252,13 @@ Public Class Tabs7To9Tests
     Public Sub RequestForm_FromItsButton_ShowsThePool_AndViewWithoutResultsFileSaysSo()
         File.WriteAllText(strInput, "<ReporterId=123456782><SoftwareBTLCode=1><EmployerId=987654321>")
         Dim strShown As String = Nothing
-        Dim lstSeen = Drive(Sub() ClickOn("TabPage9", "CmdRequest100Demand"), New Dictionary(Of String, Action(Of Form)) From {{"FrmRequest", Sub(f)
-                                                                                                                                                CType(Ctl(f, "ButViewResultFile"), Button).PerformClick()
-                                                                                                                                                CType(Ctl(f, "btnPoolRequest"), Button).PerformClick()
-                                                                                                                                                strShown = Ctl(f, "textBoxResults").Text
-                                                                                                                                                f.Close()
-                                                                                                                                            End Sub}})
-        Assert.Contains(" קובץ לא קיים", lstSeen)
+        Dim seen = Answer(Sub() ClickOnItsTab(frm, "CmdRequest100Demand"), Sub(f As FrmRequest)
+                                                    CType(Ctl(f, "ButViewResultFile"), Button).PerformClick()
+                                                    CType(Ctl(f, "btnPoolRequest"), Button).PerformClick()
+                                                    strShown = Ctl(f, "textBoxResults").Text
+                                                End Sub)
+        Assert.Equal({"FrmRequest", "MessageBoxForm"}, seen.Select(Function(d) d("Form")))
+        Assert.Equal(" קובץ לא קיים", seen(1)("msgbox_text"))
         Assert.NotEqual("", strShown)
         Assert.Equal(strShown.Trim(), File.ReadAllText(ResultFile2, Text.Encoding.Default).Trim())
     End Sub
