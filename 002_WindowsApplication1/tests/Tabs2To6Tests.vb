@@ -31,6 +31,14 @@ Public Class Tabs2To6Tests
         Return frm
     End Function
 
+    ''' <summary>Clicks a wage form's buttons in turn; the text of its results box after each.</summary>
+    Private Shared Function ResultsAfter(dlg As Form, ParamArray strButtons() As String) As String()
+        Return strButtons.Select(Function(strButton)
+                                     CType(Ctl(dlg, strButton), Button).PerformClick()
+                                     Return Ctl(dlg, "textBoxResults").Text
+                                 End Function).ToArray()
+    End Function
+
     ''' <summary>Report 659 checked only (the receipt says so, nothing is kept), then filed (kept under the receipt's reference).</summary>
     <Fact>
     Public Sub Credits659_CheckedOnlyThenFiled_EachShowsItsReceipt()
@@ -120,23 +128,15 @@ Public Class Tabs2To6Tests
         Using StartService(service)
             Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll><SoftwareUserId=user>" & vbCrLf &
                                "TYPE=101" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=5" & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
-            Dim strHello As String = Nothing, strChecked As String = Nothing, strReported As String = Nothing
+            Dim results() As String = Nothing
             Dim seen = Answer(Sub() ClickOnItsTab(frm, "ButtonWage"),
-                              Sub(dlg As FormWageTest)
-                                  CType(Ctl(dlg, "btnHello"), Button).PerformClick()
-                                  strHello = Ctl(dlg, "textBoxResults").Text
-                                  CType(Ctl(dlg, "ButtonChkReport100Monthly"), Button).PerformClick()
-                                  strChecked = Ctl(dlg, "textBoxResults").Text
-                                  CType(Ctl(dlg, "btnReportMonthly"), Button).PerformClick()
-                                  strReported = Ctl(dlg, "textBoxResults").Text
-                                  CType(Ctl(dlg, "Feedback_New"), Button).PerformClick()
-                              End Sub)
+                              Sub(dlg As FormWageTest) results = ResultsAfter(dlg, "btnHello", "ButtonChkReport100Monthly", "btnReportMonthly", "Feedback_New"))
 
             Assert.Equal("FormWageTest", seen.Single()("Form"))
-            Assert.Contains("Hello from BTL", strHello)
-            Assert.Contains("ReportingId: " & vbCrLf, strChecked)
-            Assert.Contains("ReportingId: 1", strReported)
-            Assert.Contains("התקבל בדיווח 1", seen.Single()("textBoxResults"))
+            Assert.Contains("Hello from BTL", results(0))
+            Assert.Contains("ReportingId: " & vbCrLf, results(1))
+            Assert.Contains("ReportingId: 1", results(2))
+            Assert.Contains("התקבל בדיווח 1", results(3))
             Assert.Equal(1, service.Reports.Count)
         End Using
     End Sub
@@ -271,25 +271,17 @@ Public Class Tabs2To6Tests
             File.Delete(strRequests)
             Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll><SoftwareUserId=user>" & vbCrLf &
                                "TYPE=100" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=5" & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
-            Dim strHello As String = Nothing, strPool As String = Nothing, strReported As String = Nothing
+            Dim results() As String = Nothing
             Dim seen = Answer(Sub() ClickOnItsTab(frm, "ButtonT100Demand"),
-                              Sub(dlg As Form100_21)
-                                  CType(Ctl(dlg, "btnHello"), Button).PerformClick()
-                                  strHello = Ctl(dlg, "textBoxResults").Text
-                                  CType(Ctl(dlg, "btnPoolRequest"), Button).PerformClick()
-                                  strPool = Ctl(dlg, "textBoxResults").Text
-                                  CType(Ctl(dlg, "btnReportT100"), Button).PerformClick()
-                                  strReported = Ctl(dlg, "textBoxResults").Text
-                                  CType(Ctl(dlg, "btnPoolRequest"), Button).PerformClick()
-                              End Sub)
+                              Sub(dlg As Form100_21) results = ResultsAfter(dlg, "btnHello", "btnPoolRequest", "btnReportT100", "btnPoolRequest"))
 
             Assert.Equal("Form100_21", seen.Single()("Form"))
-            Assert.Contains("Hello from BTL", strHello)
-            Assert.Contains("WorkerId: 12345678", strPool)
-            Assert.Contains("FromDate: 01/05/2024", strPool)
-            Assert.Contains("ReportingId: 1", strReported)
+            Assert.Contains("Hello from BTL", results(0))
+            Assert.Contains("WorkerId: 12345678", results(1))
+            Assert.Contains("FromDate: 01/05/2024", results(1))
+            Assert.Contains("ReportingId: 1", results(2))
             Assert.Equal(1, service.Reports.Count)
-            Assert.DoesNotContain("WorkerId: 12345678", seen.Single()("textBoxResults"))
+            Assert.DoesNotContain("WorkerId: 12345678", results(3))
         End Using
     End Sub
 
