@@ -182,10 +182,7 @@ Partial Public Class FrmDev102BL
                     DisplayErrFrm(reportReference.ErrorInfo, form613.ReportData)
                     Exit Try
                 End If
-                DisplayReportRef(reportReference, form613.ReportData)
-                If reportReference.BankDeal IsNot Nothing Then DisplayBankRef(reportReference)
-                If reportReference.CreditDeal IsNot Nothing Then DisplayCreditRef(reportReference)
-                DisplayReceipt(reportReference, form613.ReportData)
+                DisplayFiledReport(reportReference, form613.ReportData)
             End Using
         Catch ex As FaultException(Of ValidationFault)
             DisplayErrorInfo(AssignErrorToErrorInfo(ex.Detail), Nothing)

@@ -131,7 +131,7 @@ Partial Public Class FrmDev102BL
             setText("textBoxBankPayment", reportReference.BankDeal.Payment.ToString("#,##0.00"))
             setText("textBoxBankPaymentDate", reportReference.BankDeal.PaymentDate.ToString("dd/MM/yyyy HH:mm:ss"))
             Dim account As BankAccount = reportReference.BankDeal.DebitBankAccount
-            setText("textBoxAccountNo", If(account Is Nothing, "", String.Format("{0}-{1}-{2}", account.BankBranch.Bank.Id, account.BankBranch.Id, account.Account)))
+            setText("textBoxAccountNo", String.Format("{0}-{1}-{2}", account.BankBranch.Bank.Id, account.BankBranch.Id, account.Account))
         End If
 
         setText("textBoxReceiptFileName", "")

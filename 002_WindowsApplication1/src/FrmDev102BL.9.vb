@@ -134,6 +134,22 @@ Partial Public Class FrmDev102BL
     End Function
 
     ''' <summary>
+    ''' Logs a filed report and its payment; a deal the service did not carry out says so in its ErrorInfo, and is
+    ''' logged and shown instead. The receipt ends it.
+    ''' </summary>
+    Private Sub DisplayFiledReport(ByVal reportReference As ReportReference, ByVal reportData As ReportData)
+        DisplayReportRef(reportReference, reportData)
+        If reportReference.BankDeal IsNot Nothing AndAlso Not reportReference.BankDeal.ErrorInfo.Exists Then DisplayBankRef(reportReference)
+        If reportReference.CreditDeal IsNot Nothing Then DisplayCreditRef(reportReference)
+        Dim dealError As ErrorInfo = If(reportReference.BankDeal IsNot Nothing, reportReference.BankDeal.ErrorInfo, If(reportReference.CreditDeal IsNot Nothing, reportReference.CreditDeal.ErrorInfo, Nothing))
+        If dealError IsNot Nothing AndAlso dealError.Exists Then
+            DisplayErrFrm(dealError, reportData)
+            DisplayErrorInfo(dealError, Nothing)
+        End If
+        DisplayReceipt(reportReference, reportData)
+    End Sub
+
+    ''' <summary>
     ''' The card typed in FrmPrteCredit, with its holder.
     ''' </summary>
     Private Shared Function CreditCardOf(ByVal frmCredit As FrmPrteCredit) As CreditCard
@@ -255,16 +271,7 @@ Partial Public Class FrmDev102BL
                 DisplayErrorInfo(reportReference.ErrorInfo, Nothing)
                 Exit Sub
             End If
-            DisplayReportRef(reportReference, reportData)
-            If reportReference.BankDeal IsNot Nothing AndAlso Not reportReference.BankDeal.ErrorInfo.Exists Then DisplayBankRef(reportReference)
-            If reportReference.CreditDeal IsNot Nothing Then DisplayCreditRef(reportReference)
-            ' A deal the service did not carry out says so in its ErrorInfo: it is logged and shown.
-            Dim dealError As ErrorInfo = If(reportReference.BankDeal IsNot Nothing, reportReference.BankDeal.ErrorInfo, If(reportReference.CreditDeal IsNot Nothing, reportReference.CreditDeal.ErrorInfo, Nothing))
-            If dealError IsNot Nothing AndAlso dealError.Exists Then
-                DisplayErrFrm(dealError, reportData)
-                DisplayErrorInfo(dealError, Nothing)
-            End If
-            If creditDeal IsNot Nothing Then DisplayReceipt(reportReference, reportData)
+            DisplayFiledReport(reportReference, reportData)
 
         Catch ex As FaultException(Of ValidationFault)
             DisplayErrorInfo(AssignErrorToErrorInfo(ex.Detail), Nothing)

@@ -74,7 +74,7 @@ Module Module1
     ''' Fixed once, when the module is first used, from the user's Documents folder. Every Display
     ''' method that logs appends to this one file.
     ''' </summary>
-    Public FileResult As String = mydocpath & "FileResult.Txt"
+    Public FileResult As String = mydocpath & "\FileResult.Txt"
     Public DevoahCredit As String = ""
     Public ApplicationExecutablePath As String = ""
     Public DevKind As String = ""

@@ -61,6 +61,7 @@ Public Class MainFormTests
         Try
             Answer(Sub() CType(Ctl(frm, "ButPath102File"), Button).PerformClick(), Sub(dlg As Form) ChooseFile(DialogOf(dlg), stFile))
             Assert.Equal(stFile, frm.StPathfileSend)
+            Assert.Equal(stFile, GetType(FrmDev102BL).Assembly.GetType("WindowsApplication1.Module1").GetField("StPathfileSend2").GetValue(Nothing))
             Assert.Equal(stFile, Ctl(frm, "TxtPath102File").Text)
 
             Dim seen = Answer(Sub() CType(Ctl(frm, "ButNikuySkrFile"), Button).PerformClick())

@@ -75,7 +75,7 @@ Public Class Report102Tests
     <InlineData("button10", "102")>
     <InlineData("button21", "612")>
     Public Sub ReportWithoutPayment_KeepsReportAndLogsReference(strButton As String, strType As String)
-        Assert.Empty(Answer(Sub() Click(strButton, SampleFile(strType))))
+        Assert.Equal({"Receipt"}, Answer(Sub() Click(strButton, SampleFile(strType))).Select(Function(d) d("Form")))
         Dim kept = service.Reports.Single()
         Assert.Equal(11, CObj(kept.Value).ReportData.Month)
         Assert.Contains("אסמכתת דיווח של ביטוח לאומי" & vbCrLf & kept.Key, ResultLog())
@@ -84,11 +84,12 @@ Public Class Report102Tests
     <Theory>
     <InlineData("button9", "102", "4800")>
     <InlineData("button22", "612", "1750")>
-    Public Sub ReportAndPayByBank_LogsBankPayment(strButton As String, strType As String, strAmount As String)
+    Public Sub ReportAndPayByBank_LogsBankPayment_TheReceiptShowsTheFilesAccount(strButton As String, strType As String, strAmount As String)
         service.PaymentsPaid = True
         Ctl(frm, "textToPay" & strType).Text = strAmount
         Ctl(frm, "textCliBank" & strType).Text = "77"
-        Assert.Empty(Answer(Sub() Click(strButton, SampleFile(strType))))
+        Dim dicReceipt = Answer(Sub() Click(strButton, SampleFile(strType))).Single()
+        Assert.Equal("12-345-123456", dicReceipt("textBoxAccountNo"))
         Dim strLog = ResultLog()
         Assert.Contains(service.Reports.Single().Key, strLog)
         Assert.Contains("אסמכתת המשתמש: 77", strLog)
@@ -176,7 +177,8 @@ Public Class Report102Tests
     Public Sub UnpaidBankPayment_IsShownAndLogged()
         Ctl(frm, "textToPay102").Text = "4800"
         Dim seen = Answer(Sub() Click("button9", SampleFile("102")))
-        Assert.Contains("התשלום לא בוצע", seen.Single()("textBoxDescription"))
+        Assert.Equal({"ErrorForm", "Receipt"}, seen.Select(Function(d) d("Form")))
+        Assert.Contains("התשלום לא בוצע", seen(0)("textBoxDescription"))
         Assert.Single(service.Reports)
         Assert.DoesNotContain("ארבע ספרות אחרונות של מספר חשבון", ResultLog())
     End Sub

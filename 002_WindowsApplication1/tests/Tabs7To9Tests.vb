@@ -59,6 +59,12 @@ Public Class Tabs7To9Tests
         File.WriteAllLines(strInput, lstLines, Text.Encoding.Default)
     End Sub
 
+    ''' <summary>The service keeps a debit authorization of business 123456789's account 12-345-123456.</summary>
+    Private Sub AuthorizeDebit()
+        service.Reports("1") = New WindowsApplication1.ServiceReference1.AccountDebitAuthorization With {.Business = New WindowsApplication1.ServiceReference1.Business With {.IdNumber = 123456789},
+            .BankAccount = New WindowsApplication1.ServiceReference1.BankAccount With {.Account = 123456, .BankBranch = New WindowsApplication1.ServiceReference1.BankBranch With {.Id = 345, .Bank = New WindowsApplication1.ServiceReference1.Bank With {.Id = 12}}}}
+    End Sub
+
     ''' <summary>A 613 file: the first line at FrmPrteCredit's offsets, then one line per employee on unpaid leave.</summary>
     Private Sub Write613(lngBusiness As Long, intEmployees As Integer)
         Dim strFirst = Space(256) & "00098765432" & "00000000001" & lngBusiness.ToString("00000000000") & "1234567".PadRight(13) & Space(10) & "חברת חלת".PadRight(40)
@@ -163,13 +169,15 @@ Public Class Tabs7To9Tests
     <Fact>
     Public Sub Halat613BankAndPay_ReportsAndLogsTheBankDealUnpaid_TheReceiptShowsTheAuthorizedAccount()
         Write613(123456789, 2)
-        service.Reports("1") = New WindowsApplication1.ServiceReference1.AccountDebitAuthorization With {.Business = New WindowsApplication1.ServiceReference1.Business With {.IdNumber = 123456789},
-            .BankAccount = New WindowsApplication1.ServiceReference1.BankAccount With {.Account = 123456, .BankBranch = New WindowsApplication1.ServiceReference1.BankBranch With {.Id = 345, .Bank = New WindowsApplication1.ServiceReference1.Bank With {.Id = 12}}}}
+        AuthorizeDebit()
         Ctl(frm, "textHalatCliBank102").Text = "55"
-        Dim dicReceipt = Answer(Sub() ClickOnItsTab(frm, "buttonHalatBankAndPay")).Single()
-        Assert.Contains("אסמכתת המשתמש: 55", Results())
-        Assert.Contains("סכום התשלום: 371", Results())
-        Assert.Contains("התשלום לא בוצע", Results())
+        Dim seen = Answer(Sub() ClickOnItsTab(frm, "buttonHalatBankAndPay"))
+        Assert.Equal({"ErrorForm", "Receipt"}, seen.Select(Function(d) d("Form")))
+        Assert.Contains("*** תקלה ***", Results())
+        Assert.Contains("Description: התשלום לא בוצע", Results())
+        Assert.DoesNotContain("אסמכתת המשתמש: 55", Results())
+        Dim dicReceipt = seen(1)
+        Assert.Equal("371.00", dicReceipt("textBoxBankPayment"))
         Assert.Equal("12-345-123456", dicReceipt("textBoxAccountNo"))
         Assert.Equal("", dicReceipt("textBoxBarCodeNote"))
     End Sub
@@ -205,6 +213,7 @@ Public Class Tabs7To9Tests
     <Fact>
     Public Sub Halat613PayOnlyByBank_HiddenButton_SendsReportCode12()
         Write613(123456789, 1)
+        AuthorizeDebit()
         Ctl(frm, "textHalatCliBank102").Text = "56"
         Answer(Sub() ClickOnItsTab(frm, "ButtonHalatTsOnlyBank"))
         Assert.Equal(12S, CType(service.Reports("1001"), WindowsApplication1.ServiceReference1.Form613_v2).ReportData.Code)

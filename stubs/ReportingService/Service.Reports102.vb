@@ -40,7 +40,7 @@ Partial Public Class Service
     Private Function Filed(strForm As String, report As Object, strBroken As String, lngAmount As Long,
                            bankDeal As ServiceReference1.BankDeal, creditDeal As ServiceReference1.CreditDeal) As ServiceReference1.ReportReference
         Dim answer As New ServiceReference1.ReportReference With {.FormName = strForm, .DebitAmount = lngAmount, .ReportDateTime = Now}
-        If strBroken Is Nothing AndAlso bankDeal IsNot Nothing Then strBroken = If(bankDeal.DebitBankAccount Is Nothing, "חסר חשבון בנק לחיוב", AccountBroken(bankDeal.DebitBankAccount))
+        If strBroken Is Nothing AndAlso bankDeal IsNot Nothing Then strBroken = DebitAccountBroken(bankDeal)
         If strBroken Is Nothing AndAlso creditDeal IsNot Nothing Then strBroken = DealBroken(creditDeal)
         answer.ErrorInfo = Checked(strBroken)
         If strBroken IsNot Nothing Then Return answer

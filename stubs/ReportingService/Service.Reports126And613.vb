@@ -98,7 +98,7 @@ Partial Public Class Service
 
     ''' <summary>
     ''' The bank debit is a billing service: unpaid unless a test has set PaymentsPaid. The account debited is the one of
-    ''' the business's latest debit authorization, when there is one.
+    ''' the business's latest debit authorization; with none, the report is refused.
     ''' </summary>
     Public Function Report613_v2AndPayByBank(ByVal btlUser As ServiceReference1.BTLUser, ByVal form613_v2 As ServiceReference1.Form613_v2, ByVal bankDeal As ServiceReference1.BankDeal) As ServiceReference1.ReportReference Implements ServiceReference1.IService.Report613_v2AndPayByBank
         Dim check = Check613(form613_v2)
@@ -106,6 +106,8 @@ Partial Public Class Service
         If bankDeal.ClientReference <= 0 Then Return New ServiceReference1.ReportReference With {.FormName = "613", .ErrorInfo = Checked("חסרה אסמכתת המשתמש להעברה הבנקאית")}
         bankDeal.Payment = check.DebitAmount
         bankDeal.DebitBankAccount = Reports.Values.OfType(Of ServiceReference1.AccountDebitAuthorization).Where(Function(a) a.Business.IdNumber = form613_v2.ReportData.Business.IdNumber).Select(Function(a) a.BankAccount).LastOrDefault()
+        Dim strBroken = DebitAccountBroken(bankDeal)
+        If strBroken IsNot Nothing Then Return New ServiceReference1.ReportReference With {.FormName = "613", .ErrorInfo = Checked(strBroken)}
         bankDeal.ErrorInfo = Checked(If(PaymentsPaid, Nothing, "התשלום לא בוצע: שירות התשלומים אינו זמין"))
         If PaymentsPaid Then
             intLastReference += 1

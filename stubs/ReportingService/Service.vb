@@ -42,8 +42,7 @@ Partial Public Class Service
     ''' CheckExistCreditDeal.
     ''' </summary>
     Public Function Charge(creditDeal As ServiceReference1.CreditDeal, strType As String) As ServiceReference1.CreditDeal
-        Dim strBroken = DealBroken(creditDeal)
-        If strBroken Is Nothing AndAlso creditDeal.Payment <= 0 Then strBroken = "סכום התשלום חייב להיות גדול מאפס"
+        Dim strBroken = If(creditDeal.Payment <= 0, "סכום התשלום חייב להיות גדול מאפס", Nothing)
         If strBroken Is Nothing AndAlso Not PaymentsPaid Then strBroken = "התשלום לא בוצע: שירות התשלומים אינו זמין"
         creditDeal.ErrorInfo = Checked(strBroken)
         If strBroken Is Nothing Then
@@ -83,6 +82,11 @@ Partial Public Class Service
         If intYear * 12 + creditCard.Month < Today.Year * 12 + Today.Month Then Return "תוקף כרטיס האשראי פג"
         If creditCard.CCV < 0 OrElse creditCard.CCV > 999 Then Return "שלוש הספרות בגב הכרטיס אינן תקינות"
         Return Nothing
+    End Function
+
+    ''' <summary>The account a bank deal debits: given, and holding AccountBroken's rules.</summary>
+    Private Shared Function DebitAccountBroken(bankDeal As ServiceReference1.BankDeal) As String
+        Return If(bankDeal.DebitBankAccount Is Nothing, "חסר חשבון בנק לחיוב", AccountBroken(bankDeal.DebitBankAccount))
     End Function
 
     ''' <summary>Requires account, branch and a known bank; fills the bank and branch names.</summary>
