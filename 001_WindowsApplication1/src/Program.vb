@@ -86,7 +86,9 @@ Partial Public Class FrmHizunMvneAhid
         Me.Cursor = Cursors.WaitCursor
 
         Dim strLoadFileName As String = Me.TxtLoadFileName.Text
-        Dim xmlLoadFile As New XmlTextReader(strLoadFileName)
+        Dim xmlLoadFile As XmlTextReader = Nothing
+        Try
+        xmlLoadFile = New XmlTextReader(strLoadFileName)
         ' With no resolver, the reader does not fetch any external DTD or entity the file refers
         ' to.
         xmlLoadFile.XmlResolver = Nothing
@@ -96,11 +98,15 @@ Partial Public Class FrmHizunMvneAhid
             Select Case xmlLoadFile.NodeType
                 Case XmlNodeType.Element
                     If xmlLoadFile.Name = "SUG-MIMSHAK" Then
-                        ' Once set, parentName is never cleared, so every text node after the
-                        ' first SUG-MIMSHAK element is tested, whether or not it is inside that
-                        ' element.
+                        ' parentName is cleared at any other element or end tag, so only text
+                        ' directly inside a SUG-MIMSHAK element is tested.
                         parentName = "SUG-MIMSHAK"
+                    Else
+                        parentName = Nothing
                     End If
+
+                Case XmlNodeType.EndElement
+                    parentName = Nothing
 
                 Case XmlNodeType.Text
                     If parentName = "SUG-MIMSHAK" Then
@@ -130,8 +136,15 @@ Partial Public Class FrmHizunMvneAhid
         End While
 
 
-        ' The cursor is restored only when the loop finishes without an exception.
-        Me.Cursor = Cursors.Default
+        Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is XmlException
+            MessageBox.Show("Cannot read file from disk. Original error: " & ex.Message)
+        Finally
+            If xmlLoadFile IsNot Nothing Then
+                xmlLoadFile.Close()
+            End If
+            ' The cursor is restored whether or not the loop finishes without an exception.
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     '***************************************************************************

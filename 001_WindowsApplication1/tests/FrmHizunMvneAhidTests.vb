@@ -67,9 +67,8 @@ Public Class FrmHizunMvneAhidTests
                       Row("", "קרן פנסיה", "")}, arrLines)
     End Sub
 
-    ''' <summary>No file chosen: the message box is answered by a timer that records its text (Mono's MessageBoxForm keeps it in msgbox_text).</summary>
-    <Fact>
-    Public Sub EmptyName_ShowsMessage_SavesNothing()
+    ''' <summary>The text of the message box that a click shows for the name given (answered by a timer; Mono's MessageBoxForm keeps it in msgbox_text).</summary>
+    Private Shared Function MessageFor(strName As String) As String
         Dim strMsg As String = Nothing
         Using frm As New WindowsApplication1.FrmHizunMvneAhid, tmr As New Timer With {.Interval = 100}
             AddHandler tmr.Tick, Sub()
@@ -79,10 +78,24 @@ Public Class FrmHizunMvneAhidTests
                                      frmMsg.Close()
                                  End Sub
             frm.Show()
+            frm.Controls("TxtLoadFileName").Text = strName
             tmr.Start()
             CType(frm.Controls("ButOpenFile"), Button).PerformClick()
+            Assert.Equal(Cursors.Default, frm.Cursor)
         End Using
-        Assert.Equal("לא בחרת קובץ מתאים", strMsg)
+        Return strMsg
+    End Function
+
+    <Fact>
+    Public Sub EmptyName_ShowsMessage_SavesNothing()
+        Assert.Equal("לא בחרת קובץ מתאים", MessageFor(""))
+        Assert.False(File.Exists(mStrXls))
+    End Sub
+
+    ''' <summary>A typed name of a file that is not there: the read error is shown and the cursor is back.</summary>
+    <Fact>
+    Public Sub MissingFile_ShowsTheReadError_SavesNothing()
+        Assert.StartsWith("Cannot read file from disk.", MessageFor(mStrInput & ".missing"))
         Assert.False(File.Exists(mStrXls))
     End Sub
 End Class
