@@ -28,8 +28,9 @@ Public Class ErrorForm
 
     Private Function CaptureScreen(ByVal sourceX As Integer, ByVal sourceY As Integer, ByVal destX As Integer, ByVal destY As Integer, ByVal regionSize As System.Drawing.Size) As Image
         Dim bitmap As New Bitmap(regionSize.Width, regionSize.Height)
-        Dim g As Graphics = Graphics.FromImage(bitmap)
-        g.CopyFromScreen(sourceX, sourceY, destX, destY, regionSize)
+        Using g As Graphics = Graphics.FromImage(bitmap)
+            g.CopyFromScreen(sourceX, sourceY, destX, destY, regionSize)
+        End Using
         Return bitmap
     End Function
 
@@ -50,6 +51,7 @@ Public Class ErrorForm
         ' viewer.
         p.StartInfo.FileName = tempPdfName
         p.Start()
+        p.Dispose()
 
     End Sub
 
@@ -60,6 +62,7 @@ Public Class ErrorForm
         printButton.Visible = False
         Me.Refresh()
         printButton.Focus()
+        If image IsNot Nothing Then image.Dispose()
         image = CaptureScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size)
         printButton.Visible = True
 
