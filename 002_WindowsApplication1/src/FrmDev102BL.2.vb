@@ -235,8 +235,8 @@ Partial Public Class FrmDev102BL
                             ' are filled.
                             If Not FrmTviaaLmiluiem.dataGridReservePeriod501.Rows(i).Cells("FromDate").Value Is Nothing AndAlso
                                Not FrmTviaaLmiluiem.dataGridReservePeriod501.Rows(i).Cells("ToDate").Value Is Nothing AndAlso
-                               FrmTviaaLmiluiem.dataGridReservePeriod501.Rows(i).Cells("FromDate").Value IsNot CStr("") AndAlso
-                               FrmTviaaLmiluiem.dataGridReservePeriod501.Rows(i).Cells("ToDate").Value IsNot CStr("") Then
+                               FrmTviaaLmiluiem.dataGridReservePeriod501.Rows(i).Cells("FromDate").Value.ToString() <> "" AndAlso
+                               FrmTviaaLmiluiem.dataGridReservePeriod501.Rows(i).Cells("ToDate").Value.ToString() <> "" Then
                                 ' The array grows by one slot for each kept row, and index Count -
                                 ' 1 always addresses the new slot.
                                 Array.Resize(rvp, rvp.Count() + 1)
@@ -329,15 +329,15 @@ Partial Public Class FrmDev102BL
             Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex.Detail), Nothing)
         Catch ex As TimeoutException
-            myService.Close()
+            myService.Abort()
             Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex), Nothing)
         Catch ex As ServiceModel.FaultException
-            myService.Close()
+            myService.Abort()
             Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex), Nothing)
         Catch ex As ServiceModel.CommunicationException
-            myService.Close()
+            myService.Abort()
             Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex), Nothing)
         Catch ex As Exception
@@ -347,7 +347,7 @@ Partial Public Class FrmDev102BL
         Finally
             ' Finally also runs after Exit Sub, so every path ends with the default cursor.
             Cursor = Cursors.Default
-            myService.Close()
+            If myService.State = CommunicationState.Faulted Then myService.Abort() Else myService.Close()
         End Try
     End Sub
     ''' <summary>
@@ -358,6 +358,7 @@ Partial Public Class FrmDev102BL
     Public Sub GetReportValues(wage As Wage, reporter As Reporter, form501 As Form501New, myUser As BTLUser, notebookId As String)
 
         Dim ioFile As New IO.StreamReader(StPathfileSend2, System.Text.Encoding.Default, False, 512)
+        Try
         Dim stLineData As String = Nothing
         Dim sTextMetaData As StringBuilder
         sTextMetaData = New StringBuilder
@@ -420,7 +421,7 @@ Partial Public Class FrmDev102BL
                 ' The metadata buffer is cleared first, so each ReporterId line starts a fresh
                 ' metadata block.
                 FrmTviaaLmiluiem.textBoxMetaData.Text = createMetaDataSring(stLineData, sTextMetaData, wage, reporter, myUser, notebookId)
-            ElseIf stLineData.Substring(0, 8) = "TYPE=100" Then
+            ElseIf stLineData IsNot Nothing AndAlso stLineData.StartsWith("TYPE=100", StringComparison.Ordinal) Then
                 If InStr(1, stLineData, "MEZH=") Then
                     keyy = Trim(Mid(stLineData, InStr(1, stLineData, "MEZH="), 14))
                     sTextTypeData.Append(stLineData & vbNewLine)
@@ -432,7 +433,9 @@ Partial Public Class FrmDev102BL
             End If
         Loop While stLineData IsNot Nothing
 
-        ioFile.Close()
+        Finally
+            ioFile.Close()
+        End Try
         Cursor = Cursors.Default
     End Sub
 
