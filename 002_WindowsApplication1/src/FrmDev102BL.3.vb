@@ -143,6 +143,7 @@ Partial Public Class FrmDev102BL
         ' detection is off, so a BOM would be read as text and shift every field of the first
         ' line.
         reader = New System.IO.StreamReader(StPathfileSend, System.Text.Encoding.Default, False, 512)
+        Try
         Dim line As String = Nothing
         Do
             line = reader.ReadLine()
@@ -236,7 +237,7 @@ Partial Public Class FrmDev102BL
             propertyCodeName = PropertyCodeNameEnum.MonthWorkingDays.ToString()
             _addSalaryProperty(employeeSalaryPropertys, propertyCodeName, propertyUnitCode, propertyValueDecimal, Nothing, Nothing, AssignDescriptionToEmployeeSalaryProperty)
 
-            propertyValueDecimal = Convert.ToDecimal(line.Substring(212, 6))
+            propertyValueDecimal = Convert.ToDecimal(line.Substring(211, 6))
             propertyUnitCode = "שע"
             propertyCodeName = PropertyCodeNameEnum.DailyRequiredHours.ToString()
             _addSalaryProperty(employeeSalaryPropertys, propertyCodeName, propertyUnitCode, propertyValueDecimal, Nothing, Nothing, AssignDescriptionToEmployeeSalaryProperty)
@@ -407,7 +408,9 @@ Partial Public Class FrmDev102BL
             employeeMonthSalarys100(indexEmployeeMonthSalary).EmployeeSalaryPropertys = employeeSalaryPropertys
 
         Loop Until line Is Nothing
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
         ' The months follow the order of the lines in the file.
         form100.EmployeeMonthSalarys100 = employeeMonthSalarys100
         Return form100

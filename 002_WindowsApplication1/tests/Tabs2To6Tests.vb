@@ -112,13 +112,15 @@ Public Class Tabs2To6Tests
     Public Sub BtnReport100_ChecksAndFilesForm100_AndShowsItsReceipt()
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
-            Dim frm = MainForm(Record100())
+            ' Daily required hours 8.00 at 211 (6), monthly hours 186.00 at 217 (6).
+            Dim frm = MainForm(Record100().Remove(211, 12).Insert(211, "000800018600"))
             Dim seen = Answer(Sub() ClickOnItsTab(frm, "BtnReport100"))
 
             Assert.Equal("Receipt100Form", seen.Single()("Form"))
             Dim kept As ServiceReference1.Form100 = service.Reports(seen.Single()("textBoxFormReference"))
             Assert.Equal(12345678, kept.Citizen.IdNumber)
             Assert.Equal("05/2024", seen.Single()("textBoxFirstMonth"))
+            Assert.Equal(800D, kept.EmployeeMonthSalarys100.Single().EmployeeSalaryPropertys.Single(Function(p) p.CodeName = "DailyRequiredHours").ValueDecimal)
         End Using
     End Sub
 
