@@ -76,9 +76,11 @@ Partial Public Class FrmDev102BL
 
             rsLast.Close()
             oDBs.Close()
+            rsLast = ""
+            oDBs = ""
 
             bitem = New Business
-            Dim oStreamReader As New IO.StreamReader(StPathfileSend, System.Text.Encoding.Default, False, 512)
+            Using oStreamReader As New IO.StreamReader(StPathfileSend, System.Text.Encoding.Default, False, 512)
             Dim RowValue As String = Nothing
 
             Do
@@ -99,6 +101,7 @@ Partial Public Class FrmDev102BL
                 End If
 
             Loop While Not RowValue Is Nothing
+            End Using
 
             If user.IsProduction Then
                 bitem.NotebookId = bitem.NotebookId
@@ -164,7 +167,7 @@ Partial Public Class FrmDev102BL
             Me.Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex.Detail), Nothing)
         Catch ex As TimeoutException
-            service.Close()
+            service.Abort()
             Me.Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex), Nothing)
         Catch ex As FaultException
@@ -172,7 +175,7 @@ Partial Public Class FrmDev102BL
             Me.Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex), Nothing)
         Catch ex As CommunicationException
-            service.Close()
+            service.Abort()
             Me.Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex), Nothing)
         Catch ex As Exception
@@ -183,6 +186,8 @@ Partial Public Class FrmDev102BL
             ' The Finally block also runs for the Exit Try paths, so the cursor is restored there
             ' too.
             Me.Cursor = Cursors.Default
+            If Not TypeOf rsLast Is String Then rsLast.Close()
+            If Not TypeOf oDBs Is String Then oDBs.Close()
             service.Close()
         End Try
 
@@ -230,6 +235,7 @@ Partial Public Class FrmDev102BL
         StCompanyNameTmp = ""
         Dim StTikOrNo As String = ""
 
+        Try
         Do
             RowValue = oStreamReader.ReadLine
             ' InStr returns 0 for Nothing, so at end of file the body is skipped and the loop
@@ -271,13 +277,15 @@ Partial Public Class FrmDev102BL
                 End If
             End If
         Loop While Not RowValue Is Nothing
+        Finally
+            oStreamReader.Close()
+        End Try
 
         If StTikOrNo = "1" Then
             Me.Text = ("תיק ניכויים: " + Trim(StNumPenkasTmp) + "  מספר חברה: " + Trim(StCompanyIdTmp)) + "  שם חברה: " + Trim(StCompanyNameTmp)
         Else
             Me.Text = "בדיקת משוב לאחר דיווח 100 חודשי/בדיקת מאגר הבקשות בביטוח לאומי הממתינות לדיווח 100 ייעודי"
         End If
-        oStreamReader.Close()
     End Sub
 
 End Class
