@@ -88,6 +88,8 @@ Public Class FrmFeedBack
             ' loop test then ends the loop.
             If InStr(1, linestr1, "<ReporterId=") <> 0 Then
                 If linestr1 IsNot Nothing Then
+                    metaData.Clear()
+                    reguests.Clear()
 
 
                     ' Each value is the text between the first "=" after the tag and the next ">".
@@ -224,13 +226,19 @@ Public Class FrmFeedBack
                         Call ShowResults2(objRequestResult, emp_id)
                     Catch ex As FaultException 'specific fault
                         MessageBox.Show(ex.Message)
-                        Return
+                        Exit Do
 
 
                     End Try
                 End If
             End If
         Loop Until linestr1 Is Nothing
+
+        If WcfReporting.State = CommunicationState.Faulted Then
+            WcfReporting.Abort()
+        Else
+            WcfReporting.Close()
+        End If
 
 
         sr1.Close()

@@ -257,6 +257,14 @@ Public Class Tabs7To9Tests
         Assert.False(File.Exists(ResultFile2))
     End Sub
 
+    ''' <summary>A file of two reporter lines: each request asks for its own line's employer alone.</summary>
+    <Fact>
+    Public Sub FeedbackForm_TwoReporterLines_AsksForEachLinesEmployerOnce()
+        File.WriteAllText(strInput, "<ReporterId=123456782><SoftwareUserId=1><EmployerId=111111111>" & vbCrLf & "<ReporterId=123456782><SoftwareUserId=1><EmployerId=222222222>")
+        Dim strShown = Answer(Sub() ClickOnItsTab(frm, "CmdFeedback100Monthly"), Sub(f As FrmFeedBack) CType(Ctl(f, "Feedback_New"), Button).PerformClick()).Single()("textBoxResults")
+        Assert.Equal({"FACTORY NUMBER: 111111111", "FACTORY NUMBER: 222222222"}, Text.RegularExpressions.Regex.Matches(strShown, "FACTORY NUMBER: \d+").Cast(Of Text.RegularExpressions.Match).Select(Function(m) m.Value))
+    End Sub
+
     <Fact>
     Public Sub RequestForm_FromItsButton_ShowsThePool_AndViewWithoutResultsFileSaysSo()
         File.WriteAllText(strInput, "<ReporterId=123456782><SoftwareBTLCode=1><EmployerId=987654321>")
