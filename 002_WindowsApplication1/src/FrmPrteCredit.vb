@@ -20,6 +20,7 @@ Partial Public Class FrmPrteCredit
         ' Add any initialization after the InitializeComponent() call.
         Dim FileReadP As New System.IO.StreamReader(FrmDev102BL.StPathfileSend, System.Text.Encoding.Default, False, 512)
         Dim StOneLine As String = Nothing
+        Try
         If FrmDev102BL.SugDevoah = "613" Then
             Do : StOneLine = FileReadP.ReadLine
                 If StOneLine Is Nothing Then Exit Do
@@ -71,19 +72,21 @@ Partial Public Class FrmPrteCredit
             Loop Until StOneLine Is Nothing
         End If
 
-        FileReadP.Close()
+        Finally
+            FileReadP.Close()
+        End Try
     End Sub
 
     ''' <summary>
-    ''' Close throws when the WCF channel is faulted. Dispose is then tried, and failures from both
-    ''' are swallowed so the caller's error display still runs.
+    ''' Close throws when the WCF channel is faulted. The channel is then aborted, and failures from
+    ''' both are swallowed so the caller's error display still runs.
     ''' </summary>
     Private Sub CloseServiceClient(ByVal Service As ServiceReference1.ServiceClient)
         Try
             Service.Close()
         Catch
             Try
-                CType(Service, IDisposable).Dispose()
+                Service.Abort()
             Catch
             End Try
         End Try
@@ -224,12 +227,12 @@ Partial Public Class FrmPrteCredit
             Dim exMes As String = ex.Message
             MessageBox.Show("Exception error in client.CheckCreditCard: " & ex.Message + ", " & ex.Source)
         Finally
-            client.Close()
+            CloseServiceClient(client)
 
             Me.Cursor = Cursors.Default
         End Try
         Me.Cursor = Cursors.Default
-        client.Close()
+        CloseServiceClient(client)
     End Sub
 
     ''' <summary>
@@ -568,7 +571,7 @@ Partial Public Class FrmPrteCredit
             Me.Cursor = Cursors.Arrow
             MessageBox.Show("Exception error : " & ex.Message + ", " & ex.Source)
         Finally
-            client.Close()
+            CloseServiceClient(client)
             Me.Cursor = Cursors.Default
         End Try
 
