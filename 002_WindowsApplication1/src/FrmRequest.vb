@@ -102,6 +102,12 @@ Public Class FrmRequest
             ' Only service faults are caught here. Any other exception from the call leaves this
             ' handler.
             MessageBox.Show(ex.Message)
+        Finally
+            If _client.State = ServiceModel.CommunicationState.Faulted Then
+                _client.Abort()
+            Else
+                _client.Close()
+            End If
         End Try
     End Sub
 
@@ -116,6 +122,7 @@ Public Class FrmRequest
         Dim fis As System.IO.StreamReader
 
         fis = New IO.StreamReader(StPathfileSend, System.Text.Encoding.Default, False, 512)
+        Try
         Dim CurrentEntry As String = Nothing
         Dim int1 As Integer = 0
         Dim int2 As Integer = 0
@@ -277,11 +284,13 @@ Public Class FrmRequest
 
 
         End While
-        fis.Dispose()
         Dim p = New Wage1.Pool()
         p.Metadata = meta.ToArray()
         p.Data = listData.ToArray()
         Return p
+        Finally
+            fis.Dispose()
+        End Try
     End Function
 
 
