@@ -88,7 +88,7 @@ Module Module1
     ''' </summary>
     Public Sub DisplayErr(ByVal errorInfo As WindowsApplication1.ServiceReference1.ErrorInfo, ByVal MsgShow As Boolean)
         Dim ErrorStr As New StringBuilder
-        If IsDBNull(errorInfo) = True Then
+        If errorInfo Is Nothing OrElse IsDBNull(errorInfo) = True Then
             errorInfo = New WindowsApplication1.ServiceReference1.ErrorInfo
         End If
         Cursor = Cursors.Default
@@ -154,7 +154,7 @@ Module Module1
     Public Sub DisplayErrFrm(ByVal errorInfo As WindowsApplication1.ServiceReference1.ErrorInfo, ByVal ReportData As WindowsApplication1.ServiceReference1.ReportData)
         Dim ErrorStr As New StringBuilder
 
-        If IsDBNull(errorInfo) = True Then
+        If errorInfo Is Nothing OrElse IsDBNull(errorInfo) = True Then
             errorInfo = New WindowsApplication1.ServiceReference1.ErrorInfo
         End If
 
@@ -221,7 +221,7 @@ Module Module1
     ''' </summary>
     Public Sub DisplayErrFrm126(ByVal errorInfo As WindowsApplication1.ServiceReference1.ErrorInfo, ByVal ReportData As WindowsApplication1.ServiceReference1.ReportData, ByVal reportReference As WindowsApplication1.ServiceReference1.ReportReference)
         Dim ErrorStr As New StringBuilder
-        If IsDBNull(errorInfo) = True Then
+        If errorInfo Is Nothing OrElse IsDBNull(errorInfo) = True Then
             errorInfo = New WindowsApplication1.ServiceReference1.ErrorInfo
         End If
         Cursor = Cursors.Default
@@ -477,6 +477,7 @@ Module Module1
 
         DbConnection = New System.Data.OleDb.OleDbConnection(ConstConnstring)
         'Connect to database
+        Try
         DbConnection.Open()
         DbCommand.Connection = DbConnection
         DbCommand.CommandText = "SELECT * FROM " + ConstTableName
@@ -506,7 +507,9 @@ Module Module1
                 End If
             Next ' for column  
         Next ' for row 
-        DbConnection.Close()
+        Finally
+            DbConnection.Close()
+        End Try
     End Function
 
 End Module
