@@ -1,5 +1,6 @@
 Imports WindowsApplication1.ServiceReference1
 Imports System.ServiceModel
+Imports System.Text.RegularExpressions
 
 Public Class PaymentRequestFrm
 
@@ -24,10 +25,10 @@ Public Class PaymentRequestFrm
         Me.textYear.Text = Convert.ToInt32(FrmDev102BL.IntYearDoch)
         ' Any report type other than these two leaves the amount empty.
         If reporttypeDev = "102" Then
-            ' Text that is not a whole number throws here, so the form fails to open.
-            Me.textPaymentAmount.Text = Convert.ToInt32(FrmDev102BL.textToPay102.Text)
+            ' The amount text is copied as entered.
+            Me.textPaymentAmount.Text = FrmDev102BL.textToPay102.Text
         ElseIf reporttypeDev = "612" Then
-            Me.textPaymentAmount.Text = Convert.ToInt32(FrmDev102BL.textToPay612.Text)
+            Me.textPaymentAmount.Text = FrmDev102BL.textToPay612.Text
         End If
         Me.textConfirmationSMSPhonePrefix.Text = FrmDev102BL.textConfirmationSMSPhonePrefix.Text
         Me.textConfirmationSMSPhoneNumber.Text = FrmDev102BL.textConfirmationSMSPhoneNumber.Text
@@ -43,10 +44,10 @@ Public Class PaymentRequestFrm
         GenSms()
     End Sub
     Private Sub GenSms()
-        ' Tokens are replaced in this order, case-sensitively, over the text built so far. A value
-        ' inserted early that contains a later token, such as a receiver name holding "PA", is
-        ' rewritten as well.
-        textSms.Text = textSmsTemplet.Text.Replace("FN", textTikNo.Text.Trim()).Replace("BN", textShemMaasik.Text.Trim()).Replace("MO", textMonth.Text.Trim()).Replace("YR", textYear.Text.Trim()).Replace("RN", textReceiverName.Text.Trim()).Replace("SL", textLastName.Text.Trim()).Replace("SN", textFirstName.Text.Trim()).Replace("CN", textCompanyName.Text.Trim()).Replace("PA", textPaymentAmount.Text.Trim())
+        ' Tokens are replaced case-sensitively in a single pass over the template, so a value
+        ' inserted for one token, such as a receiver name holding "PA", is not
+        ' rewritten.
+        textSms.Text = Regex.Replace(textSmsTemplet.Text, "FN|BN|MO|YR|RN|SL|SN|CN|PA", Function(m As Match) SmsTokenValue(m.Value))
         Dim len As Integer = GetSmsLength(textSms.Text)
         labelSMSLength.Text = len.ToString()
         ' A length of exactly 256 is still accepted. Going over it only turns the display red and
@@ -68,8 +69,24 @@ Public Class PaymentRequestFrm
         Try
             Service.Close()
         Catch
+            Service.Abort()
         End Try
     End Sub
+
+    Private Function SmsTokenValue(token As String) As String
+        Select Case token
+            Case "FN" : Return textTikNo.Text.Trim()
+            Case "BN" : Return textShemMaasik.Text.Trim()
+            Case "MO" : Return textMonth.Text.Trim()
+            Case "YR" : Return textYear.Text.Trim()
+            Case "RN" : Return textReceiverName.Text.Trim()
+            Case "SL" : Return textLastName.Text.Trim()
+            Case "SN" : Return textFirstName.Text.Trim()
+            Case "CN" : Return textCompanyName.Text.Trim()
+            Case "PA" : Return textPaymentAmount.Text.Trim()
+        End Select
+        Return token
+    End Function
     ''' <summary>
     ''' Counts each of the listed Hebrew letters as two characters and every other character as one.
     ''' For example, "שלום 25" has 4 Hebrew letters and 3 other characters, giving 3 + 4*2 = 11.
