@@ -31,6 +31,7 @@ Public Class Receipt
         Dim tmpBitmap As Bitmap = New Bitmap(regionSize.Width, regionSize.Height)
         Dim g As Graphics = Graphics.FromImage(tmpBitmap)
         g.CopyFromScreen(sourceX, sourceY, destX, destY, regionSize)
+        g.Dispose()
         Return tmpBitmap
 
     End Function 'captureScreen
@@ -51,6 +52,7 @@ Public Class Receipt
         Me.printButton.Focus()
 
         ' capture the whole form
+        If image IsNot Nothing Then image.Dispose()
         image = CaptureScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size)
 
         ' The buttons can be shown again here because the captured image already holds the pixels
@@ -93,6 +95,7 @@ Public Class Receipt
             ' program associated with its extension.
             proc.StartInfo.FileName = Me.textBoxReceiptFileName.Text
             proc.Start() ' Start runs the application.
+            proc.Dispose()
         End If
     End Sub
 
