@@ -18,6 +18,7 @@ Partial Public Class Receipt100Form
         printButton.Focus()
         ' Copies the screen pixels at the window's outer bounds, title bar included, so
         ' anything covering the form is printed too.
+        If screenImage IsNot Nothing Then screenImage.Dispose()
         screenImage = CaptureScreen(Location.X, Location.Y, 0, 0, Size)
         printButton.Visible = True
         Dim aPrintDocument As New PrintDocument
@@ -35,8 +36,9 @@ Partial Public Class Receipt100Form
 
     Private Function CaptureScreen(ByVal sourceX As Integer, ByVal sourceY As Integer, ByVal destX As Integer, ByVal destY As Integer, ByVal regionSize As System.Drawing.Size) As System.Drawing.Image
         Dim bmp As New Bitmap(regionSize.Width, regionSize.Height)
-        Dim g As Graphics = Graphics.FromImage(bmp)
-        g.CopyFromScreen(sourceX, sourceY, destX, destY, regionSize)
+        Using g As Graphics = Graphics.FromImage(bmp)
+            g.CopyFromScreen(sourceX, sourceY, destX, destY, regionSize)
+        End Using
         Return bmp
     End Function
 
