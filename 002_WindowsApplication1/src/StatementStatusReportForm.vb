@@ -8,6 +8,7 @@ Public Class StatementStatusReportForm
         Dim bmp As New Bitmap(regionSize.Width, regionSize.Height)
         Dim g As Graphics = Graphics.FromImage(bmp)
         g.CopyFromScreen(sourceX, sourceY, destX, destY, regionSize)
+        g.Dispose()
         Return bmp
 
     End Function
@@ -24,6 +25,7 @@ Public Class StatementStatusReportForm
         printButton.Focus()
         ' Location and Size are the outer window bounds, so the title bar and border are captured
         ' too.
+        If Me.image IsNot Nothing Then Me.image.Dispose()
         Me.image = Me.CaptureScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size)
         Me.printButton.Visible = True
         Dim printDoc As New PrintDocument()
