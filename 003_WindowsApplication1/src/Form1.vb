@@ -22,7 +22,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim reader As XmlTextReader = New XmlTextReader("c:\Temp\persons.xml")
-
+        Try
         Do While (reader.Read())
             Select Case reader.NodeType
                 Case XmlNodeType.Element
@@ -36,8 +36,9 @@ Public Class Form1
                     Console.WriteLine("Comment: " + reader.Value)
             End Select
         Loop
-
+        Finally
         reader.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -136,7 +137,8 @@ Public Class Form1
         ' XML declaration.
         Dim Writer As XmlTextWriter = New XmlTextWriter(FilePathNmaeXml, settings.Encoding)
         Writer.Formatting = Formatting.Indented
-        Dim ReadFromFile As New StreamReader(FilePathNmaeTxt, System.Text.Encoding.Default, False, 512)
+        Dim ReadFromFile As StreamReader = Nothing
+        Dim Converted As Boolean = False
         Dim Textt As String = Nothing
         Dim Text As String = ""
         Dim PadWidth As Int16 = 0
@@ -156,6 +158,7 @@ Public Class Form1
         Try
             ' Restored in Finally, which runs on both success and failure.
             Me.Cursor = Cursors.WaitCursor
+            ReadFromFile = New StreamReader(FilePathNmaeTxt, System.Text.Encoding.Default, False, 512)
             Writer.Formatting = Formatting.Indented
             Writer.Indentation = 2
             Writer.WriteStartElement("EmploymentTerminationInterface")
@@ -651,17 +654,22 @@ Public Class Form1
             Writer.WriteEndElement()
             Writer.Close()
             MsgBox("קובץ אקסמל לדיווח המעסיק בחלק א' של טופס 161 הוכן בהצלחה בנתיב הבא:" & Environment.NewLine & FilePathNmaeXml, MsgBoxStyle.SystemModal Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.MsgBoxRtlReading, "")
+            Converted = True
         Catch ex As Exception
-            ' Only the message is shown. A partial XML file can remain on disk, and Finally then
-            ' deletes the input and ends.
+            ' The partial XML file is closed and removed, and the message is shown. Finally then
+            ' keeps the input and ends.
+            Writer.Close()
+            If System.IO.File.Exists(FilePathNmaeXml) Then
+                System.IO.File.Delete(FilePathNmaeXml)
+            End If
             MessageBox.Show(ex.Message)
         Finally
-            ' Finally runs on success and on failure. The text export is deleted even when the XML
-            ' is incomplete, and End then terminates the process, so the form opened by Form1_Load
+            ' Finally runs on success and on failure. The text export is deleted only when the XML
+            ' was completed, and End then terminates the process, so the form opened by Form1_Load
             ' is never left running.
-            ReadFromFile.Close()
+            If ReadFromFile IsNot Nothing Then ReadFromFile.Close()
             Writer.Close()
-            If System.IO.File.Exists(FilePathNmaeTxt) Then
+            If Converted AndAlso System.IO.File.Exists(FilePathNmaeTxt) Then
                 System.IO.File.Delete(FilePathNmaeTxt)
             End If
             Me.Cursor = Cursors.Default
