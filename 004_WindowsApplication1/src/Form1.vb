@@ -33,7 +33,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim reader As New XmlTextReader("c:\Temp\persons.xml")
-
+        Try
         Do While (reader.Read())
             Select Case reader.NodeType
                 Case XmlNodeType.Element
@@ -48,8 +48,9 @@ Public Class Form1
             End Select
         Loop
 
-
+        Finally
         reader.Close()
+        End Try
 
 
     End Sub
@@ -121,6 +122,11 @@ Public Class Form1
             Dim Txtline As String = Nothing
             Do
                 Txtline = sr.ReadLine
+                If Txtline Is Nothing Then
+                    MsgBox("קובץ קשר לא נמצא", MsgBoxStyle.MsgBoxRight, "")
+                    End
+                End If
+                If String.IsNullOrEmpty(Txtline) Then Continue Do
 
                 Dim MyStr() As String
                 Dim CheckStr As Short = 0
@@ -213,10 +219,12 @@ Public Class Form1
         ' stored in that code page. Byte-order-mark detection is switched off. A mark at the start
         ' of the file is read as ordinary characters, and the first line then no longer equals
         ' "MimshakMaasikim".
-        Dim sr As New StreamReader(FilePathNmaeTxt, System.Text.Encoding.Default, False, 512)
+        Dim sr As StreamReader = Nothing
+        Dim Converted As Boolean = False
         Dim line As String = Nothing
         Dim FlagKupa_H_p As String = ""
         Try
+            sr = New StreamReader(FilePathNmaeTxt, System.Text.Encoding.Default, False, 512)
             ' The wait cursor is put back in the Finally block whether or not the conversion
             ' succeeds.
             Me.Cursor = Cursors.WaitCursor
@@ -1511,19 +1519,23 @@ Public Class Form1
             ' The success message is shown before Finally runs, so the text file is still deleted
             ' after it.
             MsgBox("הקובץ הוכן בהצלחה", MsgBoxStyle.MsgBoxRight, "מבנה אחיד לשוק החסכון הפנסיוני xml יצירת קובץ")
+            Converted = True
 
         Catch ex As Exception
-            ' Only the message is shown. The Finally block still runs, so the text file is deleted
-            ' and the application ends even after a failed conversion. The XML file is not
-            ' removed.
+            ' The partial XML file is closed and removed, and the message is shown. The Finally
+            ' block still runs, so the application ends even after a failed conversion, and the
+            ' text file is kept.
+            writer.Close()
+            If File.Exists(FilePathNmaeXml) Then
+                File.Delete(FilePathNmaeXml)
+            End If
             MessageBox.Show(ex.Message)
         Finally
-            sr.Close()
+            If sr IsNot Nothing Then sr.Close()
 
             writer.Close()
-            ' Runs after success and failure alike, so the text export has to be produced again
-            ' before any retry.
-            If File.Exists(FilePathNmaeTxt) Then
+            ' The text export is deleted only when the XML was completed.
+            If Converted AndAlso File.Exists(FilePathNmaeTxt) Then
                 File.Delete(FilePathNmaeTxt)
             End If
             ' After the cursor is restored, End terminates the whole application. Every conversion

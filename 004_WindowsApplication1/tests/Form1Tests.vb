@@ -55,14 +55,12 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub DataLineShorterThanItsLayoutShowsTheErrorAndStillDeletesTheInput()
+    Public Sub DataLineShorterThanItsLayoutShowsTheErrorKeepsTheInputAndLeavesNoXml()
         Dim dir = Prepare(Function(section) If(section = "NetuneiGoremNimaan", "1", Filled(section)))
 
         Assert.Equal(1, RunProgram(dir))
 
-        Assert.False(File.Exists(Path.Combine(dir, "MvneAhd.Txt")))
-        Dim written = File.ReadAllText(Path.Combine(dir, "MvneAhd.xml"))
-        Assert.Contains("<NetuneiGoremNimaan>", written)
-        Assert.DoesNotContain("YeshutGoremPoneLemislaka", written)
+        Assert.True(File.Exists(Path.Combine(dir, "MvneAhd.Txt")))
+        Assert.False(File.Exists(Path.Combine(dir, "MvneAhd.xml")))
     End Sub
 End Class
