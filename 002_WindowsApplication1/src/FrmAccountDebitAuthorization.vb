@@ -60,7 +60,7 @@ Public Class FrmAccountDebitAuthorization
     End Sub
 
     ''' <summary>
-    ''' Close throws on a faulted channel, so Dispose is the fallback. Any exception from either is
+    ''' Close throws on a faulted channel, so Abort is the fallback. Any exception from either is
     ''' swallowed, because the catch blocks and then Finally both call this on the same client.
     ''' </summary>
     Private Sub CloseServiceClient(ByVal Service As ServiceReference1.ServiceClient)
@@ -68,7 +68,7 @@ Public Class FrmAccountDebitAuthorization
             Service.Close()
         Catch
             Try
-                CType(Service, IDisposable).Dispose()
+                Service.Abort()
             Catch
             End Try
         End Try

@@ -101,7 +101,7 @@ Partial Public Class FrmDev102BL
             Try
                 client.Close()
             Catch ex As Exception
-                CType(client, IDisposable).Dispose()
+                client.Abort()
                 MessageBox.Show("Exception error in client" + ex.Message + ", " + ex.Source)
 
             End Try
@@ -300,12 +300,12 @@ Partial Public Class FrmDev102BL
         Finally
             Me.Cursor = Cursors.Arrow
 
-            ' When Close throws, for instance on a faulted channel, the client is disposed and the
+            ' When Close throws, for instance on a faulted channel, the client is aborted and the
             ' error is reported here instead of escaping the Finally.
             Try
                 client.Close()
             Catch ex As Exception
-                CType(client, IDisposable).Dispose()
+                client.Abort()
                 MessageBox.Show("Exception error in client" + ex.Message + ", " + ex.Source)
 
             End Try
@@ -495,7 +495,7 @@ Partial Public Class FrmDev102BL
             DisplayErrorInfo(AssignErrorToErrorInfo(ex.Detail), Nothing)
 
         Catch ex As TimeoutException
-            client.Close()
+            client.Abort()
             Me.Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex), Nothing)
 
@@ -505,7 +505,7 @@ Partial Public Class FrmDev102BL
             DisplayErrorInfo(AssignErrorToErrorInfo(ex), Nothing)
 
         Catch ex As CommunicationException
-            client.Close()
+            client.Abort()
             Me.Cursor = Cursors.Default
             DisplayErrorInfo(AssignErrorToErrorInfo(ex), Nothing)
 
@@ -517,7 +517,7 @@ Partial Public Class FrmDev102BL
         Finally
             Me.Cursor = Cursors.Default
 
-            client.Close()
+            If client.State = CommunicationState.Faulted Then client.Abort() Else client.Close()
 
         End Try
 

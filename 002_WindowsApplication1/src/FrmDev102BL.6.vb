@@ -35,15 +35,15 @@ Partial Public Class FrmDev102BL
     End Function
 
     ''' <summary>
-    ''' Close throws when the WCF channel is faulted. Dispose is then tried, and failures from both
-    ''' are swallowed so the caller's error display still runs.
+    ''' Close throws when the WCF channel is faulted. The channel is then aborted, and failures from
+    ''' both are swallowed so the caller's error display still runs.
     ''' </summary>
     Private Sub CloseServiceClient(ByVal Service As ServiceReference1.ServiceClient)
         Try
             Service.Close()
         Catch
             Try
-                CType(Service, IDisposable).Dispose()
+                Service.Abort()
             Catch
             End Try
         End Try
