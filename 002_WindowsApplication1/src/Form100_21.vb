@@ -204,6 +204,7 @@ Public Class Form100_21
                 Me.textBoxMetaData.Text = createMetaDataSring(Stinput, metaHeadersOut)
             End If
         Loop Until Stinput Is Nothing
+        sr.Close()
 
         Me.Cursor = Cursors.Default
         Dim dtTemp As Date
@@ -493,13 +494,12 @@ Public Class Form100_21
 
 
             ' All reporter tags must sit on the same line as <ReporterId=, since only that line is
-            ' parsed for metadata. Every other line is tested with Substring(0, 8), so each must
-            ' be at least 8 characters long; a blank line raises an exception.
+            ' parsed for metadata.
             If InStr(1, Stinput, "<ReporterId=") <> 0 Then
                 metaHeadersOut.Remove(0, metaHeadersOut.Length)
                 Me.textBoxMetaData.Text = createMetaDataSring(Stinput, metaHeadersOut)
 
-            ElseIf Stinput.Substring(0, 8) = "TYPE=100" Then
+            ElseIf Stinput IsNot Nothing AndAlso Stinput.StartsWith("TYPE=100", StringComparison.Ordinal) Then
                 'נקרא חבר עובדים
                 If InStr(1, Stinput, "MEZH=") <> 0 Then
                     ' When a record has both MEZH= and MZDR=, the MZDR value assigned next becomes
@@ -555,12 +555,13 @@ Public Class Form100_21
                 End If
                 metaHeadersOut.Remove(0, metaHeadersOut.Length)
                 Me.textBoxMetaData.Text = createMetaDataSring(Stinput, metaHeadersOut)
-            ElseIf Stinput.Substring(0, 8) = "TYPE=100" Then
+            ElseIf Stinput.StartsWith("TYPE=100", StringComparison.Ordinal) Then
 
                 dataHeadersOut.Append(Stinput & vbCrLf)
             End If
 
         Loop Until Stinput Is Nothing
+        sr.Close()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -657,6 +658,12 @@ Public Class Form100_21
 
         Catch ex As System.ServiceModel.FaultException
             System.Windows.Forms.MessageBox.Show(ex.Message)
+        Finally
+            If client.State = System.ServiceModel.CommunicationState.Faulted Then
+                client.Abort()
+            Else
+                client.Close()
+            End If
         End Try
 
     End Sub
@@ -809,6 +816,7 @@ Public Class Form100_21
                 End If
             End If
         Loop Until Stinput1 Is Nothing
+        sr1.Close()
 
 
         Dim listData As List(Of KeyValue) = New List(Of KeyValue)()
@@ -842,7 +850,7 @@ Public Class Form100_21
             If Stinput2 Is Nothing Then
                 Exit Do
             End If
-            If Stinput2.Substring(0, 8) = "TYPE=100" Then
+            If Stinput2.StartsWith("TYPE=100", StringComparison.Ordinal) Then
                 ' The MATK value ends at the next tab, so a MATK field with no tab after it gives
                 ' a negative length, and Mid throws. For "MATK=98765432100" followed by a tab, the
                 ' value is the 11 digits.
@@ -863,6 +871,7 @@ Public Class Form100_21
             End If
 
         Loop Until Stinput2 Is Nothing
+        sr2.Close()
 
         Dim Pool1 As Pool = New Pool()
         Pool1.Metadata = listMeta.ToArray()

@@ -202,6 +202,7 @@ Public Class FormWageTest
           textBoxMetaData.Text = createMetaDataSring(Line, metaData)
         End If
       Loop While Line IsNot Nothing
+      file.Close()
 
       Me.Cursor = Cursors.Default
 
@@ -754,6 +755,12 @@ Public Class FormWageTest
 
     Catch ex As FaultException
       MessageBox.Show(ex.Message)
+    Finally
+      If clnt.State = CommunicationState.Faulted Then
+        clnt.Abort()
+      Else
+        clnt.Close()
+      End If
     End Try
 
   End Sub
@@ -891,6 +898,7 @@ Public Class FormWageTest
         End If
       End If
     Loop While Not Line Is Nothing
+    file.Close()
 
     Dim DataId As List(Of Wage1.KeyValue) = New List(Of Wage1.KeyValue)
 
@@ -922,9 +930,7 @@ Public Class FormWageTest
       If Line Is Nothing Then
         Exit Do
       End If
-      ' Substring(0, 8) needs every second-read line to be at least 8 characters long, or
-      ' ArgumentOutOfRangeException is raised.
-      If Line.Substring(0, 8) = "TYPE=101" Then
+      If Line.StartsWith("TYPE=101", StringComparison.Ordinal) Then
         If InStr(1, Line, "MATK=") Then
           Posinput = InStr(1, Line, "MATK=")
           PosStart = InStr(Posinput, Line, "=")
@@ -945,6 +951,7 @@ Public Class FormWageTest
 
       End If
     Loop While Not Line Is Nothing
+    file2.Close()
 
     Dim pool As Wage1.Pool = New Wage1.Pool()
     pool.Metadata = Metadata.ToArray
@@ -996,6 +1003,7 @@ Public Class FormWageTest
       ' branches and the loop condition ends the loop.
       If InStr(1, Line, "<ReporterId=") Then
         If Not Line Is Nothing Then
+          MetadataArr.Clear()
 
           If InStr(1, Line, "<ReporterBirthYear=") Then
             Posinput = InStr(1, Line, "<ReporterBirthYear=")
@@ -1066,6 +1074,7 @@ Public Class FormWageTest
             ' sent per run of consecutive records with the same MATK, built from the first record
             ' of the run.
             If stString = "" Or stString <> Mid(Line, PosStart + 1, PosEnd - (PosStart + 1)) Then
+              feedbackArr.Clear()
               feedbackArr.Add(New Wage1.KeyValue() With {.Key = "EmployerId", .Value = Mid(Line, PosStart + 1, PosEnd - (PosStart + 1))})
               stString = Mid(Line, PosStart + 1, PosEnd - (PosStart + 1))
               Posinput = InStr(1, Line, "SCCH=")
@@ -1091,9 +1100,6 @@ Public Class FormWageTest
               feedbackArr.Add(New Wage1.KeyValue() With {.Key = "YearTo", .Value = Mid(Line, PosStart + 1, PosEnd - (PosStart + 1))})
 
               Try
-                ' feedbackArr and MetadataArr are never cleared, so each request also carries the
-                ' five entries of every earlier employer and the metadata of every header read so
-                ' far. Example: the third request holds 15 Request entries.
                 feedback.Request = feedbackArr.ToArray
                 feedback.MetaData = MetadataArr.ToArray
                 results = clnt.FeedbackRequest_V2(feedback)
@@ -1102,7 +1108,7 @@ Public Class FormWageTest
                 MessageBox.Show(exce.Message)
                 ' A FaultException stops all remaining employers. The results shown so far stay in
                 ' textBoxResults and are still written to the file by Feedback_New_Click.
-                Exit Sub
+                Exit Do
               End Try
 
             End If
@@ -1112,6 +1118,11 @@ Public Class FormWageTest
 
     Loop While Not Line Is Nothing
     file.Close()
+    If clnt.State = CommunicationState.Faulted Then
+      clnt.Abort()
+    Else
+      clnt.Close()
+    End If
     
   End Sub
 
