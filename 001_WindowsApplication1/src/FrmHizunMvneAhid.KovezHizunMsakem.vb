@@ -20,7 +20,7 @@ Partial Public Class FrmHizunMvneAhid
         ' With no resolver, the reader does not fetch external DTDs or entities named in the file.
         XmlTextReader.XmlResolver = Nothing
         Dim TagHizunHozer As String
-        Dim TagFeeldName As String
+        Dim TagFieldName As String
         Dim Dt As Date
         Dim Sh As String
 
@@ -63,12 +63,12 @@ Partial Public Class FrmHizunMvneAhid
         Dim RowNumber As Integer = 0
         Dim ColNumber As Integer = 0
         TagHizunHozer = Nothing
-        TagFeeldName = Nothing
+        TagFieldName = Nothing
         Sh = Nothing
 
 
         ' This is a streaming read with no tree. Section and field are tracked in TagHizunHozer
-        ' and TagFeeldName, set when an element starts and read when the next text node arrives.
+        ' and TagFieldName, set when an element starts and read when the next text node arrives.
         While XmlTextReader.Read()
             Select Case XmlTextReader.NodeType
                 ' End tags change nothing, so both tag variables keep their values until another
@@ -85,7 +85,7 @@ Partial Public Class FrmHizunMvneAhid
                         TagHizunHozer = "KoteretKovetz"
                         ' Cleared so that text inside the section element before its first field
                         ' matches no field branch.
-                        TagFeeldName = ""
+                        TagFieldName = ""
                         RowNumber = RowNumber + 1
                         ColNumber = ColNumber + 1
 
@@ -102,34 +102,34 @@ Partial Public Class FrmHizunMvneAhid
                     ' absent element shifts every later field of the block one column left.
                     If XmlTextReader.Name = "SUG-MIMSHAK" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-MIMSHAK"
+                        TagFieldName = "SUG-MIMSHAK"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג ממשק"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
                     End If
 
                     If XmlTextReader.Name = "MISPAR-GIRSAT-XML" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-GIRSAT-XML"
+                        TagFieldName = "MISPAR-GIRSAT-XML"
                         objSheet.Cells(RowNumber, ColNumber) = "XML מספר גרסת"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
                     End If
                     If XmlTextReader.Name = "TAARICH-BITZUA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "TAARICH-BITZUA"
+                        TagFieldName = "TAARICH-BITZUA"
                         objSheet.Cells(RowNumber, ColNumber) = "תאריך ביצוע"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
                     End If
 
                     If XmlTextReader.Name = "KOD-SVIVAT-AVODA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "KOD-SVIVAT-AVODA"
+                        TagFieldName = "KOD-SVIVAT-AVODA"
                         objSheet.Cells(RowNumber, ColNumber) = "קוד סביבת עבודה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
                     End If
 
                     If XmlTextReader.Name = "MISPAR-HAKOVETZ" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-HAKOVETZ"
+                        TagFieldName = "MISPAR-HAKOVETZ"
                         ' Here the width is set before the heading is written. The order makes no
                         ' difference, since the width applies to the column, not the text.
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 50
@@ -138,7 +138,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "MISPAR-SIDURI" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-SIDURI"
+                        TagFieldName = "MISPAR-SIDURI"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 50
                         objSheet.Cells(RowNumber, ColNumber) = "מספר סידורי"
 
@@ -159,7 +159,7 @@ Partial Public Class FrmHizunMvneAhid
                     ' its values in row 5. ColNumber returns to 1 for the title.
                     If XmlTextReader.Name = "NetuneiGoremSholech" Then
                         TagHizunHozer = "NetuneiGoremSholech"
-                        TagFeeldName = ""
+                        TagFieldName = ""
                         RowNumber = RowNumber + 3
                         ColNumber = 1
                         objSheet.Cells(RowNumber, ColNumber) = "נתוני גורם שולח"
@@ -170,28 +170,28 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "KOD-SHOLECH" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "KOD-SHOLECH"
+                        TagFieldName = "KOD-SHOLECH"
                         objSheet.Cells(RowNumber, ColNumber) = "נתוני גורם שולח"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "SUG-MEZAHE-SHOLECH" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-MEZAHE-SHOLECH"
+                        TagFieldName = "SUG-MEZAHE-SHOLECH"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג מזהה שולח"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "MISPAR-ZIHUI-SHOLECH" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-ZIHUI-SHOLECH"
+                        TagFieldName = "MISPAR-ZIHUI-SHOLECH"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר זיהוי שולח"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "SHEM-GOREM-SHOLECH" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHEM-GOREM-SHOLECH"
+                        TagFieldName = "SHEM-GOREM-SHOLECH"
                         objSheet.Cells(RowNumber, ColNumber) = "שם זיהוי שולח"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -199,7 +199,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "SHEM-PRATI-ISH-KESHER-SHOLECH" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHEM-PRATI-ISH-KESHER-SHOLECH"
+                        TagFieldName = "SHEM-PRATI-ISH-KESHER-SHOLECH"
                         objSheet.Cells(RowNumber, ColNumber) = "שם פרטי איש קשר שולח"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -207,14 +207,14 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "SHEM-MISHPACHA-ISH-KESHER-SHOLECH" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHEM-MISHPACHA-ISH-KESHER-SHOLECH"
+                        TagFieldName = "SHEM-MISHPACHA-ISH-KESHER-SHOLECH"
                         objSheet.Cells(RowNumber, ColNumber) = "שם משפחה איש קשר שולח"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "MISPAR-TELEPHONE-KAVI-ISH-KESHER-SHOLECH" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-TELEPHONE-KAVI-ISH-KESHER-SHOLECH"
+                        TagFieldName = "MISPAR-TELEPHONE-KAVI-ISH-KESHER-SHOLECH"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר טלפון קווי איש קשר שולח"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -222,7 +222,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "E-MAIL-ISH-KESHER-SHOLECH" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "E-MAIL-ISH-KESHER-SHOLECH"
+                        TagFieldName = "E-MAIL-ISH-KESHER-SHOLECH"
                         objSheet.Cells(RowNumber, ColNumber) = "דואר אלקטרוני איש קשר שולח"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -230,7 +230,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "MISPAR-CELLULARI-ISH-KESHER-SHOLECH" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-CELLULARI-ISH-KESHER-SHOLECH"
+                        TagFieldName = "MISPAR-CELLULARI-ISH-KESHER-SHOLECH"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר טלפון סילולארי איש קשר שולח"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -245,7 +245,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "NetuneiGoremNimaan" Then
                         TagHizunHozer = "NetuneiGoremNimaan"
-                        TagFeeldName = ""
+                        TagFieldName = ""
                         RowNumber = RowNumber + 3
                         ColNumber = 1
                         objSheet.Cells(RowNumber, ColNumber) = "נתוני גורם נמען"
@@ -254,7 +254,7 @@ Partial Public Class FrmHizunMvneAhid
                     End If
                     If XmlTextReader.Name = "KOD-NIMAAN" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "KOD-NIMAAN"
+                        TagFieldName = "KOD-NIMAAN"
                         objSheet.Cells(RowNumber, ColNumber) = "קוד גורם נמען"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
@@ -262,7 +262,7 @@ Partial Public Class FrmHizunMvneAhid
                     End If
                     If XmlTextReader.Name = "SUG-MEZAHE-NIMAAN" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-MEZAHE-NIMAAN"
+                        TagFieldName = "SUG-MEZAHE-NIMAAN"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג מזהה נמען"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
@@ -271,14 +271,14 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "MISPAR-ZIHUI-NIMAAN" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-ZIHUI-NIMAAN"
+                        TagFieldName = "MISPAR-ZIHUI-NIMAAN"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר זיהוי נמען"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
                     End If
 
                     If XmlTextReader.Name = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN"
+                        TagFieldName = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר זיהוי נמען אצל יצרן"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -292,7 +292,7 @@ Partial Public Class FrmHizunMvneAhid
                     ' fields from column 2.
                     If XmlTextReader.Name = "YeshutGoremPoneLemislaka" Then
                         TagHizunHozer = "YeshutGoremPoneLemislaka"
-                        TagFeeldName = ""
+                        TagFieldName = ""
                         RowNumber = RowNumber + 3
                         ColNumber = 1
                         objSheet.Cells(RowNumber, ColNumber) = "ישות גורם פונה למסלקה"
@@ -302,7 +302,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "SUG-PONE" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-PONE"
+                        TagFieldName = "SUG-PONE"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג פונה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
@@ -312,7 +312,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "SUG-KOD-MEZAHE-PONE" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-KOD-MEZAHE-PONE"
+                        TagFieldName = "SUG-KOD-MEZAHE-PONE"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג קוד מזהה פונה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
@@ -320,14 +320,14 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "MISPAR-MEZAHE-PONE" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-MEZAHE-PONE"
+                        TagFieldName = "MISPAR-MEZAHE-PONE"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר מזהה פונה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "SHEM-GOREM-PONE" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHEM-GOREM-PONE"
+                        TagFieldName = "SHEM-GOREM-PONE"
                         objSheet.Cells(RowNumber, ColNumber) = "שם גורם פונה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -335,7 +335,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "MISPAR-MEZAHE-METAFEL" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-MEZAHE-METAFEL"
+                        TagFieldName = "MISPAR-MEZAHE-METAFEL"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר מזהה מתפעל"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -344,7 +344,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "SHEM-PRATI-PONE-LEMISLAKA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHEM-PRATI-PONE-LEMISLAKA"
+                        TagFieldName = "SHEM-PRATI-PONE-LEMISLAKA"
                         objSheet.Cells(RowNumber, ColNumber) = "שם פרטי - איש קשר גורם פונה למסלקה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -353,13 +353,13 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "SHEM-MISHPACHA-PONE-LEMISLAKA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHEM-MISHPACHA-PONE-LEMISLAKA"
+                        TagFieldName = "SHEM-MISHPACHA-PONE-LEMISLAKA"
                         objSheet.Cells(RowNumber, ColNumber) = "שם משפחה - איש קשר גורם פונה למסלקה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
                     End If
                     If XmlTextReader.Name = "MISPAR-TELEPHONE-KAVI-PONE-LEMISLAKA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-TELEPHONE-KAVI-PONE-LEMISLAKA"
+                        TagFieldName = "MISPAR-TELEPHONE-KAVI-PONE-LEMISLAKA"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר טלפון קווי - איש קשר גורם פונה למסלקה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -367,7 +367,7 @@ Partial Public Class FrmHizunMvneAhid
                     End If
                     If XmlTextReader.Name = "E-MAIL-PONE-LEMISLAKA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "E-MAIL-PONE-LEMISLAKA"
+                        TagFieldName = "E-MAIL-PONE-LEMISLAKA"
                         objSheet.Cells(RowNumber, ColNumber) = "כתובת דוא''ל - איש קשר גורם פונה למסלקה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
                     End If
@@ -376,7 +376,7 @@ Partial Public Class FrmHizunMvneAhid
                     ' the sender block is a different name and does not reach this branch.
                     If XmlTextReader.Name = "MISPAR-CELLULARI" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-CELLULARI"
+                        TagFieldName = "MISPAR-CELLULARI"
                         objSheet.Cells(RowNumber, ColNumber) = "טלפון סלולארי - איש קשר גורם פונה למסלקה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -388,7 +388,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "StatosPirteiHaavaratKsafim" Then
                         TagHizunHozer = "StatosPirteiHaavaratKsafim"
-                        TagFeeldName = ""
+                        TagFieldName = ""
                         RowNumber = RowNumber + 3
                         ColNumber = 1
                         objSheet.Cells(RowNumber, ColNumber) = "סטאטוס פרטי העברת כספים"
@@ -400,7 +400,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "SUG-MAFKID" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-MAFKID"
+                        TagFieldName = "SUG-MAFKID"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג מפקיד"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
@@ -408,7 +408,7 @@ Partial Public Class FrmHizunMvneAhid
                     End If
                     If XmlTextReader.Name = "SUG-MEZAHE-MAASIK" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-MEZAHE-MAASIK"
+                        TagFieldName = "SUG-MEZAHE-MAASIK"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג מזהה מעסיק"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
@@ -417,7 +417,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "MISPAR-ZIHUY-MAASIK" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-ZIHUY-MAASIK"
+                        TagFieldName = "MISPAR-ZIHUY-MAASIK"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר זיהוי מעסיק"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
@@ -425,7 +425,7 @@ Partial Public Class FrmHizunMvneAhid
                     End If
                     If XmlTextReader.Name = "KOD-MEZAHE-MAASIK-ETZEL-YATZRAN" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "KOD-MEZAHE-MAASIK-ETZEL-YATZRAN"
+                        TagFieldName = "KOD-MEZAHE-MAASIK-ETZEL-YATZRAN"
                         objSheet.Cells(RowNumber, ColNumber) = "קוד מזהה מעסיק אצל יצרן"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -434,7 +434,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "KOD-MASAV" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "KOD-MASAV"
+                        TagFieldName = "KOD-MASAV"
                         objSheet.Cells(RowNumber, ColNumber) = "קוד פנימי של גורם שולח במסב"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -443,7 +443,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "SHEM-MAASIK" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHEM-MAASIK"
+                        TagFieldName = "SHEM-MAASIK"
                         objSheet.Cells(RowNumber, ColNumber) = "שם מעסיק"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -451,14 +451,14 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "TAARICH-ERECH-HAFKADA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "TAARICH-ERECH-HAFKADA"
+                        TagFieldName = "TAARICH-ERECH-HAFKADA"
                         objSheet.Cells(RowNumber, ColNumber) = "תאריך ערך הפקדה לחשבון יצרן"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "TAARICH-ERECH-HAFKADA-CHESHBON-NEHEMANUT" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "TAARICH-ERECH-HAFKADA-CHESHBON-NEHEMANUT"
+                        TagFieldName = "TAARICH-ERECH-HAFKADA-CHESHBON-NEHEMANUT"
                         objSheet.Cells(RowNumber, ColNumber) = "תאריך ערך הפקדה לחשבון נאמנות"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -466,28 +466,28 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "MISPAR-ASMACHTA-LEAHAVARAT-KSAFIM" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-ASMACHTA-LEAHAVARAT-KSAFIM"
+                        TagFieldName = "MISPAR-ASMACHTA-LEAHAVARAT-KSAFIM"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר אסמכתא להעברת כספים"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "SACH-HAFKADA-KUPA-H-P" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SACH-HAFKADA-KUPA-H-P"
+                        TagFieldName = "SACH-HAFKADA-KUPA-H-P"
                         objSheet.Cells(RowNumber, ColNumber) = "סך הפקדת מעסיק לקופה/ח.פ"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "SACH-HAFKADA-KLITA-BAPOAL" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SACH-HAFKADA-KLITA-BAPOAL"
+                        TagFieldName = "SACH-HAFKADA-KLITA-BAPOAL"
                         objSheet.Cells(RowNumber, ColNumber) = "סך הפקדה לחשבון יצרן - קליטה בפועל"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "SACH-KSAFIM-SHUICHU" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SACH-KSAFIM-SHUICHU"
+                        TagFieldName = "SACH-KSAFIM-SHUICHU"
                         objSheet.Cells(RowNumber, ColNumber) = "סך כספים אשר שויכו לחשבון העובדים"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -495,7 +495,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "KSAFIM-BEMAHAVAR" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "KSAFIM-BEMAHAVAR"
+                        TagFieldName = "KSAFIM-BEMAHAVAR"
                         objSheet.Cells(RowNumber, ColNumber) = "סך כספים שהועברו לחשבון מעבר אצל יצרן"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -503,42 +503,42 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "STATUS-TIPUL-BEKSAFIM" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "STATUS-TIPUL-BEKSAFIM"
+                        TagFieldName = "STATUS-TIPUL-BEKSAFIM"
                         objSheet.Cells(RowNumber, ColNumber) = "סטאטוס טיפול בכספים"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "PERUT-STATUS" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "PERUT-STATUS"
+                        TagFieldName = "PERUT-STATUS"
                         objSheet.Cells(RowNumber, ColNumber) = "פירוט סטאטוס טיפול בכספים"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "SUG-MIMSHAK-LEGABAV-MUAVAR-HIZUN-CHOZER" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-MIMSHAK-LEGABAV-MUAVAR-HIZUN-CHOZER"
+                        TagFieldName = "SUG-MIMSHAK-LEGABAV-MUAVAR-HIZUN-CHOZER"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג ממשק לגביו מועבר היזון חוזר מסכם"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "MISPAR-ZIHUI" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-ZIHUI"
+                        TagFieldName = "MISPAR-ZIHUI"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר זיהוי"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "TAARICH-NECHONUT" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "TAARICH-NECHONUT"
+                        TagFieldName = "TAARICH-NECHONUT"
                         objSheet.Cells(RowNumber, ColNumber) = "תאריך נכונות מידע"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "MISPAR-MISLAKA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-MISLAKA"
+                        TagFieldName = "MISPAR-MISLAKA"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר מסלקה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -553,7 +553,7 @@ Partial Public Class FrmHizunMvneAhid
                     ' order in the file.
                     If XmlTextReader.Name = "PirteiOved" Then
                         TagHizunHozer = "PirteiOved"
-                        TagFeeldName = ""
+                        TagFieldName = ""
                         RowNumber = RowNumber + 3
                         ColNumber = 1
                         objSheet.Cells(RowNumber, ColNumber) = "פרטי עובד"
@@ -563,7 +563,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "SUG-MEZAHE-OVED" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-MEZAHE-OVED"
+                        TagFieldName = "SUG-MEZAHE-OVED"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג מזהה עובד"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
@@ -571,28 +571,28 @@ Partial Public Class FrmHizunMvneAhid
                     End If
                     If XmlTextReader.Name = "MISPAR-MEZAHE" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-MEZAHE"
+                        TagFieldName = "MISPAR-MEZAHE"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר מזהה עובד"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "SHEM-PRATI" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHEM-PRATI"
+                        TagFieldName = "SHEM-PRATI"
                         objSheet.Cells(RowNumber, ColNumber) = "שם פרטי"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "SHEM-MISHPACHA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHEM-MISHPACHA"
+                        TagFieldName = "SHEM-MISHPACHA"
                         objSheet.Cells(RowNumber, ColNumber) = "שם משפחה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "TAARICH-LEIDA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "TAARICH-LEIDA"
+                        TagFieldName = "TAARICH-LEIDA"
                         objSheet.Cells(RowNumber, ColNumber) = "תאריך לידה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -600,7 +600,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "MISPAR-OVED-ETZEL-MAASIK" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-OVED-ETZEL-MAASIK"
+                        TagFieldName = "MISPAR-OVED-ETZEL-MAASIK"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר עובד אצל מעסיק"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -614,7 +614,7 @@ Partial Public Class FrmHizunMvneAhid
                     ' status sits in its own heading/value pair of rows.
                     If XmlTextReader.Name = "StatosPirteiKlitatReshuma" Then
                         TagHizunHozer = "StatosPirteiKlitatReshuma"
-                        TagFeeldName = ""
+                        TagFieldName = ""
                         RowNumber = RowNumber + 3
                         ColNumber = 1
                         objSheet.Cells(RowNumber, ColNumber) = "סטאטוס פרטי קליטת רשומה"
@@ -625,13 +625,13 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "MISPAR-MEZAHE-RESHUMA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-MEZAHE-RESHUMA"
+                        TagFieldName = "MISPAR-MEZAHE-RESHUMA"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר מזהה רשומה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
                     End If
                     If XmlTextReader.Name = "RESHUMA-NIKLETA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "RESHUMA-NIKLETA"
+                        TagFieldName = "RESHUMA-NIKLETA"
                         objSheet.Cells(RowNumber, ColNumber) = "רשומה נקלטה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
@@ -639,13 +639,13 @@ Partial Public Class FrmHizunMvneAhid
                     End If
                     If XmlTextReader.Name = "SUG-SHGIHA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-SHGIHA"
+                        TagFieldName = "SUG-SHGIHA"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג שגיאה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
                     End If
                     If XmlTextReader.Name = "PERUT-SHGIHA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "PERUT-SHGIHA"
+                        TagFieldName = "PERUT-SHGIHA"
                         objSheet.Cells(RowNumber, ColNumber) = "פירוט שגיאה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -659,7 +659,7 @@ Partial Public Class FrmHizunMvneAhid
                     ' below another.
                     If XmlTextReader.Name = "OfenRishumZchuiot" Then
                         TagHizunHozer = "OfenRishumZchuiot"
-                        TagFeeldName = ""
+                        TagFieldName = ""
                         RowNumber = RowNumber + 3
                         ColNumber = 1
                         objSheet.Cells(RowNumber, ColNumber) = "אופי רישום זכויות"
@@ -668,7 +668,7 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "KOD-MEZAHE-KUPA-H-P" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "KOD-MEZAHE-KUPA-H-P"
+                        TagFieldName = "KOD-MEZAHE-KUPA-H-P"
                         objSheet.Cells(RowNumber, ColNumber) = "קוד זיהוי קופה/ח.פ"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -676,63 +676,63 @@ Partial Public Class FrmHizunMvneAhid
 
                     If XmlTextReader.Name = "SACHAR-MECHUSHAV" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SACHAR-MECHUSHAV"
+                        TagFieldName = "SACHAR-MECHUSHAV"
                         objSheet.Cells(RowNumber, ColNumber) = "שכר מחושב"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "CHODESH-MASKORET" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "CHODESH-MASKORET"
+                        TagFieldName = "CHODESH-MASKORET"
                         objSheet.Cells(RowNumber, ColNumber) = "חודש משכורת"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "MISPAR-POLISA-O-HESHBON" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-POLISA-O-HESHBON"
+                        TagFieldName = "MISPAR-POLISA-O-HESHBON"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר פוליסה / מספר חשבון"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "SUG-HAFRASHA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SUG-HAFRASHA"
+                        TagFieldName = "SUG-HAFRASHA"
                         objSheet.Cells(RowNumber, ColNumber) = "סוג הפרשה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "SHIUR-HAFRASHA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHIUR-HAFRASHA"
+                        TagFieldName = "SHIUR-HAFRASHA"
                         objSheet.Cells(RowNumber, ColNumber) = "שיעור הפרשה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "SCHUM-HAFRASHA" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SCHUM-HAFRASHA"
+                        TagFieldName = "SCHUM-HAFRASHA"
                         objSheet.Cells(RowNumber, ColNumber) = "סכום הפרשה"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "SACH-TASHLUMIM-PTURIM" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SACH-TASHLUMIM-PTURIM"
+                        TagFieldName = "SACH-TASHLUMIM-PTURIM"
                         objSheet.Cells(RowNumber, ColNumber) = "סך תשלומים פטורים"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "SHIUR-HAFRASHA-METZUPE" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SHIUR-HAFRASHA-METZUPE"
+                        TagFieldName = "SHIUR-HAFRASHA-METZUPE"
                         objSheet.Cells(RowNumber, ColNumber) = "שיעור הפרשה מצופה לא.כ.ע/שונות"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "SCHUM-HAFRASHA-METZUPE" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SCHUM-HAFRASHA-METZUPE"
+                        TagFieldName = "SCHUM-HAFRASHA-METZUPE"
                         objSheet.Cells(RowNumber, ColNumber) = "סכום הפרשה מצופה לא.כ.ע/שונות"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -746,7 +746,7 @@ Partial Public Class FrmHizunMvneAhid
                     ' compared with the number of blocks produced above.
                     If XmlTextReader.Name = "ReshumatSgira" Then
                         TagHizunHozer = "ReshumatSgira"
-                        TagFeeldName = ""
+                        TagFieldName = ""
                         RowNumber = RowNumber + 3
                         ColNumber = 1
                         objSheet.Cells(RowNumber, ColNumber) = "רשומת סגירה"
@@ -755,35 +755,35 @@ Partial Public Class FrmHizunMvneAhid
                     End If
                     If XmlTextReader.Name = "MISPAR-YATZRANIM" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-YATZRANIM"
+                        TagFieldName = "MISPAR-YATZRANIM"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר קופות/יצרנים בקובץ"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "MISPAR-MAASIKIM" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-MAASIKIM"
+                        TagFieldName = "MISPAR-MAASIKIM"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר מעסיקים בקובץ "
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "MISPAR-RESHUMOT" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-RESHUMOT"
+                        TagFieldName = "MISPAR-RESHUMOT"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר רשומות בקובץ"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 15
 
                     End If
                     If XmlTextReader.Name = "MISPAR-AMITIM" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "MISPAR-AMITIM"
+                        TagFieldName = "MISPAR-AMITIM"
                         objSheet.Cells(RowNumber, ColNumber) = "מספר עמיתים בקובץ"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
                     End If
                     If XmlTextReader.Name = "SACH-HAFRASHOT-BAKOVETZ" Then
                         ColNumber = ColNumber + 1
-                        TagFeeldName = "SACH-HAFRASHOT-BAKOVETZ"
+                        TagFieldName = "SACH-HAFRASHOT-BAKOVETZ"
                         objSheet.Cells(RowNumber, ColNumber) = "סה''כ הפרשות בקובץ"
                         objSheet.Cells(RowNumber, ColNumber).ColumnWidth = 30
 
@@ -800,11 +800,11 @@ Partial Public Class FrmHizunMvneAhid
                     ' RowNumber + 1 at the current ColNumber, which is the cell directly under the
                     ' heading just written for that field.
                     If TagHizunHozer = "KoteretKovetz" Then
-                        If TagFeeldName = "" Then
+                        If TagFieldName = "" Then
 
                         End If
 
-                        If TagFeeldName = "SUG-MIMSHAK" Then
+                        If TagFieldName = "SUG-MIMSHAK" Then
                             ' Comparing the text with an integer makes VB convert the string to a
                             ' number. Text with leading zeros still matches the code, and text
                             ' that is not numeric throws InvalidCastException. A numeric code not
@@ -818,11 +818,11 @@ Partial Public Class FrmHizunMvneAhid
                             End If
                         End If
 
-                        If TagFeeldName = "MISPAR-GIRSAT-XML" Then
+                        If TagFieldName = "MISPAR-GIRSAT-XML" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "TAARICH-BITZUA" Then
+                        If TagFieldName = "TAARICH-BITZUA" Then
                             ' The text must have at least 14 characters: 0–3 year, 4–5 month, 6–7
                             ' day, 8–13 hours, minutes and seconds. Shorter text makes Substring
                             ' throw ArgumentOutOfRangeException. A month or day out of range makes
@@ -836,7 +836,7 @@ Partial Public Class FrmHizunMvneAhid
                             objSheet.Cells(RowNumber + 1, ColNumber) = Format(Dt, "dd/MM/yyyy") & " " & Sh
                         End If
 
-                        If TagFeeldName = "KOD-SVIVAT-AVODA" Then
+                        If TagFieldName = "KOD-SVIVAT-AVODA" Then
                             ' Only the value 1 is shown as TEST. Every other numeric value,
                             ' including 0, is shown as PRODUCTION.
                             If XmlTextReader.Value = 1 Then
@@ -846,11 +846,11 @@ Partial Public Class FrmHizunMvneAhid
                             End If
                         End If
                  
-                        If TagFeeldName = "MISPAR-HAKOVETZ" Then
+                        If TagFieldName = "MISPAR-HAKOVETZ" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "MISPAR-SIDURI" Then
+                        If TagFieldName = "MISPAR-SIDURI" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
                      
@@ -858,11 +858,11 @@ Partial Public Class FrmHizunMvneAhid
                     End If
 
                     If TagHizunHozer = "NetuneiGoremSholech" Then
-                        If TagFeeldName = "" Then
+                        If TagFieldName = "" Then
 
                         End If
 
-                        If TagFeeldName = "KOD-SHOLECH" Then
+                        If TagFieldName = "KOD-SHOLECH" Then
                             ' Party-type code table 1 to 6. The same table is decoded again for
                             ' KOD-NIMAAN and SUG-PONE, so a change here must be repeated there.
                             If XmlTextReader.Value = 1 Then
@@ -880,7 +880,7 @@ Partial Public Class FrmHizunMvneAhid
                             End If
                         End If
 
-                        If TagFeeldName = "SUG-MEZAHE-SHOLECH" Then
+                        If TagFieldName = "SUG-MEZAHE-SHOLECH" Then
                             ' Identifier-type code table, repeated for the recipient, the
                             ' requester and the employer. Code 6 is not in the table, so like any
                             ' unlisted code it leaves the value cell empty.
@@ -916,34 +916,34 @@ Partial Public Class FrmHizunMvneAhid
                     ' These sender field checks sit outside the NetuneiGoremSholech branch, so
                     ' they run whatever section is current. Each one matches only its own field
                     ' name, and no other section uses these names.
-                    If TagFeeldName = "MISPAR-ZIHUI-SHOLECH" Then
+                    If TagFieldName = "MISPAR-ZIHUI-SHOLECH" Then
                         objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                     End If
-                    If TagFeeldName = "SHEM-GOREM-SHOLECH" Then
+                    If TagFieldName = "SHEM-GOREM-SHOLECH" Then
                         objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                     End If
                 
 
-                    If TagFeeldName = "SHEM-PRATI-ISH-KESHER-SHOLECH" Then
+                    If TagFieldName = "SHEM-PRATI-ISH-KESHER-SHOLECH" Then
                         objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                     End If
 
-                    If TagFeeldName = "SHEM-MISHPACHA-ISH-KESHER-SHOLECH" Then
-                        objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
-                    End If
-
-
-                    If TagFeeldName = "MISPAR-TELEPHONE-KAVI-ISH-KESHER-SHOLECH" Then
+                    If TagFieldName = "SHEM-MISHPACHA-ISH-KESHER-SHOLECH" Then
                         objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                     End If
 
 
-                    If TagFeeldName = "E-MAIL-ISH-KESHER-SHOLECH" Then
+                    If TagFieldName = "MISPAR-TELEPHONE-KAVI-ISH-KESHER-SHOLECH" Then
                         objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                     End If
 
 
-                    If TagFeeldName = "MISPAR-CELLULARI-ISH-KESHER-SHOLECH" Then
+                    If TagFieldName = "E-MAIL-ISH-KESHER-SHOLECH" Then
+                        objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                    End If
+
+
+                    If TagFieldName = "MISPAR-CELLULARI-ISH-KESHER-SHOLECH" Then
                         objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                     End If
 
@@ -951,11 +951,11 @@ Partial Public Class FrmHizunMvneAhid
                     ' Recipient block. The code tables match the sender's, so the same codes give
                     ' the same text.
                     If TagHizunHozer = "NetuneiGoremNimaan" Then
-                        If TagFeeldName = "" Then
+                        If TagFieldName = "" Then
 
                         End If
 
-                        If TagFeeldName = "KOD-NIMAAN" Then
+                        If TagFieldName = "KOD-NIMAAN" Then
                             If XmlTextReader.Value = 1 Then
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "יצרן"
                             ElseIf XmlTextReader.Value = 2 Then
@@ -971,7 +971,7 @@ Partial Public Class FrmHizunMvneAhid
                             End If
                         End If
 
-                        If TagFeeldName = "SUG-MEZAHE-NIMAAN" Then
+                        If TagFieldName = "SUG-MEZAHE-NIMAAN" Then
                             If XmlTextReader.Value = 1 Then
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "ח.פ"
                             ElseIf XmlTextReader.Value = 2 Then
@@ -1000,12 +1000,12 @@ Partial Public Class FrmHizunMvneAhid
                         End If
 
 
-                        If TagFeeldName = "MISPAR-ZIHUI-NIMAAN" Then
+                        If TagFieldName = "MISPAR-ZIHUI-NIMAAN" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
 
-                        If TagFeeldName = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
+                        If TagFieldName = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
@@ -1015,12 +1015,12 @@ Partial Public Class FrmHizunMvneAhid
                     ' Requester block. Its party-type and identifier-type tables are the same as
                     ' the sender's.
                     If TagHizunHozer = "YeshutGoremPoneLemislaka" Then
-                        If TagFeeldName = "" Then
+                        If TagFieldName = "" Then
 
                         End If
 
 
-                        If TagFeeldName = "SUG-PONE" Then
+                        If TagFieldName = "SUG-PONE" Then
                             If XmlTextReader.Value = 1 Then
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "יצרן"
                             ElseIf XmlTextReader.Value = 2 Then
@@ -1036,7 +1036,7 @@ Partial Public Class FrmHizunMvneAhid
                             End If
                         End If
 
-                        If TagFeeldName = "SUG-KOD-MEZAHE-PONE" Then
+                        If TagFieldName = "SUG-KOD-MEZAHE-PONE" Then
                             If XmlTextReader.Value = 1 Then
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "ח.פ"
                             ElseIf XmlTextReader.Value = 2 Then
@@ -1065,37 +1065,37 @@ Partial Public Class FrmHizunMvneAhid
                         End If
 
 
-                        If TagFeeldName = "MISPAR-MEZAHE-PONE" Then
+                        If TagFieldName = "MISPAR-MEZAHE-PONE" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
 
-                        If TagFeeldName = "SHEM-GOREM-PONE" Then
+                        If TagFieldName = "SHEM-GOREM-PONE" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "MISPAR-MEZAHE-METAFEL" Then
+                        If TagFieldName = "MISPAR-MEZAHE-METAFEL" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
                   
 
-                        If TagFeeldName = "SHEM-PRATI-PONE-LEMISLAKA" Then
+                        If TagFieldName = "SHEM-PRATI-PONE-LEMISLAKA" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
-                        If TagFeeldName = "SHEM-MISHPACHA-PONE-LEMISLAKA" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
-                        End If
-
-                        If TagFeeldName = "MISPAR-TELEPHONE-KAVI-PONE-LEMISLAKA" Then
+                        If TagFieldName = "SHEM-MISHPACHA-PONE-LEMISLAKA" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "E-MAIL-PONE-LEMISLAKA" Then
+                        If TagFieldName = "MISPAR-TELEPHONE-KAVI-PONE-LEMISLAKA" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "MISPAR-CELLULARI" Then
+                        If TagFieldName = "E-MAIL-PONE-LEMISLAKA" Then
+                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                        End If
+
+                        If TagFieldName = "MISPAR-CELLULARI" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
@@ -1104,13 +1104,13 @@ Partial Public Class FrmHizunMvneAhid
 
 
                     If TagHizunHozer = "StatosPirteiHaavaratKsafim" Then
-                        If TagFeeldName = "" Then
+                        If TagFieldName = "" Then
 
                         End If
 
                         ' Only depositor types 1 and 2 are decoded. Any other numeric value leaves
                         ' the cell empty.
-                        If TagFeeldName = "SUG-MAFKID" Then
+                        If TagFieldName = "SUG-MAFKID" Then
                             If XmlTextReader.Value = 1 Then
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "מעסיק"
                             ElseIf XmlTextReader.Value = 2 Then
@@ -1118,7 +1118,7 @@ Partial Public Class FrmHizunMvneAhid
                             End If
                         End If
 
-                        If TagFeeldName = "SUG-MEZAHE-MAASIK" Then
+                        If TagFieldName = "SUG-MEZAHE-MAASIK" Then
                             If XmlTextReader.Value = 1 Then
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "ח.פ"
                             ElseIf XmlTextReader.Value = 2 Then
@@ -1149,23 +1149,23 @@ Partial Public Class FrmHizunMvneAhid
 
                         ' Employer identifiers, bank code and name are copied as raw text without
                         ' conversion.
-                        If TagFeeldName = "MISPAR-ZIHUY-MAASIK" Then
+                        If TagFieldName = "MISPAR-ZIHUY-MAASIK" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "KOD-MEZAHE-MAASIK-ETZEL-YATZRAN" Then
+                        If TagFieldName = "KOD-MEZAHE-MAASIK-ETZEL-YATZRAN" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "KOD-MASAV" Then
+                        If TagFieldName = "KOD-MASAV" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "SHEM-MAASIK" Then
+                        If TagFieldName = "SHEM-MAASIK" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "TAARICH-ERECH-HAFKADA" Then
+                        If TagFieldName = "TAARICH-ERECH-HAFKADA" Then
                             ' Date-only fields read the first eight characters as year, month and
                             ' day, and ignore any characters after that. Fewer than eight
                             ' characters makes Substring throw ArgumentOutOfRangeException.
@@ -1173,36 +1173,36 @@ Partial Public Class FrmHizunMvneAhid
                             objSheet.Cells(RowNumber + 1, ColNumber) = Format(Dt, "dd/MM/yyyy")
                         End If
 
-                        If TagFeeldName = "TAARICH-ERECH-HAFKADA-CHESHBON-NEHEMANUT" Then
+                        If TagFieldName = "TAARICH-ERECH-HAFKADA-CHESHBON-NEHEMANUT" Then
                             ' Same eight-character year-month-day rule as the deposit value date
                             ' above.
                             Dt = New Date(XmlTextReader.Value.Substring(0, 4), XmlTextReader.Value.Substring(4, 2), XmlTextReader.Value.Substring(6, 2))
                             objSheet.Cells(RowNumber + 1, ColNumber) = Format(Dt, "dd/MM/yyyy")
                         End If
 
-                        If TagFeeldName = "MISPAR-ASMACHTA-LEAHAVARAT-KSAFIM" Then
+                        If TagFieldName = "MISPAR-ASMACHTA-LEAHAVARAT-KSAFIM" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
                         ' Amounts are copied as the element's raw text. No sum or balance check is
                         ' made between the deposit, intake, assigned and transit amounts.
-                        If TagFeeldName = "SACH-HAFKADA-KUPA-H-P" Then
+                        If TagFieldName = "SACH-HAFKADA-KUPA-H-P" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
-                        If TagFeeldName = "SACH-HAFKADA-KLITA-BAPOAL" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
-                        End If
-
-                        If TagFeeldName = "SACH-KSAFIM-SHUICHU" Then
+                        If TagFieldName = "SACH-HAFKADA-KLITA-BAPOAL" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "KSAFIM-BEMAHAVAR" Then
+                        If TagFieldName = "SACH-KSAFIM-SHUICHU" Then
+                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                        End If
+
+                        If TagFieldName = "KSAFIM-BEMAHAVAR" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
                         ' Money-handling status codes 1 to 41. Code 6 writes an empty string, so
                         ' its cell looks the same as one for an unlisted code.
-                        If TagFeeldName = "STATUS-TIPUL-BEKSAFIM" Then
+                        If TagFieldName = "STATUS-TIPUL-BEKSAFIM" Then
                             If XmlTextReader.Value = 1 Then
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "תשלום נפרע במלואו"
                             ElseIf XmlTextReader.Value = 2 Then
@@ -1290,11 +1290,11 @@ Partial Public Class FrmHizunMvneAhid
 
                         ' The free-text status detail is written as received, next to the decoded
                         ' status.
-                        If TagFeeldName = "PERUT-STATUS" Then
+                        If TagFieldName = "PERUT-STATUS" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "SUG-MIMSHAK-LEGABAV-MUAVAR-HIZUN-CHOZER" Then
+                        If TagFieldName = "SUG-MIMSHAK-LEGABAV-MUAVAR-HIZUN-CHOZER" Then
                             ' Only 12 and 13 are decoded for the interface this feedback refers
                             ' to.
                             If XmlTextReader.Value = 12 Then
@@ -1304,18 +1304,18 @@ Partial Public Class FrmHizunMvneAhid
                             End If
                         End If
 
-                        If TagFeeldName = "MISPAR-ZIHUI" Then
+                        If TagFieldName = "MISPAR-ZIHUI" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "TAARICH-NECHONUT" Then
+                        If TagFieldName = "TAARICH-NECHONUT" Then
                             ' Same eight-character year-month-day rule as the other date-only
                             ' fields.
                             Dt = New Date(XmlTextReader.Value.Substring(0, 4), XmlTextReader.Value.Substring(4, 2), XmlTextReader.Value.Substring(6, 2))
                             objSheet.Cells(RowNumber + 1, ColNumber) = Format(Dt, "dd/MM/yyyy")
                         End If
 
-                        If TagFeeldName = "MISPAR-MISLAKA" Then
+                        If TagFieldName = "MISPAR-MISLAKA" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
@@ -1323,11 +1323,11 @@ Partial Public Class FrmHizunMvneAhid
 
 
                     If TagHizunHozer = "PirteiOved" Then
-                        If TagFeeldName = "" Then
+                        If TagFieldName = "" Then
 
                         End If
 
-                        If TagFeeldName = "SUG-MEZAHE-OVED" Then
+                        If TagFieldName = "SUG-MEZAHE-OVED" Then
                             ' Employee identifier type has only two decoded values, 1 and 2.
                             If XmlTextReader.Value = 1 Then
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "מספר תעודת זהות"
@@ -1335,23 +1335,23 @@ Partial Public Class FrmHizunMvneAhid
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "מספר דרכון"
                             End If
                         End If
-                        If TagFeeldName = "MISPAR-MEZAHE" Then
+                        If TagFieldName = "MISPAR-MEZAHE" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
-                        If TagFeeldName = "SHEM-PRATI" Then
+                        If TagFieldName = "SHEM-PRATI" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
-                        If TagFeeldName = "SHEM-MISHPACHA" Then
+                        If TagFieldName = "SHEM-MISHPACHA" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "TAARICH-LEIDA" Then
+                        If TagFieldName = "TAARICH-LEIDA" Then
                             ' Birth date follows the same eight-character year-month-day rule.
                             Dt = New Date(XmlTextReader.Value.Substring(0, 4), XmlTextReader.Value.Substring(4, 2), XmlTextReader.Value.Substring(6, 2))
                             objSheet.Cells(RowNumber + 1, ColNumber) = Format(Dt, "dd/MM/yyyy")
                         End If
                      
-                        If TagFeeldName = "MISPAR-OVED-ETZEL-MAASIK" Then
+                        If TagFieldName = "MISPAR-OVED-ETZEL-MAASIK" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
@@ -1359,16 +1359,16 @@ Partial Public Class FrmHizunMvneAhid
 
 
                     If TagHizunHozer = "StatosPirteiKlitatReshuma" Then
-                        If TagFeeldName = "" Then
+                        If TagFieldName = "" Then
 
                         End If
 
-                        If TagFeeldName = "MISPAR-MEZAHE-RESHUMA" Then
+                        If TagFieldName = "MISPAR-MEZAHE-RESHUMA" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
                         ' Intake results 1 to 3. Any other numeric value leaves the cell empty.
-                        If TagFeeldName = "RESHUMA-NIKLETA" Then
+                        If TagFieldName = "RESHUMA-NIKLETA" Then
                             If XmlTextReader.Value = 1 Then
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "רשומה נקלטה על ידי יצרן"
                             ElseIf XmlTextReader.Value = 2 Then
@@ -1381,7 +1381,7 @@ Partial Public Class FrmHizunMvneAhid
 
                         ' Error-type codes 1 to 57. Code 10 writes an empty string, and codes
                         ' outside the range leave the cell empty.
-                        If TagFeeldName = "SUG-SHGIHA" Then
+                        If TagFieldName = "SUG-SHGIHA" Then
                             If XmlTextReader.Value = 1 Then
                                 objSheet.Cells(RowNumber + 1, ColNumber) = "אין שגיאה"
                             ElseIf XmlTextReader.Value = 2 Then
@@ -1502,7 +1502,7 @@ Partial Public Class FrmHizunMvneAhid
 
                         ' The error detail text is copied as received. For code 18 it is where the
                         ' missing field name appears.
-                        If TagFeeldName = "PERUT-SHGIHA" Then
+                        If TagFieldName = "PERUT-SHGIHA" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
@@ -1510,28 +1510,28 @@ Partial Public Class FrmHizunMvneAhid
 
 
                     If TagHizunHozer = "OfenRishumZchuiot" Then
-                        If TagFeeldName = "" Then
+                        If TagFieldName = "" Then
 
                         End If
 
-                        If TagFeeldName = "KOD-MEZAHE-KUPA-H-P" Then
+                        If TagFieldName = "KOD-MEZAHE-KUPA-H-P" Then
                             ' Fund code, salary, salary month, policy number, rates and amounts
                             ' are copied as raw text with no conversion.
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
-                        If TagFeeldName = "SACHAR-MECHUSHAV" Then
+                        If TagFieldName = "SACHAR-MECHUSHAV" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "CHODESH-MASKORET" Then
+                        If TagFieldName = "CHODESH-MASKORET" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "MISPAR-POLISA-O-HESHBON" Then
+                        If TagFieldName = "MISPAR-POLISA-O-HESHBON" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "SUG-HAFRASHA" Then
+                        If TagFieldName = "SUG-HAFRASHA" Then
                             ' Provision-type codes 1 to 8. Any other numeric value leaves the cell
                             ' empty.
                             If XmlTextReader.Value = 1 Then
@@ -1554,21 +1554,21 @@ Partial Public Class FrmHizunMvneAhid
                             End If
                         End If
 
-                        If TagFeeldName = "SHIUR-HAFRASHA" Then
+                        If TagFieldName = "SHIUR-HAFRASHA" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "SCHUM-HAFRASHA" Then
+                        If TagFieldName = "SCHUM-HAFRASHA" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
-                        If TagFeeldName = "SACH-TASHLUMIM-PTURIM" Then
+                        If TagFieldName = "SACH-TASHLUMIM-PTURIM" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
-                        If TagFeeldName = "SHIUR-HAFRASHA-METZUPE" Then
+                        If TagFieldName = "SHIUR-HAFRASHA-METZUPE" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "SCHUM-HAFRASHA-METZUPE" Then
+                        If TagFieldName = "SCHUM-HAFRASHA-METZUPE" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
@@ -1576,29 +1576,29 @@ Partial Public Class FrmHizunMvneAhid
 
 
                     If TagHizunHozer = "ReshumatSgira" Then
-                        If TagFeeldName = "" Then
+                        If TagFieldName = "" Then
 
                         End If
 
 
                         ' Closing-record counts and totals are copied as raw text.
-                        If TagFeeldName = "MISPAR-YATZRANIM" Then
+                        If TagFieldName = "MISPAR-YATZRANIM" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "MISPAR-MAASIKIM" Then
+                        If TagFieldName = "MISPAR-MAASIKIM" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "MISPAR-RESHUMOT" Then
+                        If TagFieldName = "MISPAR-RESHUMOT" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "MISPAR-AMITIM" Then
+                        If TagFieldName = "MISPAR-AMITIM" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
 
-                        If TagFeeldName = "SACH-HAFRASHOT-BAKOVETZ" Then
+                        If TagFieldName = "SACH-HAFRASHOT-BAKOVETZ" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
                         End If
                     End If

@@ -105,7 +105,7 @@ Public Class Form100_21
         ' time. This needs Option Strict Off, and a missing member fails only when this line runs.
         s = "ReportingId: " & results.ReportingId & vbCrLf
 
-        ' In the layout built by createDataSringOnDemand, positions 0 to 41 hold three
+        ' In the layout built by createDataStringOnDemand, positions 0 to 41 hold three
         ' tab-terminated fields: "TYPE=100", "DTAR=" with its 19-character timestamp, and
         ' "DGGC=GV". Characters 42 to 57 are then "MATK=98765432100". The first record must be at
         ' least 58 characters long.
@@ -201,7 +201,7 @@ Public Class Form100_21
 
             If InStr(1, Stinput, "<ReporterId=") <> 0 Then
                 metaHeadersOut.Remove(0, metaHeadersOut.Length)
-                Me.textBoxMetaData.Text = createMetaDataSring(Stinput, metaHeadersOut)
+                Me.textBoxMetaData.Text = createMetaDataString(Stinput, metaHeadersOut)
             End If
         Loop Until Stinput Is Nothing
         sr.Close()
@@ -236,7 +236,7 @@ Public Class Form100_21
     End Sub
 
     Private Sub btnAddDataOnDemand_Click(sender As Object, e As EventArgs) Handles btnAddDataOnDemand.Click
-        Me.textBoxData.Text = Me.createDataSringOnDemand()
+        Me.textBoxData.Text = Me.createDataStringOnDemand()
     End Sub
 
     ''' <summary>
@@ -246,7 +246,7 @@ Public Class Form100_21
     ''' length, and Mid throws. The whole builder is returned, so callers clear it first to keep
     ''' only one reporter's data.
     ''' </summary>
-    Private Function createMetaDataSring(Stinput As String, metaData As StringBuilder) As String
+    Private Function createMetaDataString(Stinput As String, metaData As StringBuilder) As String
         Me.Cursor = Cursors.WaitCursor
         Dim a As Int32 = 0
         Dim b As Int32 = 0
@@ -388,7 +388,7 @@ Public Class Form100_21
 
     End Function
 
-    Private Function createDataSringMonthly(data As StringBuilder, Stinput As String) As String
+    Private Function createDataStringMonthly(data As StringBuilder, Stinput As String) As String
 
         Return data.ToString()
     End Function
@@ -398,7 +398,7 @@ Public Class Form100_21
     ''' 1/2020 to 12/2020 inclusive, giving 12 records that differ in SCCH (month) and SCSH (year).
     ''' DTAR is the current time, taken again for each record.
     ''' </summary>
-    Private Function createDataSringOnDemand() As String
+    Private Function createDataStringOnDemand() As String
         Dim data As StringBuilder = New System.Text.StringBuilder()
         Dim FromMonth As Date = New Date(2020, 1, 1)
         Dim ToMonth As Date = New Date(2020, 12, 1)
@@ -497,7 +497,7 @@ Public Class Form100_21
             ' parsed for metadata.
             If InStr(1, Stinput, "<ReporterId=") <> 0 Then
                 metaHeadersOut.Remove(0, metaHeadersOut.Length)
-                Me.textBoxMetaData.Text = createMetaDataSring(Stinput, metaHeadersOut)
+                Me.textBoxMetaData.Text = createMetaDataString(Stinput, metaHeadersOut)
 
             ElseIf Stinput IsNot Nothing AndAlso Stinput.StartsWith("TYPE=100", StringComparison.Ordinal) Then
                 'נקרא חבר עובדים
@@ -554,7 +554,7 @@ Public Class Form100_21
                     dataHeadersOut.Remove(0, dataHeadersOut.Length)
                 End If
                 metaHeadersOut.Remove(0, metaHeadersOut.Length)
-                Me.textBoxMetaData.Text = createMetaDataSring(Stinput, metaHeadersOut)
+                Me.textBoxMetaData.Text = createMetaDataString(Stinput, metaHeadersOut)
             ElseIf Stinput.StartsWith("TYPE=100", StringComparison.Ordinal) Then
 
                 dataHeadersOut.Append(Stinput & vbCrLf)

@@ -199,7 +199,7 @@ Public Class FormWageTest
         ' to ComCheck.
         If InStr(1, Line, "<ReporterId=") Then
           metaData.Remove(0, metaData.Length)
-          textBoxMetaData.Text = createMetaDataSring(Line, metaData)
+          textBoxMetaData.Text = createMetaDataString(Line, metaData)
         End If
       Loop While Line IsNot Nothing
       file.Close()
@@ -251,7 +251,7 @@ Public Class FormWageTest
   Private Sub btnAddDataOnDemand_Click(sender As System.Object, e As System.EventArgs) Handles btnAddDataOnDemand.Click
     ' The generated TYPE=100 records are only shown. Report refuses such records for monthly
     ' reporting, and GetReportValues replaces textBoxData with each batch from the file.
-    textBoxData.Text = createDataSringOnDemand()
+    textBoxData.Text = createDataStringOnDemand()
   End Sub
 
   ''' <summary>
@@ -260,7 +260,7 @@ Public Class FormWageTest
   ''' from the "=" after its tag to the next "&gt;", so it must not contain "&gt;". Because
   ''' GetMetaDataFromTextbox splits on "=", it must not contain "=" either.
   ''' </summary>
-  Private Function createMetaDataSring(ByVal Stinput As String, ByVal metaData As StringBuilder) As String
+  Private Function createMetaDataString(ByVal Stinput As String, ByVal metaData As StringBuilder) As String
 
     Me.Cursor = Cursors.WaitCursor
 
@@ -394,7 +394,7 @@ Public Class FormWageTest
     Return metaData.ToString()
   End Function
 
-  Private Function createDataSringMonthly(ByVal data As StringBuilder, ByVal Stinput As String) As String
+  Private Function createDataStringMonthly(ByVal data As StringBuilder, ByVal Stinput As String) As String
 
     Return data.ToString()
   End Function
@@ -403,7 +403,7 @@ Public Class FormWageTest
   ''' Builds one TYPE=100 record per month from firstDay to lastDay inclusive. AddMonths(1) from the
   ''' first to the twelfth month gives 12 tab-separated records, each ending in CRLF.
   ''' </summary>
-  Private Function createDataSringOnDemand() As String
+  Private Function createDataStringOnDemand() As String
     Dim strData As New StringBuilder
 
     Dim firstDay As New DateTime(2020, 1, 1)
@@ -467,10 +467,10 @@ Public Class FormWageTest
           Report(DevKind)
           data.Remove(0, data.Length)
         End If
-        ' createMetaDataSring appends, so the builder is emptied first; otherwise the previous
+        ' createMetaDataString appends, so the builder is emptied first; otherwise the previous
         ' header's fields would be repeated.
         metaData.Remove(0, metaData.Length)
-        textBoxMetaData.Text = createMetaDataSring(Line, metaData)
+        textBoxMetaData.Text = createMetaDataString(Line, metaData)
 
       ElseIf InStr(1, Line, "TYPE=101") Then
         ' InStr matches TYPE=101 or TYPE=102 anywhere in the line, not only as a prefix.

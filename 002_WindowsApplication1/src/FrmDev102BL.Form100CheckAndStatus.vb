@@ -347,15 +347,15 @@ Partial Public Class FrmDev102BL
 
         Dim iRow As Integer = 0
         Dim tempSumHeight As Integer = 0
-        For Each roportstatus As ReportStatus In statementStatusReport.ReportStatuses
+        For Each status As ReportStatus In statementStatusReport.ReportStatuses
 
             dataGridView1.Rows.Add()
-            dataGridView1.Rows(iRow).Cells("PopulationDescription").Value = roportstatus.ReportPopulationDescription
-            dataGridView1.Rows(iRow).Cells("StstusDescription").Value = roportstatus.ReportStstusDescription
-            dataGridView1.Rows(iRow).Cells("RoportNumber").Value = roportstatus.Number
-            dataGridView1.Rows(iRow).Cells("CodeDescription").Value = roportstatus.CodeDescription
-            dataGridView1.Rows(iRow).Cells("CodeDescription").ToolTipText = roportstatus.CodeDescription
-            dataGridView1.Rows(iRow).Cells("MonthYear").Value = String.Format("{0:0000} / {1:00}", roportstatus.Year, roportstatus.Month)
+            dataGridView1.Rows(iRow).Cells("PopulationDescription").Value = status.ReportPopulationDescription
+            dataGridView1.Rows(iRow).Cells("StstusDescription").Value = status.ReportStstusDescription
+            dataGridView1.Rows(iRow).Cells("RoportNumber").Value = status.Number
+            dataGridView1.Rows(iRow).Cells("CodeDescription").Value = status.CodeDescription
+            dataGridView1.Rows(iRow).Cells("CodeDescription").ToolTipText = status.CodeDescription
+            dataGridView1.Rows(iRow).Cells("MonthYear").Value = String.Format("{0:0000} / {1:00}", status.Year, status.Month)
             ' The first row gets the full count and the last row gets 1. For three statuses that
             ' is 3, 2, 1. Sorting ascending on this column therefore reverses the order the
             ' service returned.
@@ -363,14 +363,14 @@ Partial Public Class FrmDev102BL
             ' Year*12 is always even, so the parity follows the month alone. Odd months (1, 3, …
             ' 11) get a beige background and even months keep the default, so neighbouring months
             ' alternate.
-            Dim isOdd As Boolean = (roportstatus.Month + roportstatus.Year * 12) Mod 2 <> 0
+            Dim isOdd As Boolean = (status.Month + status.Year * 12) Mod 2 <> 0
             For Each dataGridViewCell As DataGridViewCell In dataGridView1.Rows(iRow).Cells
                 If isOdd Then
                     dataGridViewCell.Style.BackColor = Color.Beige
                 End If
                 ' The foreground colour depends on the status code. A code not listed keeps the
                 ' default colour; the month shading still applies.
-                Select Case roportstatus.ReportStstusCode
+                Select Case status.ReportStstusCode
                     Case "ח"
                         dataGridViewCell.Style.ForeColor = Color.Purple
                     Case "ק"

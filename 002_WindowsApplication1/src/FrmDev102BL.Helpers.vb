@@ -172,7 +172,7 @@ Partial Public Class FrmDev102BL
     ''' order. A reporter, software or notebook tag the line lacks is taken from the claim's own
     ''' reporter, user and notebook id.
     ''' </summary>
-    Private Function createMetaDataSring(ByVal Stinput As String, ByVal metaData As StringBuilder, ByVal wage As Wage, ByVal reporter As Reporter, ByVal btlUser As BTLUser, ByVal notebookId As String) As String
+    Private Function createMetaDataString(ByVal Stinput As String, ByVal metaData As StringBuilder, ByVal wage As Wage, ByVal reporter As Reporter, ByVal btlUser As BTLUser, ByVal notebookId As String) As String
         Dim tags() As String = {"ReporterId", "ReporterFirstName", "ReporterLastName", "ReporterBirthYear", "ReporterPhone", "ReporterSendMeSMS", "ReporterMail",
                                 "ReporterSendMeMail", "ReporterOrganizationName", "SoftwareName", "SoftwareVersion", "SoftwareEntryCode", "SoftwareUserId",
                                 "SoftwarePassword", "SoftwareBTLCode", "EmployerNotebookId"}

@@ -364,12 +364,12 @@ Partial Public Class FrmDev102BL
         sTextMetaData = New StringBuilder
         Dim sTextTypeData As StringBuilder
         sTextTypeData = New StringBuilder
-        Dim keyy As String = ""
+        Dim groupKey As String = ""
         FrmTviaaLmiluiem.textBoxResults.Text = ""
         Do
             stLineData = ioFile.ReadLine
             ' The final group is flushed at end of file only when a key has been seen.
-            If keyy <> "" Then
+            If groupKey <> "" Then
                 If stLineData Is Nothing Then
                     If sTextTypeData.Length > 0 Then
                         FrmTviaaLmiluiem.textBoxData.Text = sTextTypeData.ToString()
@@ -382,7 +382,7 @@ Partial Public Class FrmDev102BL
 
             If InStr(1, stLineData, "<ReporterId=") Then
                 If sTextTypeData.Length > 0 Then
-                    keyy = ""
+                    groupKey = ""
                     FrmTviaaLmiluiem.textBoxData.Text = sTextTypeData.ToString()
                     Report(DevKind, form501, wage)
                     sTextTypeData.Remove(0, sTextTypeData.Length)
@@ -391,11 +391,11 @@ Partial Public Class FrmDev102BL
 
             ' These comparisons must run before the key is reassigned further down. That way the
             ' previous group is reported before the current line is appended to the buffer.
-            If keyy <> "" Then
+            If groupKey <> "" Then
                 If InStr(1, stLineData, "MEZH=") > 0 And InStr(1, stLineData, "MZDR=") = 0 Then
                     ' The MEZH key is the 14 characters starting at "MEZH=", which is the tag plus
                     ' nine characters. A different key means the buffered group is complete.
-                    If keyy <> Trim(Mid(stLineData, InStr(1, stLineData, "MEZH="), 14)) Then
+                    If groupKey <> Trim(Mid(stLineData, InStr(1, stLineData, "MEZH="), 14)) Then
                         FrmTviaaLmiluiem.textBoxData.Text = sTextTypeData.ToString()
                         Report(DevKind, form501, wage)
                         sTextTypeData.Remove(0, sTextTypeData.Length)
@@ -406,7 +406,7 @@ Partial Public Class FrmDev102BL
                     ' The MZDR key runs from "MZDR=" up to two characters before "MZKM=". For
                     ' example, "MZDR=12345 MZKM=" gives "MZDR=12345". A line without "MZKM=" makes
                     ' the length negative, and Mid throws.
-                    If keyy <> Mid(stLineData, InStr(1, stLineData, "MZDR="), InStr(1, stLineData, "MZKM=") - InStr(1, stLineData, "MZDR=") - 1) Then
+                    If groupKey <> Mid(stLineData, InStr(1, stLineData, "MZDR="), InStr(1, stLineData, "MZKM=") - InStr(1, stLineData, "MZDR=") - 1) Then
                         FrmTviaaLmiluiem.textBoxData.Text = sTextTypeData.ToString()
                         Report(DevKind, form501, wage)
                         sTextTypeData.Remove(0, sTextTypeData.Length)
@@ -420,14 +420,14 @@ Partial Public Class FrmDev102BL
                 sTextMetaData.Remove(0, sTextMetaData.Length)
                 ' The metadata buffer is cleared first, so each ReporterId line starts a fresh
                 ' metadata block.
-                FrmTviaaLmiluiem.textBoxMetaData.Text = createMetaDataSring(stLineData, sTextMetaData, wage, reporter, myUser, notebookId)
+                FrmTviaaLmiluiem.textBoxMetaData.Text = createMetaDataString(stLineData, sTextMetaData, wage, reporter, myUser, notebookId)
             ElseIf stLineData IsNot Nothing AndAlso stLineData.StartsWith("TYPE=100", StringComparison.Ordinal) Then
                 If InStr(1, stLineData, "MEZH=") Then
-                    keyy = Trim(Mid(stLineData, InStr(1, stLineData, "MEZH="), 14))
+                    groupKey = Trim(Mid(stLineData, InStr(1, stLineData, "MEZH="), 14))
                     sTextTypeData.Append(stLineData & vbNewLine)
                 End If
                 If InStr(1, stLineData, "MZDR=") Then
-                    keyy = Mid(stLineData, InStr(1, stLineData, "MZDR="), InStr(1, stLineData, "MZKM=") - InStr(1, stLineData, "MZDR=") - 1)
+                    groupKey = Mid(stLineData, InStr(1, stLineData, "MZDR="), InStr(1, stLineData, "MZKM=") - InStr(1, stLineData, "MZDR=") - 1)
                     sTextTypeData.Append(stLineData & vbNewLine)
                 End If
             End If

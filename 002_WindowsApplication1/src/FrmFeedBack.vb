@@ -63,7 +63,7 @@ Public Class FrmFeedBack
         Dim emp_id As String = ""
         Dim FeedbackRequest1 As New Feedback_New
 
-        Dim reguests As New List(Of KeyValue)
+        Dim requests As New List(Of KeyValue)
 
         Dim metaData As New List(Of KeyValue)
         ' The box is cleared so that both the display and the appended file text hold only this
@@ -89,7 +89,7 @@ Public Class FrmFeedBack
             If InStr(1, linestr1, "<ReporterId=") <> 0 Then
                 If linestr1 IsNot Nothing Then
                     metaData.Clear()
-                    reguests.Clear()
+                    requests.Clear()
 
 
                     ' Each value is the text between the first "=" after the tag and the next ">".
@@ -176,7 +176,7 @@ Public Class FrmFeedBack
                         mesurr = InStr(1, linestr1, "<EmployerId=")
                         mescur1 = InStr(mesurr, linestr1, "=")
                         mescur2 = InStr(mescur1, linestr1, ">")
-                        reguests.Add(New KeyValue With {
+                        requests.Add(New KeyValue With {
                         .Key = "EmployerId",
                         .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
                         emp_id = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))
@@ -186,7 +186,7 @@ Public Class FrmFeedBack
                         mesurr = InStr(1, linestr1, "<MonthFrom=")
                         mescur1 = InStr(mesurr, linestr1, "=")
                         mescur2 = InStr(mescur1, linestr1, ">")
-                        reguests.Add(New KeyValue With {
+                        requests.Add(New KeyValue With {
                         .Key = "MonthFrom",
                         .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
 
@@ -195,7 +195,7 @@ Public Class FrmFeedBack
                         mesurr = InStr(1, linestr1, "<YearFrom=")
                         mescur1 = InStr(mesurr, linestr1, "=")
                         mescur2 = InStr(mescur1, linestr1, ">")
-                        reguests.Add(New KeyValue With {
+                        requests.Add(New KeyValue With {
                         .Key = "YearFrom",
                         .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
                     End If
@@ -203,7 +203,7 @@ Public Class FrmFeedBack
                         mesurr = InStr(1, linestr1, "<MonthTo=")
                         mescur1 = InStr(mesurr, linestr1, "=")
                         mescur2 = InStr(mescur1, linestr1, ">")
-                        reguests.Add(New KeyValue With {
+                        requests.Add(New KeyValue With {
                         .Key = "MonthTo",
                         .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
                     End If
@@ -211,14 +211,14 @@ Public Class FrmFeedBack
                         mesurr = InStr(1, linestr1, "<YearTo=")
                         mescur1 = InStr(mesurr, linestr1, "=")
                         mescur2 = InStr(mescur1, linestr1, ">")
-                        reguests.Add(New KeyValue With {
+                        requests.Add(New KeyValue With {
                         .Key = "YearTo",
                         .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
                     End If
 
                     Try
                         FeedbackRequest1.MetaData = metaData.ToArray()
-                        FeedbackRequest1.Request = reguests.ToArray()
+                        FeedbackRequest1.Request = requests.ToArray()
 
                         ' One service call is made per reporter line, all through the same client
                         ' created for this click.

@@ -61,7 +61,7 @@ Public Class Receipt
         Me.displayButton.Visible = True
 
         Dim pd As New Printing.PrintDocument
-        AddHandler pd.PrintPage, AddressOf pqr
+        AddHandler pd.PrintPage, AddressOf PrintCapturedImage
         Dim pDlg As New PrintDialog
         pDlg.Document = pd
         ' get dialogresult
@@ -76,7 +76,7 @@ Public Class Receipt
 
     End Sub
 
-    Private Sub pqr(ByVal o As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintCapturedImage(ByVal o As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
         ' HasMorePages is never set, so the output is always one page. The image is drawn 10 units
         ' in from the corner, and anything past the page edge is cut off.

@@ -22,14 +22,14 @@ Partial Public Class Receipt100Form
         screenImage = CaptureScreen(Location.X, Location.Y, 0, 0, Size)
         printButton.Visible = True
         Dim aPrintDocument As New PrintDocument
-        AddHandler aPrintDocument.PrintPage, AddressOf pqr
+        AddHandler aPrintDocument.PrintPage, AddressOf PrintCapturedImage
         Dim printDialogBox As New PrintDialog
         printDialogBox.Document = aPrintDocument
         Dim result As DialogResult = printDialogBox.ShowDialog()
         If result = DialogResult.OK Then printDialogBox.Document.Print()
     End Sub
 
-    Private Sub pqr(ByVal o As Object, ByVal e As PrintPageEventArgs)
+    Private Sub PrintCapturedImage(ByVal o As Object, ByVal e As PrintPageEventArgs)
         ' Prints one page only, since HasMorePages stays False.
         e.Graphics.DrawImage(screenImage, 10.0F, 10.0F)
     End Sub

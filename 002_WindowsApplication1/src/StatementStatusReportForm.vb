@@ -13,7 +13,7 @@ Public Class StatementStatusReportForm
 
     End Function
 
-    Private Sub pqr(ByVal o As Object, ByVal e As PrintPageEventArgs)
+    Private Sub PrintCapturedImage(ByVal o As Object, ByVal e As PrintPageEventArgs)
         ' Prints one page with the image offset 10 units from the corner.
         e.Graphics.DrawImage(image, 10.0F, 10.0F)
     End Sub
@@ -29,7 +29,7 @@ Public Class StatementStatusReportForm
         Me.image = Me.CaptureScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size)
         Me.printButton.Visible = True
         Dim printDoc As New PrintDocument()
-        AddHandler printDoc.PrintPage, AddressOf pqr
+        AddHandler printDoc.PrintPage, AddressOf PrintCapturedImage
         Dim printDialog1 As New PrintDialog()
         printDialog1.Document = printDoc
         Dim result As DialogResult = printDialog1.ShowDialog()
