@@ -5,13 +5,13 @@ Public Class Form1
 
     Private ApplicationExecutablePath As String = ""
     Private FileInDir As String = ""
-    Private FileInNmae As String = ""
+    Private FileInName As String = ""
     Private FileInPath As String = ""
     Private GibDateAndTime As String = ""
     Private GibMsprMizaheHagoremHasholeah As String = ""
-    Private FilePathNmaeTxt As String = ""
-    Private FilePathNmaeXml As String = ""
-    Private FileInNmaeXml As String = ""
+    Private FilePathNameTxt As String = ""
+    Private FilePathNameXml As String = ""
+    Private FileInNameXml As String = ""
     Private SugKotert As String = "'"
     Private SugMmshak As Integer
     Private Const xsiNs As String = "http://www.w3.org/2001/XMLSchema-instance"
@@ -81,47 +81,47 @@ Public Class Form1
         ' The file is read in the machine's ANSI code page with byte order mark detection off, so
         ' a BOM stays as leading characters on the first line.
         Using ReadFromFile As New StreamReader(FileInDir, System.Text.Encoding.Default, False, 512)
-            Dim Textt As String = Nothing
+            Dim TextLine As String = Nothing
             ' Reading stops at the first empty line as well as at end of file, so any keys after a
             ' blank line are ignored.
             Do
-                Textt = ReadFromFile.ReadLine
+                TextLine = ReadFromFile.ReadLine
                 Dim PadWidth As Int16 = 0
 
-                ' InStr returns 0 when Textt is Nothing, so the final read falls through every
+                ' InStr returns 0 when TextLine is Nothing, so the final read falls through every
                 ' check.
-                If (InStr(1, Textt, "<PathFileName161>") <> 0) Then
+                If (InStr(1, TextLine, "<PathFileName161>") <> 0) Then
                     PadWidth = Len("<PathFileName161>")
-                    FileInPath = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                    FileInPath = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
                 End If
 
-                If (InStr(1, Textt, "<FileName161Txt>") <> 0) Then
+                If (InStr(1, TextLine, "<FileName161Txt>") <> 0) Then
                     PadWidth = Len("<FileName161Txt>")
-                    FileInNmae = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                    FileInName = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
                 End If
 
-                If (InStr(1, Textt, "<Path161Xml>") <> 0) Then
+                If (InStr(1, TextLine, "<Path161Xml>") <> 0) Then
                     PadWidth = Len("<Path161Xml>")
-                    FilePathNmaeXml = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                    FilePathNameXml = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
                 End If
 
-                If (InStr(1, Textt, "<FileName161Xml>") <> 0) Then
+                If (InStr(1, TextLine, "<FileName161Xml>") <> 0) Then
                     PadWidth = Len("<FileName161Xml>")
-                    FileInNmaeXml = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                    FileInNameXml = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
                 End If
 
 
-            Loop Until String.IsNullOrEmpty(Textt)
+            Loop Until String.IsNullOrEmpty(TextLine)
             ' Closed here because the conversion below ends the process before the Using block can
             ' dispose the reader.
             ReadFromFile.Close()
 
             ' The input folder and name are joined as read, so the folder value needs its trailing
             ' separator.
-            FilePathNmaeTxt = FileInPath & FileInNmae
-            ' FilePathNmaeXml held only the folder until now. From here on it is the full output
+            FilePathNameTxt = FileInPath & FileInName
+            ' FilePathNameXml held only the folder until now. From here on it is the full output
             ' path.
-            FilePathNmaeXml = FilePathNmaeXml & FileInNmaeXml
+            FilePathNameXml = FilePathNameXml & FileInNameXml
             YzertxmlfileMvneAhid()
         End Using
 
@@ -135,12 +135,12 @@ Public Class Form1
 
         ' No WriteStartDocument call is made, so the file starts with the root element and has no
         ' XML declaration.
-        Dim Writer As XmlTextWriter = New XmlTextWriter(FilePathNmaeXml, settings.Encoding)
+        Dim Writer As XmlTextWriter = New XmlTextWriter(FilePathNameXml, settings.Encoding)
         Writer.Formatting = Formatting.Indented
         Dim ReadFromFile As StreamReader = Nothing
         Dim Converted As Boolean = False
-        Dim Textt As String = Nothing
-        Dim Text As String = ""
+        Dim TextLine As String = Nothing
+        Dim TextValue As String = ""
         Dim PadWidth As Int16 = 0
         Dim TextDisplay As String = ""
 
@@ -158,7 +158,7 @@ Public Class Form1
         Try
             ' Restored in Finally, which runs on both success and failure.
             Me.Cursor = Cursors.WaitCursor
-            ReadFromFile = New StreamReader(FilePathNmaeTxt, System.Text.Encoding.Default, False, 512)
+            ReadFromFile = New StreamReader(FilePathNameTxt, System.Text.Encoding.Default, False, 512)
             Writer.Formatting = Formatting.Indented
             Writer.Indentation = 2
             Writer.WriteStartElement("EmploymentTerminationInterface")
@@ -167,143 +167,143 @@ Public Class Form1
             Writer.WriteAttributeString("xmlns:xsi", xsiNs)
             Writer.WriteAttributeString("xmlns:xsd", "http://www.w3.org/2001/XMLSchema")
             Do
-                Textt = ReadFromFile.ReadLine
-                If Textt IsNot Nothing Then
+                TextLine = ReadFromFile.ReadLine
+                If TextLine IsNot Nothing Then
 
-                    If (InStr(1, Textt, "<EmployerDetails>") <> 0) Then
+                    If (InStr(1, TextLine, "<EmployerDetails>") <> 0) Then
                         Writer.WriteStartElement("InterfaceBody")
                         Writer.WriteStartElement("AddressingEntity")
                         Writer.WriteStartElement("EmployerDetails")
                     End If
-                    If (InStr(1, Textt, "<EmployerDeductionFileNumber>") <> 0) Then
+                    If (InStr(1, TextLine, "<EmployerDeductionFileNumber>") <> 0) Then
                         Writer.WriteStartElement("EmployerDeductionFileNumber")
                         PadWidth = Len("<EmployerDeductionFileNumber>")
                         ' The value is everything after the tag to the end of the line, with no
                         ' closing tag expected. "<EmployerDeductionFileNumber>123" gives "123".
                         ' The tag must start the line: InStr matches it anywhere, but the cut
                         ' always starts at the tag's length.
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
                         ' An empty value is written as a single space so the element still carries
                         ' text. Amounts and rates use "0" instead.
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                     End If
 
-                    If (InStr(1, Textt, "<ContactMobileNumber>") <> 0) Then
+                    If (InStr(1, TextLine, "<ContactMobileNumber>") <> 0) Then
                         Writer.WriteStartElement("ContactMobileNumber")
                         PadWidth = Len("<ContactMobileNumber>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                     End If
 
-                    If (InStr(1, Textt, "<ContactEmail>") <> 0) Then
+                    If (InStr(1, TextLine, "<ContactEmail>") <> 0) Then
                         Writer.WriteStartElement("ContactEmail")
                         PadWidth = Len("<ContactEmail>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
                         ' An empty value is replaced by a fixed placeholder address, not a space.
-                        If Text = "" Then Text = "employer@example.com"
-                        Writer.WriteString(Text)
+                        If TextValue = "" Then TextValue = "employer@example.com"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                     End If
 
 
-                    If (InStr(1, Textt, "<EmployeeList>") <> 0) Then
+                    If (InStr(1, TextLine, "<EmployeeList>") <> 0) Then
                         Writer.WriteStartElement("EmployeeList")
                         Writer.WriteStartElement("EmployeeDetails")
                     End If
 
                     ' From here on only the first matching tag on a line is handled. The separate
                     ' checks above are still tested on every line.
-                    If (InStr(1, Textt, "<EmployeeIdNumber>") <> 0) Then
+                    If (InStr(1, TextLine, "<EmployeeIdNumber>") <> 0) Then
                         Writer.WriteStartElement("EmployeeIdNumber")
                         PadWidth = Len("<EmployeeIdNumber>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<FirstName>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<FirstName>") <> 0) Then
                         Writer.WriteStartElement("FirstName")
                         PadWidth = Len("<FirstName>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<LastName>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<LastName>") <> 0) Then
                         Writer.WriteStartElement("LastName")
                         PadWidth = Len("<LastName>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<EmployeeMobileNumber>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<EmployeeMobileNumber>") <> 0) Then
                         ' EmployeeContactDetails stays open until the EmployeeEmail line closes
                         ' it, so the email line must follow the mobile line.
                         Writer.WriteStartElement("EmployeeContactDetails")
                         Writer.WriteStartElement("EmployeeMobileNumber")
                         PadWidth = Len("<EmployeeMobileNumber>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
                         ' No default here: an empty mobile number is written as an empty element.
-                        Writer.WriteString(Text)
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<EmployeeEmail>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<EmployeeEmail>") <> 0) Then
                         Writer.WriteStartElement("EmployeeEmail")
                         PadWidth = Len("<EmployeeEmail>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "employee@example.com"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "employee@example.com"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<HolderOfControllingInterest>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<HolderOfControllingInterest>") <> 0) Then
                         Writer.WriteStartElement("HolderOfControllingInterest")
                         PadWidth = Len("<HolderOfControllingInterest>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<RelativeHolderOfControllingInterest>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<RelativeHolderOfControllingInterest>") <> 0) Then
                         Writer.WriteStartElement("RelativeHolderOfControllingInterest")
                         PadWidth = Len("<RelativeHolderOfControllingInterest>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
                         ' An empty value becomes "2", not a space.
-                        If Text = "" Then Text = "2"
-                        Writer.WriteString(Text)
+                        If TextValue = "" Then TextValue = "2"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<RetirmentReason>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<RetirmentReason>") <> 0) Then
                         Writer.WriteStartElement("RetirmentReason")
                         PadWidth = Len("<RetirmentReason>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
                         ' An empty retirement reason is written as an empty element.
-                        Writer.WriteString(Text)
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<EmploymentPeriod>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<EmploymentPeriod>") <> 0) Then
                         ' Left open until the EmploymentRetirementDate line closes it.
                         Writer.WriteStartElement("EmploymentPeriod")
-                    ElseIf (InStr(1, Textt, "<EmploymentStartDate>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<EmploymentStartDate>") <> 0) Then
                         Writer.WriteStartElement("EmploymentStartDate")
                         PadWidth = Len("<EmploymentStartDate>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
                         ' Reorders a day-first date to yyyyMMdd by character position, so
                         ' "31/12/2020" becomes "20201231". Any separator works, but non-empty text
                         ' shorter than ten characters throws, which lands in the Catch and still
                         ' ends the run through Finally.
-                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        If TextValue <> "" Then TextValue = TextValue.Substring(6, 4) & TextValue.Substring(3, 2) & TextValue.Substring(0, 2)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<EmploymentRetirementDate>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<EmploymentRetirementDate>") <> 0) Then
                         Writer.WriteStartElement("EmploymentRetirementDate")
                         PadWidth = Len("<EmploymentRetirementDate>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue <> "" Then TextValue = TextValue.Substring(6, 4) & TextValue.Substring(3, 2) & TextValue.Substring(0, 2)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                         ' Closes EmploymentPeriod, opened by its own marker line.
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<Period>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<Period>") <> 0) Then
                         ' NewMivneAhid is never reset, so the container opens only once per run
                         ' however many Period lines follow.
                         If Not (NewMivneAhid = True) Then
@@ -315,38 +315,38 @@ Public Class Form1
                         ' Period and cleared by the first section marker that closes the
                         ' container.
                         mvneahid_con_init = True
-                    ElseIf (InStr(1, Textt, "<WorkPeriodStartDate>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<WorkPeriodStartDate>") <> 0) Then
                         Writer.WriteStartElement("WorkPeriodStartDate")
                         PadWidth = Len("<WorkPeriodStartDate>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue <> "" Then TextValue = TextValue.Substring(6, 4) & TextValue.Substring(3, 2) & TextValue.Substring(0, 2)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<WorkPeriodEndDate>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<WorkPeriodEndDate>") <> 0) Then
                         Writer.WriteStartElement("WorkPeriodEndDate")
                         PadWidth = Len("<WorkPeriodEndDate>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue <> "" Then TextValue = TextValue.Substring(6, 4) & TextValue.Substring(3, 2) & TextValue.Substring(0, 2)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<WorkPeriodEmploymentRate>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<WorkPeriodEmploymentRate>") <> 0) Then
                         Writer.WriteStartElement("WorkPeriodEmploymentRate")
                         PadWidth = Len("<WorkPeriodEmploymentRate>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<WorkPeriodLastSalary>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<WorkPeriodLastSalary>") <> 0) Then
                         Writer.WriteStartElement("WorkPeriodLastSalary")
                         PadWidth = Len("<WorkPeriodLastSalary>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<SA6>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<SA6>") <> 0) Then
                         ' WorkPeriodLastSalary has already closed WorkPeriod, so this close ends
                         ' NonConsecutiveWorkPeriods. SA7, MA8, MA9, MA10 and MA11 repeat the same
                         ' check, so whichever marker comes first after the periods closes the
@@ -355,28 +355,28 @@ Public Class Form1
                             Writer.WriteEndElement()
                             mvneahid_con_init = False
                         End If
-                    ElseIf (InStr(1, Textt, "<FullLastSalaryBeforeRetirement>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<FullLastSalaryBeforeRetirement>") <> 0) Then
                         Writer.WriteStartElement("FullLastSalaryBeforeRetirement")
                         PadWidth = Len("<FullLastSalaryBeforeRetirement>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<LastInsuredSalary>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<LastInsuredSalary>") <> 0) Then
                         Writer.WriteStartElement("LastInsuredSalary")
                         PadWidth = Len("<LastInsuredSalary>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<SeveranceSalary>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<SeveranceSalary>") <> 0) Then
                         Writer.WriteStartElement("SeveranceSalary")
                         PadWidth = Len("<SeveranceSalary>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<SA7>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<SA7>") <> 0) Then
                         If (mvneahid_con_init = True) Then
                             Writer.WriteEndElement()
                             mvneahid_con_init = False
@@ -384,23 +384,23 @@ Public Class Form1
                         ' BudgetaryPension stays open until SalaryForBudgetaryPensionCalculation
                         ' closes it.
                         Writer.WriteStartElement("BudgetaryPension")
-                    ElseIf (InStr(1, Textt, "<EntitlementDate>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<EntitlementDate>") <> 0) Then
                         Writer.WriteStartElement("EntitlementDate")
                         PadWidth = Len("<EntitlementDate>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue <> "" Then TextValue = TextValue.Substring(6, 4) & TextValue.Substring(3, 2) & TextValue.Substring(0, 2)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<SalaryForBudgetaryPensionCalculation>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<SalaryForBudgetaryPensionCalculation>") <> 0) Then
                         Writer.WriteStartElement("SalaryForBudgetaryPensionCalculation")
                         PadWidth = Len("<SalaryForBudgetaryPensionCalculation>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<MA8>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<MA8>") <> 0) Then
                         If (mvneahid_con_init = True) Then
                             Writer.WriteEndElement()
                             mvneahid_con_init = False
@@ -412,25 +412,25 @@ Public Class Form1
                             NewA8_matana = True
                         End If
                         NewA9_matana = True
-                    ElseIf (InStr(1, Textt, "<PaymentTaxYear>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PaymentTaxYear>") <> 0) Then
                         ' This Grant is closed by the PaymentAmount line, so each tax year needs
                         ' both lines in that order.
                         Writer.WriteStartElement("Grant")
                         Writer.WriteStartElement("PaymentTaxYear")
                         PadWidth = Len("<PaymentTaxYear>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<PaymentAmount>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PaymentAmount>") <> 0) Then
                         Writer.WriteStartElement("PaymentAmount")
                         PadWidth = Len("<PaymentAmount>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<MA9>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<MA9>") <> 0) Then
                         If (mvneahid_con_init = True) Then
                             Writer.WriteEndElement()
                             mvneahid_con_init = False
@@ -447,69 +447,69 @@ Public Class Form1
                             NotCreate = True
                         End If
                         NewNo_EtzbonNonTakof = True
-                    ElseIf (InStr(1, Textt, "<PayerNameA9>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PayerNameA9>") <> 0) Then
                         ' This Grant is closed only by the AdditionalAccumulation line, which must
                         ' end each A9 grant.
                         Writer.WriteStartElement("Grant")
                         Writer.WriteStartElement("PayerName")
                         PadWidth = Len("<PayerNameA9>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<NonTaxExemptPayerDeductionFileNumberA9>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<NonTaxExemptPayerDeductionFileNumberA9>") <> 0) Then
                         Writer.WriteStartElement("NonTaxExemptPayerDeductionFileNumber")
                         PadWidth = Len("<NonTaxExemptPayerDeductionFileNumberA9>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<PayerTypeCodeA9>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PayerTypeCodeA9>") <> 0) Then
                         Writer.WriteStartElement("PayerTypeCode")
                         PadWidth = Len("<PayerTypeCodeA9>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<PaymentTypeA9>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PaymentTypeA9>") <> 0) Then
                         Writer.WriteStartElement("PaymentType")
                         PadWidth = Len("<PaymentTypeA9>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<FirstDepositDate>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<FirstDepositDate>") <> 0) Then
                         Writer.WriteStartElement("FirstDepositDate")
                         PadWidth = Len("<FirstDepositDate>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue <> "" Then TextValue = TextValue.Substring(6, 4) & TextValue.Substring(3, 2) & TextValue.Substring(0, 2)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<LastDepositDate>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<LastDepositDate>") <> 0) Then
                         Writer.WriteStartElement("LastDepositDate")
                         PadWidth = Len("<LastDepositDate>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue <> "" Then TextValue = TextValue.Substring(6, 4) & TextValue.Substring(3, 2) & TextValue.Substring(0, 2)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<AmountForRetirementDay>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<AmountForRetirementDay>") <> 0) Then
                         Writer.WriteStartElement("AmountForRetirementDay")
                         PadWidth = Len("<AmountForRetirementDay>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<AdditionalAccumulation>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<AdditionalAccumulation>") <> 0) Then
                         Writer.WriteStartElement("AdditionalAccumulation")
                         PadWidth = Len("<AdditionalAccumulation>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<MA10>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<MA10>") <> 0) Then
                         If (mvneahid_con_init = True) Then
                             Writer.WriteEndElement()
                             mvneahid_con_init = False
@@ -530,39 +530,39 @@ Public Class Form1
                             NewNo_EtzbonTakof = True
                         End If
                         NewA10_matana = True
-                    ElseIf (InStr(1, Textt, "<PayerNameA10>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PayerNameA10>") <> 0) Then
                         ' This Grant is closed only by the RealDeductiblePaymentAmountA10 line.
                         Writer.WriteStartElement("Grant")
                         Writer.WriteStartElement("PayerName")
                         PadWidth = Len("<PayerNameA10>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<TaxExemptPayerDeductionFileNumberA10>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<TaxExemptPayerDeductionFileNumberA10>") <> 0) Then
                         Writer.WriteStartElement("TaxExemptPayerDeductionFileNumber")
                         PadWidth = Len("<TaxExemptPayerDeductionFileNumberA10>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
 
-                    ElseIf (InStr(1, Textt, "<NominalDeductiblePaymentAmountA10>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<NominalDeductiblePaymentAmountA10>") <> 0) Then
                         Writer.WriteStartElement("NominalDeductiblePaymentAmount")
                         PadWidth = Len("<NominalDeductiblePaymentAmountA10>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<RealDeductiblePaymentAmountA10>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<RealDeductiblePaymentAmountA10>") <> 0) Then
                         Writer.WriteStartElement("RealDeductiblePaymentAmount")
                         PadWidth = Len("<RealDeductiblePaymentAmountA10>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<MA11>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<MA11>") <> 0) Then
                         If (mvneahid_con_init = True) Then
                             Writer.WriteEndElement()
                             mvneahid_con_init = False
@@ -585,7 +585,7 @@ Public Class Form1
                             Writer.WriteStartElement("PreRetirementPension")
                             NewNo_KatzbaValc_IskaAcher = True
                         End If
-                    ElseIf (InStr(1, Textt, "<PayerNameA11>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PayerNameA11>") <> 0) Then
                         ' Remembers that an A11 grant was written. The check after the loop uses
                         ' it to close PreRetirementPension, because ConvertionAmountBallance has
                         ' already closed the Grant.
@@ -594,50 +594,50 @@ Public Class Form1
                         Writer.WriteStartElement("Grant")
                         Writer.WriteStartElement("PayerName")
                         PadWidth = Len("<PayerNameA11>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<PayerDeductionFileNumberA11>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PayerDeductionFileNumberA11>") <> 0) Then
                         Writer.WriteStartElement("PayerDeductionFileNumber")
                         PadWidth = Len("<PayerDeductionFileNumberA11>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<PayerTypeCodeA11>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PayerTypeCodeA11>") <> 0) Then
                         Writer.WriteStartElement("PayerTypeCode")
                         PadWidth = Len("<PayerTypeCodeA11>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<PensionConversionDateA11>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PensionConversionDateA11>") <> 0) Then
                         Writer.WriteStartElement("PensionConversionDate")
                         PadWidth = Len("<PensionConversionDateA11>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text <> "" Then Text = Text.Substring(6, 4) & Text.Substring(3, 2) & Text.Substring(0, 2)
-                        If Text = "" Then Text = " "
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue <> "" Then TextValue = TextValue.Substring(6, 4) & TextValue.Substring(3, 2) & TextValue.Substring(0, 2)
+                        If TextValue = "" Then TextValue = " "
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<PensionAmountA11>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<PensionAmountA11>") <> 0) Then
                         Writer.WriteStartElement("PensionAmount")
                         PadWidth = Len("<PensionAmountA11>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
-                    ElseIf (InStr(1, Textt, "<ConvertionAmountBallanceA11>") <> 0) Then
+                    ElseIf (InStr(1, TextLine, "<ConvertionAmountBallanceA11>") <> 0) Then
                         Writer.WriteStartElement("ConvertionAmountBallance")
                         PadWidth = Len("<ConvertionAmountBallanceA11>")
-                        Text = Textt.Substring(PadWidth, Len(Textt) - PadWidth)
-                        If Text = "" Then Text = "0"
-                        Writer.WriteString(Text)
+                        TextValue = TextLine.Substring(PadWidth, Len(TextLine) - PadWidth)
+                        If TextValue = "" Then TextValue = "0"
+                        Writer.WriteString(TextValue)
                         Writer.WriteEndElement()
                         Writer.WriteEndElement()
                     End If
                 End If
-            Loop Until Textt Is Nothing
+            Loop Until TextLine Is Nothing
             ' Closes PreRetirementPension only when at least one A11 grant appeared.
             If NewA11_matana Then
                 Writer.WriteEndElement()
@@ -653,14 +653,14 @@ Public Class Form1
             Writer.WriteEndElement()
             Writer.WriteEndElement()
             Writer.Close()
-            MsgBox("קובץ אקסמל לדיווח המעסיק בחלק א' של טופס 161 הוכן בהצלחה בנתיב הבא:" & Environment.NewLine & FilePathNmaeXml, MsgBoxStyle.SystemModal Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.MsgBoxRtlReading, "")
+            MsgBox("קובץ אקסמל לדיווח המעסיק בחלק א' של טופס 161 הוכן בהצלחה בנתיב הבא:" & Environment.NewLine & FilePathNameXml, MsgBoxStyle.SystemModal Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.MsgBoxRtlReading, "")
             Converted = True
         Catch ex As Exception
             ' The partial XML file is closed and removed, and the message is shown. Finally then
             ' keeps the input and ends.
             Writer.Close()
-            If System.IO.File.Exists(FilePathNmaeXml) Then
-                System.IO.File.Delete(FilePathNmaeXml)
+            If System.IO.File.Exists(FilePathNameXml) Then
+                System.IO.File.Delete(FilePathNameXml)
             End If
             MessageBox.Show(ex.Message)
         Finally
@@ -669,8 +669,8 @@ Public Class Form1
             ' is never left running.
             If ReadFromFile IsNot Nothing Then ReadFromFile.Close()
             Writer.Close()
-            If Converted AndAlso System.IO.File.Exists(FilePathNmaeTxt) Then
-                System.IO.File.Delete(FilePathNmaeTxt)
+            If Converted AndAlso System.IO.File.Exists(FilePathNameTxt) Then
+                System.IO.File.Delete(FilePathNameTxt)
             End If
             Me.Cursor = Cursors.Default
 

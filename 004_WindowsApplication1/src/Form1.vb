@@ -9,13 +9,13 @@ Imports System.Xml
 Public Class Form1
     Dim ApplicationExecutablePath As String = ""
     Dim FileInDir As String = ""
-    Dim FileInNmae As String = ""
+    Dim FileInName As String = ""
     Dim FileInPath As String = ""
     Dim Numerator As Short = 0
     Dim GibDateAndTime As String = ""
     Dim GibMsprMizaheHagoremHasholeah As String = ""
-    Dim FilePathNmaeTxt As String = ""
-    Dim FilePathNmaeXml As String = ""
+    Dim FilePathNameTxt As String = ""
+    Dim FilePathNameXml As String = ""
     Dim FileExt As String = ""
     ''' <summary>
     ''' Starts as an apostrophe, which equals no section name, so no line is parsed as data before
@@ -131,7 +131,7 @@ Public Class Form1
                 Dim MyStr() As String
                 Dim CheckStr As Short = 0
 
-                ' Fields 0 to 5 go to FileInPath, FileInNmae, FileExt, GibDateAndTime,
+                ' Fields 0 to 5 go to FileInPath, FileInName, FileExt, GibDateAndTime,
                 ' GibMsprMizaheHagoremHasholeah and Numerator. The split is on every comma, and
                 ' quotes do not protect a comma, so no field may contain one. The line needs at
                 ' least six fields, or the index into MyStr throws.
@@ -148,7 +148,7 @@ Public Class Form1
 
                 For CheckStr = 0 To Len(MyStr(1)) - 1
                     If Asc(MyStr(1).Substring(CheckStr, 1)) <> 34 Then
-                        FileInNmae = FileInNmae + Chr(Asc(MyStr(1).Substring(CheckStr, 1)))
+                        FileInName = FileInName + Chr(Asc(MyStr(1).Substring(CheckStr, 1)))
                     End If
                 Next
 
@@ -186,14 +186,14 @@ Public Class Form1
 
                 ' No separator is added between the parts. With path C:\Exp\ and name Mvne. the
                 ' text file is C:\Exp\Mvne.Txt, and with extension xml the output is
-                ' C:\Exp\Mvne.xml. So FileInPath needs its trailing backslash and FileInNmae its
+                ' C:\Exp\Mvne.xml. So FileInPath needs its trailing backslash and FileInName its
                 ' trailing dot.
-                FilePathNmaeTxt = FileInPath + FileInNmae + "Txt"
+                FilePathNameTxt = FileInPath + FileInName + "Txt"
 
-                FilePathNmaeXml = FileInPath + FileInNmae + FileExt
+                FilePathNameXml = FileInPath + FileInName + FileExt
             Loop While String.IsNullOrEmpty(Txtline) = True
 
-            ' FilePathNmaeTxt and FilePathNmaeXml must be set by this point. The control file
+            ' FilePathNameTxt and FilePathNameXml must be set by this point. The control file
             ' stays open while the conversion runs.
             YzertxmlfileMvneAhid()
 
@@ -201,7 +201,7 @@ Public Class Form1
 
     End Sub
     ''' <summary>
-    ''' Converts the fixed-width text file at FilePathNmaeTxt into XML at FilePathNmaeXml. The text
+    ''' Converts the fixed-width text file at FilePathNameTxt into XML at FilePathNameXml. The text
     ''' alternates between marker lines and data lines. A marker must equal a section name exactly.
     ''' It opens the element of that name and stores the name in SugKotert. The next line is cut
     ''' into fields at fixed zero-based offsets, and then SugKotert is cleared. So each marker takes
@@ -213,7 +213,7 @@ Public Class Form1
     ''' </summary>
     Public Sub YzertxmlfileMvneAhid()
         ' The constructor creates the XML file, or truncates an existing file of that name.
-        Dim writer As New XmlTextWriter(FilePathNmaeXml, System.Text.Encoding.UTF8)
+        Dim writer As New XmlTextWriter(FilePathNameXml, System.Text.Encoding.UTF8)
         writer.Formatting = Formatting.Indented
         ' Encoding.Default is the system ANSI code page, so Hebrew text in the export must be
         ' stored in that code page. Byte-order-mark detection is switched off. A mark at the start
@@ -224,7 +224,7 @@ Public Class Form1
         Dim line As String = Nothing
         Dim FlagKupa_H_p As String = ""
         Try
-            sr = New StreamReader(FilePathNmaeTxt, System.Text.Encoding.Default, False, 512)
+            sr = New StreamReader(FilePathNameTxt, System.Text.Encoding.Default, False, 512)
             ' The wait cursor is put back in the Finally block whether or not the conversion
             ' succeeds.
             Me.Cursor = Cursors.WaitCursor
@@ -1526,8 +1526,8 @@ Public Class Form1
             ' block still runs, so the application ends even after a failed conversion, and the
             ' text file is kept.
             writer.Close()
-            If File.Exists(FilePathNmaeXml) Then
-                File.Delete(FilePathNmaeXml)
+            If File.Exists(FilePathNameXml) Then
+                File.Delete(FilePathNameXml)
             End If
             MessageBox.Show(ex.Message)
         Finally
@@ -1535,8 +1535,8 @@ Public Class Form1
 
             writer.Close()
             ' The text export is deleted only when the XML was completed.
-            If Converted AndAlso File.Exists(FilePathNmaeTxt) Then
-                File.Delete(FilePathNmaeTxt)
+            If Converted AndAlso File.Exists(FilePathNameTxt) Then
+                File.Delete(FilePathNameTxt)
             End If
             ' After the cursor is restored, End terminates the whole application. Every conversion
             ' therefore ends the program.
