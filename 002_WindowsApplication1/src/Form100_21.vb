@@ -248,103 +248,103 @@ Public Class Form100_21
     ''' </summary>
     Private Function createMetaDataString(Stinput As String, metaData As StringBuilder) As String
         Me.Cursor = Cursors.WaitCursor
-        Dim a As Int32 = 0
-        Dim b As Int32 = 0
-        Dim c As Int32 = 0
+        Dim Posinput As Int32 = 0
+        Dim PosStart As Int32 = 0
+        Dim PosEnd As Int32 = 0
 
         If Stinput IsNot Nothing Then
 
             If InStr(1, Stinput, "<ReporterId=") <> 0 Then
-                a = InStr(1, Stinput, "<ReporterId=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
-                metaData.AppendFormat("ReporterId={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                Posinput = InStr(1, Stinput, "<ReporterId=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
+                metaData.AppendFormat("ReporterId={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<ReporterFirstName=") <> 0 Then
-                a = InStr(1, Stinput, "<ReporterFirstName=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<ReporterFirstName=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("ReporterFirstName={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("ReporterFirstName={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<ReporterLastName=") <> 0 Then
-                a = InStr(1, Stinput, "<ReporterLastName=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<ReporterLastName=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("ReporterLastName={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("ReporterLastName={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<ReporterBirthYear=") <> 0 Then
-                a = InStr(1, Stinput, "<ReporterBirthYear=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<ReporterBirthYear=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("ReporterBirthYear={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("ReporterBirthYear={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<ReporterPhone=") <> 0 Then
-                a = InStr(1, Stinput, "<ReporterPhone=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<ReporterPhone=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("ReporterPhone={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("ReporterPhone={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<ReporterSendMeSMS=") <> 0 Then
-                a = InStr(1, Stinput, "<ReporterSendMeSMS=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<ReporterSendMeSMS=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("ReporterSendMeSMS={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("ReporterSendMeSMS={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<ReporterMail=") <> 0 Then
-                a = InStr(1, Stinput, "<ReporterMail=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<ReporterMail=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("ReporterMail={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("ReporterMail={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<ReporterSendMeMail=") <> 0 Then
-                a = InStr(1, Stinput, "<ReporterSendMeMail=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<ReporterSendMeMail=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("ReporterSendMeMail={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("ReporterSendMeMail={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<ReporterOrganizationName=") <> 0 Then
-                a = InStr(1, Stinput, "<ReporterOrganizationName=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<ReporterOrganizationName=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("ReporterOrganizationName={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("ReporterOrganizationName={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<SoftwareName=") <> 0 Then
-                a = InStr(1, Stinput, "<SoftwareName=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<SoftwareName=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("SoftwareName={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("SoftwareName={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<SoftwareVersion=") <> 0 Then
-                a = InStr(1, Stinput, "<SoftwareVersion=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<SoftwareVersion=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("SoftwareVersion={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("SoftwareVersion={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
 
             If InStr(1, Stinput, "<SoftwareEntryCode=") <> 0 Then
-                a = InStr(1, Stinput, "<SoftwareEntryCode=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<SoftwareEntryCode=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
                 ' For these four Software keys only the tag's presence is read. The value sent is
                 ' the constant written here, not the text from the file.
@@ -352,35 +352,35 @@ Public Class Form100_21
             End If
 
             If InStr(1, Stinput, "<SoftwareUserId=") <> 0 Then
-                a = InStr(1, Stinput, "<SoftwareUserId=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<SoftwareUserId=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
                 metaData.AppendFormat("SoftwareUserId={0}" + vbCrLf, "<software-user-id>")
             End If
 
             If InStr(1, Stinput, "<SoftwarePassword=") <> 0 Then
-                a = InStr(1, Stinput, "<SoftwarePassword=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<SoftwarePassword=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
                 metaData.AppendFormat("SoftwarePassword={0}" + vbCrLf, "<software-password>")
             End If
 
             If InStr(1, Stinput, "<SoftwareBTLCode=") <> 0 Then
-                a = InStr(1, Stinput, "<SoftwareBTLCode=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<SoftwareBTLCode=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
                 metaData.AppendFormat("SoftwareBTLCode={0}" + vbCrLf, "<software-btl-code>")
             End If
 
             If InStr(1, Stinput, "<EmployerNotebookId=") <> 0 Then
-                a = InStr(1, Stinput, "<EmployerNotebookId=")
-                b = InStr(a, Stinput, "=")
-                c = InStr(b, Stinput, ">")
+                Posinput = InStr(1, Stinput, "<EmployerNotebookId=")
+                PosStart = InStr(Posinput, Stinput, "=")
+                PosEnd = InStr(PosStart, Stinput, ">")
 
-                metaData.AppendFormat("EmployerNotebookId={0}" + vbCrLf, Mid(Stinput, b + 1, c - (b + 1)))
+                metaData.AppendFormat("EmployerNotebookId={0}" + vbCrLf, Mid(Stinput, PosStart + 1, PosEnd - (PosStart + 1)))
             End If
         End If
         Me.Cursor = Cursors.Default
@@ -678,9 +678,9 @@ Public Class Form100_21
         Dim sr1 As IO.StreamReader
         sr1 = New IO.StreamReader(StPathfileSend2, System.Text.Encoding.Default, False, 512)
         Dim Stinput1 As String = Nothing
-        Dim a As Int32 = 0
-        Dim b As Int32 = 0
-        Dim c As Int32 = 0
+        Dim Posinput As Int32 = 0
+        Dim PosStart As Int32 = 0
+        Dim PosEnd As Int32 = 0
 
 
         Do
@@ -696,122 +696,122 @@ Public Class Form100_21
 
 
                 If InStr(1, Stinput1, "<ReporterId=") <> 0 Then
-                    a = InStr(1, Stinput1, "<ReporterId=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
-                    listMeta.Add(New KeyValue() With {.Key = "ReporterId", .Value = Mid(Stinput1, b + 1, c - (b + 1))})
+                    Posinput = InStr(1, Stinput1, "<ReporterId=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
+                    listMeta.Add(New KeyValue() With {.Key = "ReporterId", .Value = Mid(Stinput1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                 End If
 
                 If InStr(1, Stinput1, "<ReporterFirstName=") <> 0 Then
-                    a = InStr(1, Stinput1, "<ReporterFirstName=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
-                    listMeta.Add(New KeyValue() With {.Key = "ReporterFirstName", .Value = Mid(Stinput1, b + 1, c - (b + 1))})
+                    Posinput = InStr(1, Stinput1, "<ReporterFirstName=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
+                    listMeta.Add(New KeyValue() With {.Key = "ReporterFirstName", .Value = Mid(Stinput1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                 End If
 
                 If InStr(1, Stinput1, "<ReporterLastName=") <> 0 Then
-                    a = InStr(1, Stinput1, "<ReporterLastName=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
-                    listMeta.Add(New KeyValue() With {.Key = "ReporterLastName", .Value = Mid(Stinput1, b + 1, c - (b + 1))})
+                    Posinput = InStr(1, Stinput1, "<ReporterLastName=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
+                    listMeta.Add(New KeyValue() With {.Key = "ReporterLastName", .Value = Mid(Stinput1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                 End If
 
                 If InStr(1, Stinput1, "<ReporterBirthYear=") <> 0 Then
-                    a = InStr(1, Stinput1, "<ReporterBirthYear=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
-                    listMeta.Add(New KeyValue() With {.Key = "ReporterBirthYear", .Value = Mid(Stinput1, b + 1, c - (b + 1))})
+                    Posinput = InStr(1, Stinput1, "<ReporterBirthYear=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
+                    listMeta.Add(New KeyValue() With {.Key = "ReporterBirthYear", .Value = Mid(Stinput1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                 End If
 
                 If InStr(1, Stinput1, "<ReporterPhone=") <> 0 Then
-                    a = InStr(1, Stinput1, "<ReporterPhone=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<ReporterPhone=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
 
                 End If
 
                 If InStr(1, Stinput1, "<ReporterSendMeSMS=") <> 0 Then
-                    a = InStr(1, Stinput1, "<ReporterSendMeSMS=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<ReporterSendMeSMS=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
 
                 End If
 
                 If InStr(1, Stinput1, "<ReporterMail=") <> 0 Then
-                    a = InStr(1, Stinput1, "<ReporterMail=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<ReporterMail=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
 
                 End If
 
                 If InStr(1, Stinput1, "<ReporterSendMeMail=") <> 0 Then
-                    a = InStr(1, Stinput1, "<ReporterSendMeMail=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<ReporterSendMeMail=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
 
                 End If
 
                 If InStr(1, Stinput1, "<ReporterOrganizationName=") <> 0 Then
-                    a = InStr(1, Stinput1, "<ReporterOrganizationName=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<ReporterOrganizationName=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
 
                 End If
 
                 If InStr(1, Stinput1, "<SoftwareName=") <> 0 Then
-                    a = InStr(1, Stinput1, "<SoftwareName=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<SoftwareName=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
 
                 End If
 
                 If InStr(1, Stinput1, "<SoftwareVersion=") <> 0 Then
-                    a = InStr(1, Stinput1, "<SoftwareVersion=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<SoftwareVersion=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
 
                 End If
 
                 If InStr(1, Stinput1, "<SoftwareEntryCode=") <> 0 Then
-                    a = InStr(1, Stinput1, "<SoftwareEntryCode=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<SoftwareEntryCode=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
                     listMeta.Add(New KeyValue() With {.Key = "SoftwareEntryCode", .Value = "<software-entry-code>"})
 
                 End If
 
                 If InStr(1, Stinput1, "<SoftwareUserId=") <> 0 Then
-                    a = InStr(1, Stinput1, "<SoftwareUserId=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<SoftwareUserId=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
                     listMeta.Add(New KeyValue() With {.Key = "SoftwareUserId", .Value = "<software-user-id>"})
 
                 End If
 
                 If InStr(1, Stinput1, "<SoftwarePassword=") <> 0 Then
-                    a = InStr(1, Stinput1, "<SoftwarePassword=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<SoftwarePassword=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
                     listMeta.Add(New KeyValue() With {.Key = "SoftwarePassword", .Value = "<software-password>"})
 
                 End If
 
                 If InStr(1, Stinput1, "<SoftwareBTLCode=") <> 0 Then
-                    a = InStr(1, Stinput1, "<SoftwareBTLCode=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<SoftwareBTLCode=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
                     listMeta.Add(New KeyValue() With {.Key = "SoftwareBTLCode", .Value = "<software-btl-code>"})
 
                 End If
 
                 If InStr(1, Stinput1, "<EmployerNotebookId=") <> 0 Then
-                    a = InStr(1, Stinput1, "<EmployerNotebookId=")
-                    b = InStr(a, Stinput1, "=")
-                    c = InStr(b, Stinput1, ">")
+                    Posinput = InStr(1, Stinput1, "<EmployerNotebookId=")
+                    PosStart = InStr(Posinput, Stinput1, "=")
+                    PosEnd = InStr(PosStart, Stinput1, ">")
 
                 End If
             End If
@@ -838,10 +838,10 @@ Public Class Form100_21
             If InStr(1, Stinput2, "<ReporterId=") <> 0 Then
 
                 If InStr(1, Stinput2, "<EmployerNotebookId=") <> 0 Then
-                    a = InStr(1, Stinput2, "<EmployerNotebookId=")
-                    b = InStr(a, Stinput2, "=")
-                    c = InStr(b, Stinput2, ">")
-                    listData.Add(New KeyValue() With {.Key = "EmployerNotebook", .Value = Mid(Stinput2, b + 1, c - (b + 1))})
+                    Posinput = InStr(1, Stinput2, "<EmployerNotebookId=")
+                    PosStart = InStr(Posinput, Stinput2, "=")
+                    PosEnd = InStr(PosStart, Stinput2, ">")
+                    listData.Add(New KeyValue() With {.Key = "EmployerNotebook", .Value = Mid(Stinput2, PosStart + 1, PosEnd - (PosStart + 1))})
                 End If
             End If
 
@@ -855,15 +855,15 @@ Public Class Form100_21
                 ' a negative length, and Mid throws. For "MATK=98765432100" followed by a tab, the
                 ' value is the 11 digits.
                 If InStr(1, Stinput2, "MATK=") <> 0 Then
-                    a = InStr(1, Stinput2, "MATK=")
-                    b = InStr(a, Stinput2, "=")
-                    c = InStr(b, Stinput2, vbTab)
+                    Posinput = InStr(1, Stinput2, "MATK=")
+                    PosStart = InStr(Posinput, Stinput2, "=")
+                    PosEnd = InStr(PosStart, Stinput2, vbTab)
                     ' An employer number is added only when it differs from the previous one.
                     ' Consecutive records of one employer therefore yield a single EmployerNumber
                     ' entry, but the same number appearing again later is added again.
-                    If val = "" Or val <> Mid(Stinput2, b + 1, c - (b + 1)) Then
-                        listData.Add(New KeyValue() With {.Key = "EmployerNumber", .Value = Mid(Stinput2, b + 1, c - (b + 1))})
-                        val = Mid(Stinput2, b + 1, c - (b + 1))
+                    If val = "" Or val <> Mid(Stinput2, PosStart + 1, PosEnd - (PosStart + 1)) Then
+                        listData.Add(New KeyValue() With {.Key = "EmployerNumber", .Value = Mid(Stinput2, PosStart + 1, PosEnd - (PosStart + 1))})
+                        val = Mid(Stinput2, PosStart + 1, PosEnd - (PosStart + 1))
 
                     End If
                 End If

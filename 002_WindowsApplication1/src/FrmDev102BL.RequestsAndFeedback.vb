@@ -228,7 +228,7 @@ Partial Public Class FrmDev102BL
         Dim StCompanyNameTmp As String
         Dim oStreamReader As New IO.StreamReader(StPathfileSend, System.Text.Encoding.Default, False, 512)
         Dim RowValue As String = Nothing
-        Dim numpos As Integer = 0, lepos1 As Integer = 0, lepos2 As Integer = 0
+        Dim Posinput As Integer = 0, PosStart As Integer = 0, PosEnd As Integer = 0
 
         StNumPenkasTmp = ""
         StCompanyIdTmp = ""
@@ -245,34 +245,34 @@ Partial Public Class FrmDev102BL
                 Else
 
                     If InStr(1, RowValue, "<EmployerId=") <> 0 Then
-                        numpos = InStr(1, RowValue, "<EmployerId=")
-                        lepos1 = InStr(numpos, RowValue, "=")
-                        lepos2 = InStr(lepos1, RowValue, ">")
+                        Posinput = InStr(1, RowValue, "<EmployerId=")
+                        PosStart = InStr(Posinput, RowValue, "=")
+                        PosEnd = InStr(PosStart, RowValue, ">")
                         ' The value runs from just after "=" up to the next ">". For
                         ' "<EmployerId=123>", "=" is at 12 and ">" at 16, so Mid(row, 13, 3) gives
                         ' "123". Without a closing ">" the length is negative and Mid throws.
-                        StNumPenkasTmp = Mid(RowValue, lepos1 + 1, lepos2 - (lepos1 + 1))
+                        StNumPenkasTmp = Mid(RowValue, PosStart + 1, PosEnd - (PosStart + 1))
                     End If
 
                     If InStr(1, RowValue, "<EmployerNumber=") <> 0 Then
-                        numpos = InStr(1, RowValue, "<EmployerNumber=")
-                        lepos1 = InStr(numpos, RowValue, "=")
-                        lepos2 = InStr(lepos1, RowValue, ">")
-                        StCompanyIdTmp = Mid(RowValue, lepos1 + 1, lepos2 - (lepos1 + 1))
+                        Posinput = InStr(1, RowValue, "<EmployerNumber=")
+                        PosStart = InStr(Posinput, RowValue, "=")
+                        PosEnd = InStr(PosStart, RowValue, ">")
+                        StCompanyIdTmp = Mid(RowValue, PosStart + 1, PosEnd - (PosStart + 1))
                     End If
 
                     If InStr(1, RowValue, "<EmployerName=") <> 0 Then
-                        numpos = InStr(1, RowValue, "<EmployerName=")
-                        lepos1 = InStr(numpos, RowValue, "=")
-                        lepos2 = InStr(lepos1, RowValue, ">")
-                        StCompanyNameTmp = Mid(RowValue, lepos1 + 1, lepos2 - (lepos1 + 1))
+                        Posinput = InStr(1, RowValue, "<EmployerName=")
+                        PosStart = InStr(Posinput, RowValue, "=")
+                        PosEnd = InStr(PosStart, RowValue, ">")
+                        StCompanyNameTmp = Mid(RowValue, PosStart + 1, PosEnd - (PosStart + 1))
                     End If
 
                     If InStr(1, RowValue, "<CountTikim=") <> 0 Then
-                        numpos = InStr(1, RowValue, "<CountTikim=")
-                        lepos1 = InStr(numpos, RowValue, "=")
-                        lepos2 = InStr(lepos1, RowValue, ">")
-                        StTikOrNo = Mid(RowValue, lepos1 + 1, lepos2 - (lepos1 + 1))
+                        Posinput = InStr(1, RowValue, "<CountTikim=")
+                        PosStart = InStr(Posinput, RowValue, "=")
+                        PosEnd = InStr(PosStart, RowValue, ">")
+                        StTikOrNo = Mid(RowValue, PosStart + 1, PosEnd - (PosStart + 1))
                     End If
                 End If
             End If

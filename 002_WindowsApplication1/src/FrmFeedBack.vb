@@ -76,9 +76,9 @@ Public Class FrmFeedBack
 
         Dim linestr1 As String = Nothing
 
-        Dim mesurr As Integer = 0
-        Dim mescur1 As Integer = 0
-        Dim mescur2 As Integer = 0
+        Dim Posinput As Integer = 0
+        Dim PosStart As Integer = 0
+        Dim PosEnd As Integer = 0
 
         Do
 
@@ -97,75 +97,75 @@ Public Class FrmFeedBack
                     ' Mid takes 4 characters from 20 and gives "1980". A value cannot contain ">",
                     ' and a tag with no ">" gives a negative length, which makes Mid throw.
                     If InStr(1, linestr1, "<ReporterBirthYear=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<ReporterBirthYear=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<ReporterBirthYear=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         metaData.Add(New KeyValue With {
                         .Key = "ReporterBirthYear",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                     End If
                     If InStr(1, linestr1, "<ReporterFirstName=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<ReporterFirstName=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<ReporterFirstName=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         metaData.Add(New KeyValue With {
                         .Key = "ReporterFirstName",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                     End If
                     If InStr(1, linestr1, "<ReporterLastName=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<ReporterLastName=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<ReporterLastName=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         metaData.Add(New KeyValue With {
                     .Key = "ReporterLastName",
-                    .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                    .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                     End If
                     If InStr(1, linestr1, "<ReporterId=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<ReporterId=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<ReporterId=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         metaData.Add(New KeyValue With {
                     .Key = "ReporterId",
-                    .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                    .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                     End If
                     If InStr(1, linestr1, "<SoftwareEntryCode=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<SoftwareEntryCode=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<SoftwareEntryCode=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         metaData.Add(New KeyValue With {
                         .Key = "SoftwareEntryCode",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                     End If
                     If InStr(1, linestr1, "<SoftwareUserId=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<SoftwareUserId=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<SoftwareUserId=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         metaData.Add(New KeyValue With {
                         .Key = "SoftwareUserId",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                     End If
                     If InStr(1, linestr1, "<SoftwarePassword=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<SoftwarePassword=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<SoftwarePassword=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         metaData.Add(New KeyValue With {
                         .Key = "SoftwarePassword",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                     End If
                     If InStr(1, linestr1, "<SoftwareBTLCode=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<SoftwareBTLCode=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<SoftwareBTLCode=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         metaData.Add(New KeyValue With {
                         .Key = "SoftwareBTLCode",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                     End If
 
@@ -173,47 +173,47 @@ Public Class FrmFeedBack
                     ' fields go into MetaData. emp_id keeps the last EmployerId read and is passed
                     ' on for display.
                     If InStr(1, linestr1, "<EmployerId=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<EmployerId=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<EmployerId=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         requests.Add(New KeyValue With {
                         .Key = "EmployerId",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
-                        emp_id = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
+                        emp_id = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))
 
                     End If
                     If InStr(1, linestr1, "<MonthFrom=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<MonthFrom=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<MonthFrom=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         requests.Add(New KeyValue With {
                         .Key = "MonthFrom",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
 
                     End If
                     If InStr(1, linestr1, "<YearFrom=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<YearFrom=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<YearFrom=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         requests.Add(New KeyValue With {
                         .Key = "YearFrom",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
                     End If
                     If InStr(1, linestr1, "<MonthTo=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<MonthTo=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<MonthTo=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         requests.Add(New KeyValue With {
                         .Key = "MonthTo",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
                     End If
                     If InStr(1, linestr1, "<YearTo=") <> 0 Then
-                        mesurr = InStr(1, linestr1, "<YearTo=")
-                        mescur1 = InStr(mesurr, linestr1, "=")
-                        mescur2 = InStr(mescur1, linestr1, ">")
+                        Posinput = InStr(1, linestr1, "<YearTo=")
+                        PosStart = InStr(Posinput, linestr1, "=")
+                        PosEnd = InStr(PosStart, linestr1, ">")
                         requests.Add(New KeyValue With {
                         .Key = "YearTo",
-                        .Value = Mid(linestr1, mescur1 + 1, mescur2 - (mescur1 + 1))})
+                        .Value = Mid(linestr1, PosStart + 1, PosEnd - (PosStart + 1))})
                     End If
 
                     Try

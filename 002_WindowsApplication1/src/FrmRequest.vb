@@ -115,7 +115,7 @@ Public Class FrmRequest
     ''' Builds the request from the outgoing file at StPathfileSend, which must be set before this
     ''' runs. Metadata comes only from the first line; employer data comes from every line. Each tag
     ''' takes the text between its "=" and the next "&gt;". For example, the line
-    ''' "&lt;ReporterId=123&gt;" gives int2 = 12 and int3 = 16, so Mid(line, 13, 3) returns "123".
+    ''' "&lt;ReporterId=123&gt;" gives PosStart = 12 and PosEnd = 16, so Mid(line, 13, 3) returns "123".
     ''' </summary>
     Private Function CreatePoolObj() As Wage1.Pool
         Dim meta = New List(Of Wage1.KeyValue)
@@ -124,9 +124,9 @@ Public Class FrmRequest
         fis = New IO.StreamReader(StPathfileSend, System.Text.Encoding.Default, False, 512)
         Try
         Dim CurrentEntry As String = Nothing
-        Dim int1 As Integer = 0
-        Dim int2 As Integer = 0
-        Dim int3 As Integer = 0
+        Dim Posinput As Integer = 0
+        Dim PosStart As Integer = 0
+        Dim PosEnd As Integer = 0
         CurrentEntry = fis.ReadLine()
         ' InStr is 1-based and returns 0 when there is no match, so a non-zero result means True.
         ' Metadata is read only when the first line holds "<ReporterId=". If the file is empty or
@@ -134,111 +134,111 @@ Public Class FrmRequest
         If InStr(1, CurrentEntry, "<ReporterId=") Then  '0
             If CurrentEntry IsNot Nothing Then
                 If InStr(1, CurrentEntry, "<ReporterId=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<ReporterId=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<ReporterId=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                     Dim kvp = New Wage1.KeyValue
                     kvp.Key = "ReporterId"
                     ' Only the first occurrence of each tag on the line is used.
-                    kvp.Value = Mid(CurrentEntry, int2 + 1, int3 - (int2 + 1))
+                    kvp.Value = Mid(CurrentEntry, PosStart + 1, PosEnd - (PosStart + 1))
                     meta.Add(kvp)
                 End If
                 If InStr(1, CurrentEntry, "<ReporterFirstName=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<ReporterFirstName=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<ReporterFirstName=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                     Dim kvp = New Wage1.KeyValue
                     kvp.Key = "ReporterFirstName"
-                    kvp.Value = Mid(CurrentEntry, int2 + 1, int3 - (int2 + 1))
+                    kvp.Value = Mid(CurrentEntry, PosStart + 1, PosEnd - (PosStart + 1))
                     meta.Add(kvp)
                 End If
                 If InStr(1, CurrentEntry, "<ReporterLastName=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<ReporterLastName=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<ReporterLastName=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                     Dim kvp = New Wage1.KeyValue
                     kvp.Key = "ReporterLastName"
-                    kvp.Value = Mid(CurrentEntry, int2 + 1, int3 - (int2 + 1))
+                    kvp.Value = Mid(CurrentEntry, PosStart + 1, PosEnd - (PosStart + 1))
                     meta.Add(kvp)
                 End If
                 If InStr(1, CurrentEntry, "<ReporterBirthYear=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<ReporterBirthYear=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<ReporterBirthYear=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                     Dim kvp = New Wage1.KeyValue
                     kvp.Key = "ReporterBirthYear"
-                    kvp.Value = Mid(CurrentEntry, int2 + 1, int3 - (int2 + 1))
+                    kvp.Value = Mid(CurrentEntry, PosStart + 1, PosEnd - (PosStart + 1))
                     meta.Add(kvp)
                 End If
                 If InStr(1, CurrentEntry, "<ReporterPhone=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<ReporterPhone=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<ReporterPhone=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                 End If
                 If InStr(1, CurrentEntry, "<ReporterSendMeSMS=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<ReporterSendMeSMS=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<ReporterSendMeSMS=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                 End If
                 If InStr(1, CurrentEntry, "<ReporterMail=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<ReporterMail=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<ReporterMail=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                 End If
                 If InStr(1, CurrentEntry, "<ReporterSendMeMail=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<ReporterSendMeMail=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<ReporterSendMeMail=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                 End If
                 If InStr(1, CurrentEntry, "<ReporterOrganizationName=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<ReporterOrganizationName=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<ReporterOrganizationName=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                 End If
                 If InStr(1, CurrentEntry, "<SoftwareName=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<SoftwareName=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<SoftwareName=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                 End If
                 If InStr(1, CurrentEntry, "<SoftwareVersion=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<SoftwareVersion=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<SoftwareVersion=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                 End If
                 If InStr(1, CurrentEntry, "<SoftwareEntryCode=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<SoftwareEntryCode=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<SoftwareEntryCode=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                     Dim kvp = New Wage1.KeyValue
                     kvp.Key = "SoftwareEntryCode"
-                    kvp.Value = Mid(CurrentEntry, int2 + 1, int3 - (int2 + 1))
+                    kvp.Value = Mid(CurrentEntry, PosStart + 1, PosEnd - (PosStart + 1))
                     meta.Add(kvp)
                 End If
                 If InStr(1, CurrentEntry, "<SoftwareUserId=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<SoftwareUserId=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<SoftwareUserId=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                     Dim kvp = New Wage1.KeyValue
                     kvp.Key = "SoftwareUserId"
-                    kvp.Value = Mid(CurrentEntry, int2 + 1, int3 - (int2 + 1))
+                    kvp.Value = Mid(CurrentEntry, PosStart + 1, PosEnd - (PosStart + 1))
                     meta.Add(kvp)
                 End If
                 If InStr(1, CurrentEntry, "<SoftwarePassword=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<SoftwarePassword=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<SoftwarePassword=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                     Dim kvp = New Wage1.KeyValue
                     kvp.Key = "SoftwarePassword"
-                    kvp.Value = Mid(CurrentEntry, int2 + 1, int3 - (int2 + 1))
+                    kvp.Value = Mid(CurrentEntry, PosStart + 1, PosEnd - (PosStart + 1))
                     meta.Add(kvp)
                 End If
                 If InStr(1, CurrentEntry, "<SoftwareBTLCode=") Then  '0
-                    int1 = InStr(1, CurrentEntry, "<SoftwareBTLCode=")
-                    int2 = InStr(int1, CurrentEntry, "=")
-                    int3 = InStr(int2, CurrentEntry, ">")
+                    Posinput = InStr(1, CurrentEntry, "<SoftwareBTLCode=")
+                    PosStart = InStr(Posinput, CurrentEntry, "=")
+                    PosEnd = InStr(PosStart, CurrentEntry, ">")
                     Dim kvp = New Wage1.KeyValue
                     kvp.Key = "SoftwareBTLCode"
-                    kvp.Value = Mid(CurrentEntry, int2 + 1, int3 - (int2 + 1))
+                    kvp.Value = Mid(CurrentEntry, PosStart + 1, PosEnd - (PosStart + 1))
                     meta.Add(kvp)
                 End If
             End If
@@ -262,23 +262,23 @@ Public Class FrmRequest
             ' Every matching line adds its own entry, so duplicates are kept and the file order is
             ' preserved.
             If InStr(1, CurrentEntry, "<EmployerNotebookId=") Then  '0
-                int1 = InStr(1, CurrentEntry, "<EmployerNotebookId=")
-                int2 = InStr(int1, CurrentEntry, "=")
-                int3 = InStr(int2, CurrentEntry, ">")
+                Posinput = InStr(1, CurrentEntry, "<EmployerNotebookId=")
+                PosStart = InStr(Posinput, CurrentEntry, "=")
+                PosEnd = InStr(PosStart, CurrentEntry, ">")
                 Dim kvp3 = New Wage1.KeyValue
                 kvp3.Key = "EmployerNotebook"
-                kvp3.Value = Mid(CurrentEntry, int2 + 1, int3 - (int2 + 1))
+                kvp3.Value = Mid(CurrentEntry, PosStart + 1, PosEnd - (PosStart + 1))
                 listData.Add(kvp3)
             End If
             If InStr(1, CurrentEntry, "<EmployerId=") Then  '0
-                int1 = InStr(1, CurrentEntry, "<EmployerId=")
-                int2 = InStr(int1, CurrentEntry, "=")
-                int3 = InStr(int2, CurrentEntry, ">")
+                Posinput = InStr(1, CurrentEntry, "<EmployerId=")
+                PosStart = InStr(Posinput, CurrentEntry, "=")
+                PosEnd = InStr(PosStart, CurrentEntry, ">")
                 Dim kvp3 = New Wage1.KeyValue
                 ' The key sent is "EmployerNumber", not the tag name. The results display starts a
                 ' new group at this key.
                 kvp3.Key = "EmployerNumber"
-                kvp3.Value = Mid(CurrentEntry, int2 + 1, int3 - (int2 + 1))
+                kvp3.Value = Mid(CurrentEntry, PosStart + 1, PosEnd - (PosStart + 1))
                 listData.Add(kvp3)
             End If
 
