@@ -207,8 +207,6 @@ Public Class Form100_21
         sr.Close()
 
         Me.Cursor = Cursors.Default
-        Dim dtTemp As Date
-        dtTemp = Date.Now()
 
         Dim client As New Wage1.WCFReportingClient()
 
@@ -620,7 +618,6 @@ Public Class Form100_21
     Private Sub btnPoolRequest_Click(sender As Object, e As EventArgs) Handles btnPoolRequest.Click
         Me.textBoxResults.Text = ""
 
-        Dim Wage2 = New Wage1.Wage
         Dim client As New Wage1.WCFReportingClient()
 
 

@@ -71,7 +71,7 @@ Public Class FormWageTest
       ' Every "=" splits the line, and only the text between the first and second "=" is kept as
       ' the value, so "SoftwarePassword=ab=c" gives "ab". A line without "=" raises
       ' IndexOutOfRangeException.
-      Dim a() As String = line.Split(New [Char]() {CType("=", [Char])})
+      Dim a() As String = line.Split(New [Char]() {"="c})
       kv.Key = a(0).Trim()
       kv.Value = a(1).Trim()
       metaData.Add(kv)
@@ -148,7 +148,6 @@ Public Class FormWageTest
 
   '--------------------------------------------------------------------
   Private Sub ShowResults2(ByVal results As Object, Optional text As String = Nothing)
-    Dim IsError As Boolean = False
     Me.textBoxResults.Text += "ReportingId: " & results.ReportingId & vbCrLf
     For Each msg In results.Messages
       ' In Visual Basic Nothing compares equal to "", so a missing FactoryNumber also takes this
@@ -206,7 +205,6 @@ Public Class FormWageTest
 
       Me.Cursor = Cursors.Default
 
-      Dim tmstart As DateTime = DateTime.Now
 
       Dim clnt As Wage1.WCFReportingClient = New Wage1.WCFReportingClient()
       Dim st As String = clnt.ComCheck(textBoxMetaData.Text)
@@ -490,7 +488,6 @@ Public Class FormWageTest
   Private Sub ButViewResultFile_Click(sender As System.Object, e As System.EventArgs) Handles ButViewResultFile.Click
     Dim res As DialogResult = DialogResult.None
     If File.Exists(mydocpath & "FileResult2.Txt") Then
-      Dim res2 As DialogResult = DialogResult.None
       ' Process.Start opens the file in the program associated with .txt.
       System.Diagnostics.Process.Start(mydocpath & "FileResult2.Txt")
     Else
@@ -715,7 +712,6 @@ Public Class FormWageTest
   Private Sub btnPoolRequest_Click(sender As System.Object, e As System.EventArgs) Handles btnPoolRequest.Click
 
     textBoxResults.Text = ""
-    Dim transaction As New Wage1.Wage
     Dim clnt As Wage1.WCFReportingClient = New Wage1.WCFReportingClient()
     Dim results As List(Of Wage1.KeyValue)
 
@@ -990,7 +986,6 @@ Public Class FormWageTest
     Dim PosStart As Integer = 0
     Dim PosEnd As Integer = 0
     Dim stString As String = ""
-    Dim transaction As New Wage1.Wage
     Dim clnt As Wage1.WCFReportingClient = New Wage1.WCFReportingClient()
     Dim results As New Wage1.Results
     Dim feedback As New Wage1.Feedback_New

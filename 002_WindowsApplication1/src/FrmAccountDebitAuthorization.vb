@@ -44,7 +44,7 @@ Public Class FrmAccountDebitAuthorization
                         If Trim(MyString.Substring(438, 12)) <> "" Then
                             StNumYshut = Convert.ToInt64(MyString.Substring(438, 12))
                         Else
-                            StNumYshut = Convert.ToInt64("0")
+                            StNumYshut = "0"
                         End If
 
                         textBank.Text = Convert.ToInt64(MyString.Substring(202, 2))
@@ -87,7 +87,7 @@ Public Class FrmAccountDebitAuthorization
             btlUser.IsProduction = FrmDev102BL.IsProduction
             btlUser.CheckSum = ""
             btlUser.SoftwareDescription = "velnonex שכר"
-            btlUser.SoftwareVersion = "1.39"
+            btlUser.SoftwareVersion = ConstAppVersion
             btlUser.CompanySoftwareName = "velnonex ניהול עסק בע''מ"
             btlUser.SoftwareCodeId = "YOUR_SOFTWARE_CODE_ID"
 
@@ -199,7 +199,7 @@ Public Class FrmAccountDebitAuthorization
             btlUser.IsProduction = FrmDev102BL.IsProduction
             btlUser.CheckSum = ""
             btlUser.SoftwareDescription = "velnonex שכר"
-            btlUser.SoftwareVersion = "1.39"
+            btlUser.SoftwareVersion = ConstAppVersion
             btlUser.CompanySoftwareName = "velnonex ניהול עסק בע''מ"
             btlUser.SoftwareCodeId = "YOUR_SOFTWARE_CODE_ID"
 
@@ -277,7 +277,7 @@ Public Class FrmAccountDebitAuthorization
             btlUser.IsProduction = FrmDev102BL.IsProduction
             btlUser.CheckSum = ""
             btlUser.SoftwareDescription = "velnonex שכר"
-            btlUser.SoftwareVersion = "1.39"
+            btlUser.SoftwareVersion = ConstAppVersion
             btlUser.CompanySoftwareName = "velnonex ניהול עסק בע''מ"
             btlUser.SoftwareCodeId = "YOUR_SOFTWARE_CODE_ID"
 
@@ -298,7 +298,7 @@ Public Class FrmAccountDebitAuthorization
             If Trim(StNumYshut) <> "" Then
                 Business.EntityID = Convert.ToInt64(StNumYshut)
             Else
-                Business.EntityID = Convert.ToInt64("0")
+                Business.EntityID = 0
             End If
 
             Business.IRSIdNumber = Convert.ToInt64(StTikNikuyimBmas)

@@ -53,7 +53,7 @@ Partial Public Class FrmDev102BL
 
         form100.ReportedSoftware = New ReportedSoftware
         form100.ReportedSoftware.SoftwareDescription = "Example Payroll"
-        form100.ReportedSoftware.SoftwareVersion = "1.39"
+        form100.ReportedSoftware.SoftwareVersion = ConstAppVersion
         form100.ReportedSoftware.CompanySoftwareName = "Example Software Ltd"
         form100.ReportedSoftware.SoftwareCodeId = "SOFTWARE_CODE_ID"
 
@@ -95,10 +95,10 @@ Partial Public Class FrmDev102BL
         If Trim(StEntityId) <> "" Then
             form100.ReportData.Business.EntityID = Convert.ToInt64(StEntityId)
         Else
-            form100.ReportData.Business.EntityID = Convert.ToInt64("0")
+            form100.ReportData.Business.EntityID = 0
         End If
 
-        form100.ReportData.Business.IRSIdNumber = Convert.ToInt32("0")
+        form100.ReportData.Business.IRSIdNumber = 0
         form100.ReportData.Business.ExternalBusinesID = StExternalBusinesNum
         form100.ReportData.ReportDateTime = Date.Now
         If IsProduction = True Then
@@ -260,7 +260,7 @@ Partial Public Class FrmDev102BL
 
             ' Only the character "1" means True. Any other character, including a blank, gives
             ' False.
-            propertyValueBoolean = IIf(line.Substring(233, 1) = "1", True, False)
+            propertyValueBoolean = line.Substring(233, 1) = "1"
             propertyUnitCode = "לר"
             propertyCodeName = PropertyCodeNameEnum.IsShiftJob.ToString()
             _addSalaryProperty(employeeSalaryPropertys, propertyCodeName, propertyUnitCode, propertyValueBoolean, Nothing, Nothing, AssignDescriptionToEmployeeSalaryProperty)
@@ -336,7 +336,7 @@ Partial Public Class FrmDev102BL
             propertyCodeName = PropertyCodeNameEnum.DBBusiness.ToString()
             _addSalaryProperty(employeeSalaryPropertys, propertyCodeName, propertyUnitCode, propertyValueDecimal, Nothing, Nothing, AssignDescriptionToEmployeeSalaryProperty)
 
-            propertyValueBoolean = IIf(line.Substring(347, 1) = "1", True, False)
+            propertyValueBoolean = line.Substring(347, 1) = "1"
             propertyUnitCode = "לר"
             propertyCodeName = PropertyCodeNameEnum.AdditionalJob.ToString()
             _addSalaryProperty(employeeSalaryPropertys, propertyCodeName, propertyUnitCode, propertyValueBoolean, Nothing, Nothing, AssignDescriptionToEmployeeSalaryProperty)

@@ -22,7 +22,7 @@ Partial Public Class FrmDev102BL
 
             btluserReq.CheckSum = ""
             btluserReq.SoftwareDescription = "תוכנת שכר לדוגמה"
-            btluserReq.SoftwareVersion = "1.39"
+            btluserReq.SoftwareVersion = ConstAppVersion
             btluserReq.CompanySoftwareName = "חברת תוכנה לדוגמה בע''מ"
             btluserReq.SoftwareCodeId = "SOFTWARE_CODE_ID"
 
@@ -111,10 +111,6 @@ Partial Public Class FrmDev102BL
 
 
     Private Sub btnIsForm100Exist_Click(sender As Object, e As EventArgs) Handles btnIsForm100Exist.Click
-        Dim doWork As DialogResult = DialogResult.None
-        Dim CodeValue As String = ""
-        Dim CodeName As String = ""
-        Dim empNumber As String = ""
 
         reporttypeDev = "100"
         Try
@@ -133,7 +129,6 @@ Partial Public Class FrmDev102BL
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            Dim errMsg As String = ex.Message
             MessageBox.Show("Exception error : " + ex.Message + ", " + ex.Source)
         Finally
             Me.Cursor = Cursors.Default
@@ -175,7 +170,7 @@ Partial Public Class FrmDev102BL
 
         form100.ReportedSoftware = New ReportedSoftware
         form100.ReportedSoftware.SoftwareDescription = "תוכנת שכר לדוגמה"
-        form100.ReportedSoftware.SoftwareVersion = "1.39"
+        form100.ReportedSoftware.SoftwareVersion = ConstAppVersion
         form100.ReportedSoftware.CompanySoftwareName = "חברת תוכנה לדוגמה בע''מ"
         form100.ReportedSoftware.SoftwareCodeId = "SOFTWARE_CODE_ID"
 
@@ -206,8 +201,8 @@ Partial Public Class FrmDev102BL
         form100.ReportData.Business.IdNumber = StTikNekuyemDoch
         form100.ReportData.Business.Name = StNameMaasikDoch
         ' The entity and tax-authority numbers are always sent as zero.
-        form100.ReportData.Business.EntityID = Convert.ToInt32("0")
-        form100.ReportData.Business.IRSIdNumber = Convert.ToInt32("0")
+        form100.ReportData.Business.EntityID = 0
+        form100.ReportData.Business.IRSIdNumber = 0
         form100.ReportData.Business.ExternalBusinesID = StExternalBusinesNum
         If IsProduction Then
             form100.ReportData.Business.NotebookId = StNumPenkas
@@ -248,7 +243,7 @@ Partial Public Class FrmDev102BL
 
             btluserReq.CheckSum = ""
             btluserReq.SoftwareDescription = "תוכנת שכר לדוגמה"
-            btluserReq.SoftwareVersion = "1.39"
+            btluserReq.SoftwareVersion = ConstAppVersion
             btluserReq.CompanySoftwareName = "חברת תוכנה לדוגמה בע''מ"
             btluserReq.SoftwareCodeId = "SOFTWARE_CODE_ID"
 
@@ -420,7 +415,7 @@ Partial Public Class FrmDev102BL
 
             btluserReq.CheckSum = ""
             btluserReq.SoftwareDescription = "תוכנת שכר לדוגמה"
-            btluserReq.SoftwareVersion = "1.39"
+            btluserReq.SoftwareVersion = ConstAppVersion
             btluserReq.CompanySoftwareName = "חברת תוכנה לדוגמה בע''מ"
             btluserReq.SoftwareCodeId = "SOFTWARE_CODE_ID"
 

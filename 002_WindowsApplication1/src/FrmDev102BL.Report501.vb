@@ -25,7 +25,7 @@ Partial Public Class FrmDev102BL
             myUser.CheckSum = ""
             myUser.SoftwareDescription = "velnonex שכר"
 
-            myUser.SoftwareVersion = "1.39"
+            myUser.SoftwareVersion = ConstAppVersion
             myUser.CompanySoftwareName = "velnonex ניהול עסק בע''מ"
 
             myUser.SoftwareCodeId = "YOUR_SOFTWARE_CODE_ID"
@@ -107,7 +107,7 @@ Partial Public Class FrmDev102BL
                             b_form501.ReportData.Business.EntityID = Convert.ToInt64(sExternalBusinesId)
                         Else
                             ' A blank external id is sent as entity 0.
-                            b_form501.ReportData.Business.EntityID = Convert.ToInt64("0")
+                            b_form501.ReportData.Business.EntityID = 0
                         End If
                         b_form501.ReportData.Business.IRSIdNumber = StTikNekuyemMas
                         b_form501.ReportData.Business.ExternalBusinesID = StExternalBusinesNum

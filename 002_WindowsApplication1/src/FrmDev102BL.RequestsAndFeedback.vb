@@ -23,7 +23,7 @@ Partial Public Class FrmDev102BL
             user.IsProduction = IsProduction
             user.CheckSum = ""
             user.SoftwareDescription = "תוכנה לדוגמה"
-            user.SoftwareVersion = "1.39"
+            user.SoftwareVersion = ConstAppVersion
             user.CompanySoftwareName = "חברת תוכנה לדוגמה"
             user.SoftwareCodeId = "<SOFTWARE_CODE_ID>"
             ' The service returns the checked user, and that returned object is the one passed to

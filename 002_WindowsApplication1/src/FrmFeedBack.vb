@@ -24,7 +24,6 @@ Public Class FrmFeedBack
         Dim mes As DialogResult = Windows.Forms.DialogResult.None
         ' mydocpath is joined to the file name without a separator, so it must end with one.
         If File.Exists(mydocpath + "FileResult2.Txt") Then
-            Dim mes1 As DialogResult = Windows.Forms.DialogResult.None
 
             ' Opens the file with the program Windows associates with .Txt files.
             Process.Start(mydocpath + "FileResult2.Txt")
@@ -57,7 +56,6 @@ Public Class FrmFeedBack
 
     Private Sub Feedback_New_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Feedback_New.Click
 
-        Dim feedbackData As New Wage
         Dim WcfReporting As New WCFReportingClient
         Dim objRequestResult As New Results
         Dim emp_id As String = ""
@@ -255,8 +253,7 @@ Public Class FrmFeedBack
             flag20 = True
         End If
 
-        Dim meslin20 As String = textBoxResults.Text
-        sw.Write(meslin20 + ControlChars.NewLine)
+        sw.Write(textBoxResults.Text + ControlChars.NewLine)
 
         sw.Close()
 

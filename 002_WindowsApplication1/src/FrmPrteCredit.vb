@@ -34,7 +34,7 @@ Partial Public Class FrmPrteCredit
                 If Trim(StOneLine.Substring(438, 12)) <> "" Then
                     StNumYshut = Convert.ToInt64(StOneLine.Substring(267, 11))
                 Else
-                    StNumYshut = Convert.ToInt64("0")
+                    StNumYshut = "0"
                 End If
                 If Not FrmDev102BL.IsProduction Then
                     ' Outside production the notebook id is not taken from the file. It is built
@@ -63,7 +63,7 @@ Partial Public Class FrmPrteCredit
                             ' gets a number here.
                             StNumYshut = Convert.ToInt64(StOneLine.Substring(438, 12))
                         Else
-                            StNumYshut = Convert.ToInt64("0")
+                            StNumYshut = "0"
                         End If
 
                         Exit Do
@@ -109,7 +109,7 @@ Partial Public Class FrmPrteCredit
             btlUser.IsProduction = FrmDev102BL.IsProduction
             btlUser.CheckSum = ""
             btlUser.SoftwareDescription = "תוכנת שכר"
-            btlUser.SoftwareVersion = "1.39"
+            btlUser.SoftwareVersion = ConstAppVersion
             btlUser.CompanySoftwareName = "חברת תוכנה לדוגמה בע''מ"
             btlUser.SoftwareCodeId = "YOUR_SOFTWARE_CODE_ID"
             btlUser = client.CheckBTLUser(btlUser)
@@ -122,14 +122,14 @@ Partial Public Class FrmPrteCredit
             Dim business As New ServiceReference1.Business
 
 
-            business.IdNumber = Convert.ToInt64(StTikNekuyemDoch)
+            business.IdNumber = StTikNekuyemDoch
             business.Name = StNameMaasikDoch
             ' Trim of Nothing gives "", so EntityID is 0 when the constructor found no matching
             ' record.
             If Trim(StNumYshut) <> "" Then
                 business.EntityID = Convert.ToInt64(StNumYshut)
             Else
-                business.EntityID = Convert.ToInt64("0")
+                business.EntityID = 0
             End If
 
             business.IRSIdNumber = Convert.ToInt64(StTikNikuyimBmas)
@@ -199,7 +199,7 @@ Partial Public Class FrmPrteCredit
             creditCard.OnerId.IdNumber = Convert.ToInt32(Me.textBoxCreditIdHolder.Text)
             creditCard.OnerId.FirstName = Me.tBox_CreditFirstName.Text
             creditCard.OnerId.LastName = Me.tBox_CreditlastName.Text
-            creditCard.OnerId.BirthDay = Convert.ToDateTime(Me.tBox_CreditBirthDay.Value)
+            creditCard.OnerId.BirthDay = Me.tBox_CreditBirthDay.Value
             ' Sends the single letter set by CmbCreditGender_SelectedIndexChanged, not the combo
             ' text.
             creditCard.OnerId.Gender = Me.textCreditGender.Text
@@ -224,7 +224,6 @@ Partial Public Class FrmPrteCredit
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            Dim exMes As String = ex.Message
             MessageBox.Show("Exception error in client.CheckCreditCard: " & ex.Message + ", " & ex.Source)
         Finally
             CloseServiceClient(client)
@@ -526,7 +525,7 @@ Partial Public Class FrmPrteCredit
             btlUser.CheckSum = ""
 
             btlUser.SoftwareDescription = "תוכנת שכר"
-            btlUser.SoftwareVersion = "1.39"
+            btlUser.SoftwareVersion = ConstAppVersion
             btlUser.CompanySoftwareName = "חברת תוכנה לדוגמה בע''מ"
             btlUser.SoftwareCodeId = "YOUR_SOFTWARE_CODE_ID"
 
@@ -547,7 +546,7 @@ Partial Public Class FrmPrteCredit
             End If
 
             ' The payee is the deduction file number read from the report file.
-            creditDeal.PayeeId = Convert.ToInt64(StTikNekuyemDoch)
+            creditDeal.PayeeId = StTikNekuyemDoch
             creditDeal.CreditCardToDebbit = New ServiceReference1.CreditCard
             creditDeal.CreditCardToDebbit.Number = Convert.ToInt64(Me.textBoxCreditNo.Text.Trim)
             creditDeal.CreditCardToDebbit.Month = Convert.ToByte(Me.textBoxCreditMonth.Text.Trim)
@@ -567,7 +566,6 @@ Partial Public Class FrmPrteCredit
             Exit Sub
 
         Catch ex As Exception
-            Dim exMes As String = ex.Message
             Me.Cursor = Cursors.Arrow
             MessageBox.Show("Exception error : " & ex.Message + ", " & ex.Source)
         Finally

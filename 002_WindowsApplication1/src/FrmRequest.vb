@@ -49,7 +49,6 @@ Public Class FrmRequest
     ''' </summary>
     Private Sub btnPoolRequest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPoolRequest.Click
         textBoxResults.Text = ""
-        Dim Wage As Wage1.Wage = New Wage1.Wage()
         Dim _client As New Wage1.WCFReportingClient
         textBoxResults.Text = ""
         Dim pool = CreatePoolObj()
@@ -245,12 +244,10 @@ Public Class FrmRequest
         End If
 
         Dim listData = New List(Of Wage1.KeyValue)
-        Dim Bol As Boolean
         fis.Close()
         ' The file is reopened so this pass starts again from its first line. The metadata line is
         ' scanned for employer tags too.
         fis = New IO.StreamReader(StPathfileSend, System.Text.Encoding.Default, False, 512)
-        Dim StrOneRecord As String = ""
         While True
             CurrentEntry = fis.ReadLine()
 

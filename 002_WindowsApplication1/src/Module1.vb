@@ -409,7 +409,6 @@ Module Module1
             Next
 
         Catch exp As Exception
-            Dim sMessageErr As String = exp.Message
             MessageBox.Show("Exception error : " & exp.Message & ", " & exp.Source)
 
         Finally
@@ -462,7 +461,6 @@ Module Module1
 
         Dim DbCommand As New System.Data.OleDb.OleDbCommand
         Dim DbDataSet As New System.Data.DataSet
-        Dim ConnStrToMDB As String
         Dim ConstConnstring As String
         Dim DbConnection As System.Data.OleDb.OleDbConnection
 

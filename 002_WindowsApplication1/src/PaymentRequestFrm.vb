@@ -12,17 +12,17 @@ Public Class PaymentRequestFrm
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.textTikNo.Text = Convert.ToInt64(FrmDev102BL.StTikNekuyemDoch)
+        Me.textTikNo.Text = FrmDev102BL.StTikNekuyemDoch
         Me.textShemMaasik.Text = FrmDev102BL.StNameMaasikDoch
         Me.textNotebookId.Text = FrmDev102BL.StNumPenkas
-        Me.tectIdNumber.Text = Convert.ToInt32(FrmDev102BL.IntNumIdSend)
+        Me.tectIdNumber.Text = FrmDev102BL.IntNumIdSend
         Me.textLastName.Text = FrmDev102BL.StLastNameSend
         Me.textFirstName.Text = FrmDev102BL.StFirstNameSend
-        Me.textBirthDay.Value = Convert.ToDateTime(FrmDev102BL.DtBirthDaySend)
+        Me.textBirthDay.Value = FrmDev102BL.DtBirthDaySend
         Me.textGender.Text = FrmDev102BL.StGenderSend
         Me.textCompanyName.Text = FrmDev102BL.StCompanyNameSend
-        Me.textMonth.Text = Convert.ToInt32(FrmDev102BL.IntMonthDoch)
-        Me.textYear.Text = Convert.ToInt32(FrmDev102BL.IntYearDoch)
+        Me.textMonth.Text = FrmDev102BL.IntMonthDoch
+        Me.textYear.Text = FrmDev102BL.IntYearDoch
         ' Any report type other than these two leaves the amount empty.
         If reporttypeDev = "102" Then
             ' The amount text is copied as entered.
@@ -116,11 +116,10 @@ Public Class PaymentRequestFrm
             BTLUser.LoginId = "<login-id>"
             BTLUser.IsProduction = FrmDev102BL.IsProduction
             BTLUser.SoftwareDescription = "Sample Payroll"
-            BTLUser.SoftwareVersion = "1.39"
+            BTLUser.SoftwareVersion = ConstAppVersion
             BTLUser.CompanySoftwareName = "Sample Software Ltd"
             BTLUser.SoftwareCodeId = "<software-code-id>"
 
-            Dim bl As New FrmDev102BL()
             'CheckBTLUser
             BTLUser = Service.CheckBTLUser(BTLUser)
             If BTLUser.ErrorInfo.Exists Then
