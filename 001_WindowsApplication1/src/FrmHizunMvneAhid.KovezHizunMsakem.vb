@@ -27,16 +27,12 @@ Partial Public Class FrmHizunMvneAhid
         Dim objApp As Excel.Application
         Dim objBook As Excel.Workbook
         Dim objSheet As Excel.Worksheet
-        Dim i As Integer
         Dim J As Integer
-        Dim m As Integer
 
         Dim oMissing As Object
         ' Missing.Value is what interop expects for an omitted optional argument. Passed to
         ' Workbooks.Add, it creates a workbook from the default template.
         oMissing = System.Reflection.Missing.Value
-        i = 0
-        m = 0
 
         'Start Excel and get Application object.
         objApp = New Excel.ApplicationClass

@@ -29,8 +29,6 @@ Partial Public Class FrmHizunMvneAhid
         Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         ' Missing.Value makes Workbooks.Add use its default template.
         Dim misValue As Object = System.Reflection.Missing.Value
-        Dim lColumns As Integer = 0
-        Dim lRows As Integer = 0
         Dim tmpDate As Date
         Dim tmpStrTime As String
         ' This starts a separate Excel process. It keeps running until Quit is called and the COM

@@ -40,13 +40,11 @@ Partial Public Class FrmHizunMvneAhid
         Dim missing As Object = System.Reflection.Missing.Value
 
 
-        Dim f As Integer
         Dim i As Integer
 
         ' l is the column of the last caption written in the current row. Each field start tag
         ' moves it one column right, so a field's value lands under its own caption.
         Dim l As Integer
-        f = 0
         l = 0
         appEXL = New Excel.Application
 

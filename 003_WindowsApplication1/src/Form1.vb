@@ -142,7 +142,6 @@ Public Class Form1
         Dim TextLine As String = Nothing
         Dim TextValue As String = ""
         Dim PadWidth As Int16 = 0
-        Dim TextDisplay As String = ""
 
         Dim NewMivneAhid As Boolean = False
         Dim mvneahid_con_init As Boolean = False
