@@ -430,14 +430,14 @@ Public Class Form100_21
         Dim metaHeadersOut As StringBuilder = New System.Text.StringBuilder()
         Dim dataHeadersOut As StringBuilder = New System.Text.StringBuilder()
         Dim Stinput As String = Nothing
-        Dim val As String = "" 'הגדרות עובד
+        Dim groupKey As String = "" 'הגדרות עובד
         Me.textBoxResults.Text = ""
         Do
 
             Stinput = sr.ReadLine
-            ' Records are grouped per employee. val holds the key of the employee whose lines are
+            ' Records are grouped per employee. groupKey holds the key of the employee whose lines are
             ' in dataHeadersOut. At end of file the pending batch is sent only while a key is set.
-            If val <> "" Then   '11/08/21
+            If groupKey <> "" Then   '11/08/21
 
                 If Stinput Is Nothing Then
                     If dataHeadersOut.Length > 0 Then
@@ -453,24 +453,24 @@ Public Class Form100_21
             End If
 
             ' The pending batch is sent before the metadata is replaced below, so it goes out with
-            ' the reporter block it was read under. val is cleared so the next record starts a
+            ' the reporter block it was read under. groupKey is cleared so the next record starts a
             ' fresh batch without a key comparison.
             If InStr(1, Stinput, "<ReporterId=") <> 0 Then
                 If dataHeadersOut.Length > 0 Then
-                    val = ""
+                    groupKey = ""
                     Me.textBoxData.Text = dataHeadersOut.ToString
                     Report(DevKind)
                     dataHeadersOut.Remove(0, dataHeadersOut.Length)
                 End If
             End If
 
-            If val <> "" Then
+            If groupKey <> "" Then
                 If InStr(1, Stinput, "MEZH=") > 0 And InStr(1, Stinput, "MZDR=") = 0 Then
                     ' The key is "MEZH=" plus the next nine characters; "MEZH=123456789" is
                     ' exactly 14 characters, and Trim drops a tab when the value is shorter. A
                     ' change of key sends the lines gathered so far before this line is appended,
                     ' so each report holds one employee's consecutive records.
-                    If val <> Trim(Mid(Stinput, InStr(1, Stinput, "MEZH="), 14)) Then
+                    If groupKey <> Trim(Mid(Stinput, InStr(1, Stinput, "MEZH="), 14)) Then
                         Me.textBoxData.Text = dataHeadersOut.ToString
                         Report(DevKind)
                         dataHeadersOut.Remove(0, dataHeadersOut.Length)
@@ -482,7 +482,7 @@ Public Class Form100_21
                     ' precedes "MZKM=". With MZDR= at 50 and MZKM= at 70 the length is 70 - 50 - 1
                     ' = 19, covering positions 50 to 68. A record with MZDR= but no MZKM= gives a
                     ' negative length, and Mid throws.
-                    If val <> Mid(Stinput, InStr(1, Stinput, "MZDR="), InStr(1, Stinput, "MZKM=") - InStr(1, Stinput, "MZDR=") - 1) Then
+                    If groupKey <> Mid(Stinput, InStr(1, Stinput, "MZDR="), InStr(1, Stinput, "MZKM=") - InStr(1, Stinput, "MZDR=") - 1) Then
                         Me.textBoxData.Text = dataHeadersOut.ToString
                         Report(DevKind)
                         dataHeadersOut.Remove(0, dataHeadersOut.Length)
@@ -503,11 +503,11 @@ Public Class Form100_21
                     ' When a record has both MEZH= and MZDR=, the MZDR value assigned next becomes
                     ' the key. This matches the check above that ignores MEZH= when MZDR= is
                     ' present.
-                    val = Trim(Mid(Stinput, InStr(1, Stinput, "MEZH="), 14))
+                    groupKey = Trim(Mid(Stinput, InStr(1, Stinput, "MEZH="), 14))
                     dataHeadersOut.Append(Stinput & vbCrLf)
                 End If
                 If InStr(1, Stinput, "MZDR=") <> 0 Then
-                    val = Mid(Stinput, InStr(1, Stinput, "MZDR="), InStr(1, Stinput, "MZKM=") - InStr(1, Stinput, "MZDR=") - 1)
+                    groupKey = Mid(Stinput, InStr(1, Stinput, "MZDR="), InStr(1, Stinput, "MZKM=") - InStr(1, Stinput, "MZDR=") - 1)
                     dataHeadersOut.Append(Stinput & vbCrLf)
                 End If
             End If
@@ -817,7 +817,7 @@ Public Class Form100_21
 
 
         Dim listData As List(Of KeyValue) = New List(Of KeyValue)()
-        Dim val As String = ""
+        Dim lastEmployer As String = ""
 
 
         Dim sr2 As IO.StreamReader
@@ -858,9 +858,9 @@ Public Class Form100_21
                     ' An employer number is added only when it differs from the previous one.
                     ' Consecutive records of one employer therefore yield a single EmployerNumber
                     ' entry, but the same number appearing again later is added again.
-                    If val = "" Or val <> Mid(Stinput2, PosStart + 1, PosEnd - (PosStart + 1)) Then
+                    If lastEmployer = "" Or lastEmployer <> Mid(Stinput2, PosStart + 1, PosEnd - (PosStart + 1)) Then
                         listData.Add(New KeyValue() With {.Key = "EmployerNumber", .Value = Mid(Stinput2, PosStart + 1, PosEnd - (PosStart + 1))})
-                        val = Mid(Stinput2, PosStart + 1, PosEnd - (PosStart + 1))
+                        lastEmployer = Mid(Stinput2, PosStart + 1, PosEnd - (PosStart + 1))
 
                     End If
                 End If

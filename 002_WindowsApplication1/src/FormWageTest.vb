@@ -899,7 +899,7 @@ Public Class FormWageTest
     Dim DataId As List(Of Wage1.KeyValue) = New List(Of Wage1.KeyValue)
 
     Dim file2 As New StreamReader(StPathfileSend2, System.Text.Encoding.Default, False, 512)
-    Dim Line2 As String = ""
+    Dim lastEmployer As String = ""
     ' Each pass reads two lines. The first is examined only as a header and the second only as a
     ' TYPE=101 record, so a header or record that lands on the other read of the pair is not
     ' collected.
@@ -937,9 +937,9 @@ Public Class FormWageTest
           ' An EmployerNumber entry is added only when MATK differs from the previously collected
           ' record's, so only adjacent repeats collapse. Example: MATK values A, A, B, A yield the
           ' entries A, B, A.
-          If Line2 = "" Or Line2 <> Mid(Line, PosStart + 1, PosEnd - (PosStart + 1)) Then
+          If lastEmployer = "" Or lastEmployer <> Mid(Line, PosStart + 1, PosEnd - (PosStart + 1)) Then
             DataId.Add(New Wage1.KeyValue() With {.Key = "EmployerNumber", .Value = Mid(Line, PosStart + 1, PosEnd - (PosStart + 1))})
-            Line2 = Mid(Line, PosStart + 1, PosEnd - (PosStart + 1))
+            lastEmployer = Mid(Line, PosStart + 1, PosEnd - (PosStart + 1))
 
           End If
 
@@ -985,7 +985,7 @@ Public Class FormWageTest
     Dim Posinput As Integer = 0
     Dim PosStart As Integer = 0
     Dim PosEnd As Integer = 0
-    Dim stString As String = ""
+    Dim lastEmployer As String = ""
     Dim clnt As Wage1.WCFReportingClient = New Wage1.WCFReportingClient()
     Dim results As New Wage1.Results
     Dim feedback As New Wage1.Feedback_New
@@ -1068,10 +1068,10 @@ Public Class FormWageTest
             ' This follows the same adjacent-change rule as CreatePoolObj: one feedback request is
             ' sent per run of consecutive records with the same MATK, built from the first record
             ' of the run.
-            If stString = "" Or stString <> Mid(Line, PosStart + 1, PosEnd - (PosStart + 1)) Then
+            If lastEmployer = "" Or lastEmployer <> Mid(Line, PosStart + 1, PosEnd - (PosStart + 1)) Then
               feedbackArr.Clear()
               feedbackArr.Add(New Wage1.KeyValue() With {.Key = "EmployerId", .Value = Mid(Line, PosStart + 1, PosEnd - (PosStart + 1))})
-              stString = Mid(Line, PosStart + 1, PosEnd - (PosStart + 1))
+              lastEmployer = Mid(Line, PosStart + 1, PosEnd - (PosStart + 1))
               Posinput = InStr(1, Line, "SCCH=")
               PosStart = InStr(Posinput, Line, "=")
               PosEnd = InStr(PosStart, Line, vbTab)
@@ -1098,7 +1098,7 @@ Public Class FormWageTest
                 feedback.Request = feedbackArr.ToArray
                 feedback.MetaData = MetadataArr.ToArray
                 results = clnt.FeedbackRequest_V2(feedback)
-                ShowResults2(results, stString)
+                ShowResults2(results, lastEmployer)
               Catch exce As FaultException
                 MessageBox.Show(exce.Message)
                 ' A FaultException stops all remaining employers. The results shown so far stay in

@@ -101,22 +101,22 @@ Public Class FrmAccountDebitAuthorization
                 Exit Sub
             End If
 
-            Dim Reporter As ServiceReference1.Business = New ServiceReference1.Business
-            Reporter.IdNumber = Convert.ToInt64(BoxTikNo2.Text)
-            Reporter.Name = textBoxShemMaasik.Text
+            Dim Business As ServiceReference1.Business = New ServiceReference1.Business
+            Business.IdNumber = Convert.ToInt64(BoxTikNo2.Text)
+            Business.Name = textBoxShemMaasik.Text
             If FrmDev102BL.IsProduction Then
-                Reporter.NotebookId = textBoxNotebookId1.Text
+                Business.NotebookId = textBoxNotebookId1.Text
             Else
                 ' Outside production the notebook id comes from the id number: pad it to 11
                 ' digits, then take characters 5 to 10. For example, 123456789 becomes
                 ' "00123456789" and yields "456789".
-                Reporter.NotebookId = String.Format("{0:00000000000}", Reporter.IdNumber).Substring(5, 6)
+                Business.NotebookId = String.Format("{0:00000000000}", Business.IdNumber).Substring(5, 6)
             End If
 
-            Reporter = ServiceClient.CheckBusiness2(btlUser, Reporter)
-            If Reporter.ErrorInfo.Exists Then
+            Business = ServiceClient.CheckBusiness2(btlUser, Business)
+            If Business.ErrorInfo.Exists Then
                 CloseServiceClient(ServiceClient)
-                FrmDev102BL.DisplayErrorInfo(Reporter.ErrorInfo, Nothing)
+                FrmDev102BL.DisplayErrorInfo(Business.ErrorInfo, Nothing)
                 Exit Sub
             End If
 
@@ -141,7 +141,7 @@ Public Class FrmAccountDebitAuthorization
 
             ' This takes the objects returned by CheckBusiness2 and CheckBankAccount2, so it runs
             ' only after both succeed.
-            BankAccount = ServiceClient.CheckExistBusinessBankAccountToDebit2(btlUser, Reporter, BankAccount)
+            BankAccount = ServiceClient.CheckExistBusinessBankAccountToDebit2(btlUser, Business, BankAccount)
             CloseServiceClient(ServiceClient)
 
             labelBankBranchAddress.Text = BankAccount.BankBranch.Address.StreetName

@@ -76,11 +76,11 @@ Partial Public Class FrmDev102BL
                         DisplayErrorInfo(form100Req.ErrorInfo, Nothing)
                         Exit Sub
                     End If
-                    Dim rr102Data As ServiceReference1.ReportReference = New ServiceReference1.ReportReference
+                    Dim rr100Data As ServiceReference1.ReportReference = New ServiceReference1.ReportReference
                     If bReport Then
-                        rr102Data = client.Report100(btluserReq, form100Req)
+                        rr100Data = client.Report100(btluserReq, form100Req)
                         client.Close()
-                        If rr102Data.ErrorInfo.Exists Then DisplayErrorInfo(rr102Data.ErrorInfo, Nothing) Else DisplayReceipt100(rr102Data, form100Req)
+                        If rr100Data.ErrorInfo.Exists Then DisplayErrorInfo(rr100Data.ErrorInfo, Nothing) Else DisplayReceipt100(rr100Data, form100Req)
                         Exit Sub
                     End If
                     client.Close()

@@ -392,18 +392,18 @@ Module Module1
     ''' </summary>
     Public Sub DeleteFilesInFolder(ByVal StPathfileSend As String)
         Try
-            Dim strfolders() As String
-            strfolders = Directory.GetFileSystemEntries(StPathfileSend)
+            Dim strEntries() As String
+            strEntries = Directory.GetFileSystemEntries(StPathfileSend)
 
-            Dim strfoldername As String
+            Dim strEntry As String
 
-            For Each strfoldername In strfolders
+            For Each strEntry In strEntries
                 'only files are deleted, sub folders are skipped
-                If Not Directory.Exists(strfoldername) Then
+                If Not Directory.Exists(strEntry) Then
 
                     ' The path is rebuilt from the folder and the entry's file name, so it matches
                     ' the full path that GetFileSystemEntries returned.
-                    File.Delete(Path.Combine(StPathfileSend, Path.GetFileName(strfoldername)))
+                    File.Delete(Path.Combine(StPathfileSend, Path.GetFileName(strEntry)))
 
                 End If
             Next
@@ -461,19 +461,19 @@ Module Module1
 
         Dim DbCommand As New System.Data.OleDb.OleDbCommand
         Dim DbDataSet As New System.Data.DataSet
-        Dim ConstConnstring As String
+        Dim ConnString As String
         Dim DbConnection As System.Data.OleDb.OleDbConnection
 
         ConnectMdb = ""
 
         ' Jet.OLEDB.4.0 is a 32-bit provider, so the process must run as 32-bit for Open to find
         ' it.
-        ConstConnstring = System.Convert.ToString(
+        ConnString = System.Convert.ToString(
              System.Convert.ToString("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=") +
              ApplicationExecutablePath +
              ";Jet OLEDB:Database Password=") + ConstDataBasePassword + ";"
 
-        DbConnection = New System.Data.OleDb.OleDbConnection(ConstConnstring)
+        DbConnection = New System.Data.OleDb.OleDbConnection(ConnString)
         'Connect to database
         Try
         DbConnection.Open()
