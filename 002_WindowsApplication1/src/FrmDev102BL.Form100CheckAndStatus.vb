@@ -512,7 +512,7 @@ Partial Public Class FrmDev102BL
         Finally
             Me.Cursor = Cursors.Default
 
-            If client.State = CommunicationState.Faulted Then client.Abort() Else client.Close()
+            CloseServiceClient(client)
 
         End Try
 

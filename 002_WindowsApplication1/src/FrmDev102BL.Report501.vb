@@ -347,7 +347,7 @@ Partial Public Class FrmDev102BL
         Finally
             ' Finally also runs after Exit Sub, so every path ends with the default cursor.
             Cursor = Cursors.Default
-            If myService.State = CommunicationState.Faulted Then myService.Abort() Else myService.Close()
+            CloseServiceClient(myService)
         End Try
     End Sub
     ''' <summary>
