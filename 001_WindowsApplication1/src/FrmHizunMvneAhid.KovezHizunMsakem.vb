@@ -63,6 +63,7 @@ Partial Public Class FrmHizunMvneAhid
         Sh = Nothing
 
 
+        Try
         ' This is a streaming read with no tree. Section and field are tracked in TagHizunHozer
         ' and TagFieldName, set when an element starts and read when the next text node arrives.
         While XmlTextReader.Read()
@@ -911,9 +912,10 @@ Partial Public Class FrmHizunMvneAhid
 
                     ' These sender field checks sit outside the NetuneiGoremSholech branch, so
                     ' they run whatever section is current. Each one matches only its own field
-                    ' name, and no other section uses these names.
+                    ' name, and no other section uses these names. Identifiers take Excel's
+                    ' leading apostrophe, so Excel keeps them as text and their leading zeros.
                     If TagFieldName = "MISPAR-ZIHUI-SHOLECH" Then
-                        objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                        objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                     End If
                     If TagFieldName = "SHEM-GOREM-SHOLECH" Then
                         objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
@@ -997,12 +999,12 @@ Partial Public Class FrmHizunMvneAhid
 
 
                         If TagFieldName = "MISPAR-ZIHUI-NIMAAN" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                            objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                         End If
 
 
                         If TagFieldName = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                            objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                         End If
 
                     End If
@@ -1062,7 +1064,7 @@ Partial Public Class FrmHizunMvneAhid
 
 
                         If TagFieldName = "MISPAR-MEZAHE-PONE" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                            objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                         End If
 
 
@@ -1071,7 +1073,7 @@ Partial Public Class FrmHizunMvneAhid
                         End If
 
                         If TagFieldName = "MISPAR-MEZAHE-METAFEL" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                            objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                         End If
 
                   
@@ -1143,14 +1145,14 @@ Partial Public Class FrmHizunMvneAhid
                             End If
                         End If
 
-                        ' Employer identifiers, bank code and name are copied as raw text without
-                        ' conversion.
+                        ' Employer identifiers go in as text (Excel's leading apostrophe), so their
+                        ' zeros and digits stay. Bank code and name are copied as raw text.
                         If TagFieldName = "MISPAR-ZIHUY-MAASIK" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                            objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                         End If
 
                         If TagFieldName = "KOD-MEZAHE-MAASIK-ETZEL-YATZRAN" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                            objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                         End If
 
                         If TagFieldName = "KOD-MASAV" Then
@@ -1301,7 +1303,7 @@ Partial Public Class FrmHizunMvneAhid
                         End If
 
                         If TagFieldName = "MISPAR-ZIHUI" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                            objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                         End If
 
                         If TagFieldName = "TAARICH-NECHONUT" Then
@@ -1332,7 +1334,7 @@ Partial Public Class FrmHizunMvneAhid
                             End If
                         End If
                         If TagFieldName = "MISPAR-MEZAHE" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                            objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                         End If
                         If TagFieldName = "SHEM-PRATI" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
@@ -1360,7 +1362,7 @@ Partial Public Class FrmHizunMvneAhid
                         End If
 
                         If TagFieldName = "MISPAR-MEZAHE-RESHUMA" Then
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                            objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                         End If
 
                         ' Intake results 1 to 3. Any other numeric value leaves the cell empty.
@@ -1511,9 +1513,9 @@ Partial Public Class FrmHizunMvneAhid
                         End If
 
                         If TagFieldName = "KOD-MEZAHE-KUPA-H-P" Then
-                            ' Fund code, salary, salary month, policy number, rates and amounts
-                            ' are copied as raw text with no conversion.
-                            objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
+                            ' The fund code goes in as text, like the other identifiers. Salary,
+                            ' salary month, policy number, rates and amounts are copied as raw text.
+                            objSheet.Cells(RowNumber + 1, ColNumber) = "'" & XmlTextReader.Value
                         End If
                         If TagFieldName = "SACHAR-MECHUSHAV" Then
                             objSheet.Cells(RowNumber + 1, ColNumber) = XmlTextReader.Value
@@ -1608,12 +1610,16 @@ Partial Public Class FrmHizunMvneAhid
         ' This must run before objBook.Close, because once the workbook is closed its sheet can no
         ' longer be used.
         ShmiratKovezHizun(objSheet)
+        Finally
+        ' Also when reading or saving fails, the reader is closed and Excel is shut down.
+        XmlTextReader.Close()
         objBook.Close(Type.Missing)
         ' Quit comes after Close, so the application ends with no workbook of this run still open.
         objApp.Quit()
         releaseObject(objApp)
         releaseObject(objBook)
         releaseObject(objSheet)
+        End Try
         ' The output is looked up in the application folder under a fixed name, .xls first and
         ' then .xlsx. If neither exists, nothing opens and no message is shown. Process.Start
         ' hands the path to the shell, which opens it with the program associated with the

@@ -11,13 +11,11 @@ Partial Public Class FrmHizunMvneAhid
     ''' Hizun.xlsx from the startup folder. The file is read forward once. A section element starts
     ''' a new header block, each known field element adds a header cell one column to the right, and
     ''' each text node goes into the row under that header, in the column of the field seen last.
-    ''' There is no Try/Finally, so an exception anywhere in the loop leaves the reader open and the
-    ''' hidden Excel instance running.
+    ''' An exception in the loop or the save still closes the reader and shuts Excel down.
     ''' </summary>
     Public Sub SubKovezHizunMsakemShnati()
         Dim ContentPathString As String = Me.TxtLoadFileName.Text
-        ' The reader is not in a Using block. Only the .Close call after the loop closes it, so
-        ' any new early exit must close it as well.
+        ' The reader is not in a Using block. The Finally after the loop closes it.
         Dim MyXmlTextReader As New System.Xml.XmlTextReader(ContentPathString)
         ' ParentElement names the section being read and picks the group of text handlers;
         ' ChildElement names the field inside it. Both start as Nothing, so text that comes before
@@ -53,6 +51,7 @@ Partial Public Class FrmHizunMvneAhid
         Dim CounterKoteret As Int32 = 0
         Dim CounterColumn As Int32 = 0
         With MyXmlTextReader
+            Try
             ' Read visits every node once, in document order, until end of file. Malformed XML
             ' raises XmlException here. Whitespace between elements comes back as Whitespace
             ' nodes, not Text, so indentation reaches no handler.
@@ -912,8 +911,10 @@ Partial Public Class FrmHizunMvneAhid
                             End If
 
 
+                            ' Identifiers take Excel's leading apostrophe, so Excel keeps them as
+                            ' text and does not drop their leading zeros.
                             If ChildElement = "MISPAR-ZIHUI-SHOLECH" Then
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = .Value
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = "'" & .Value
                             End If
 
 
@@ -1007,12 +1008,12 @@ Partial Public Class FrmHizunMvneAhid
 
 
                             If ChildElement = "MISPAR-ZIHUI-NIMAAN" Then
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = .Value
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = "'" & .Value
                             End If
 
 
                             If ChildElement = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = .Value
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = "'" & .Value
                             End If
 
                         End If
@@ -1076,7 +1077,7 @@ Partial Public Class FrmHizunMvneAhid
 
 
                             If ChildElement = "MISPAR-MEZAHE-PONE" Then
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = .Value
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = "'" & .Value
                             End If
 
 
@@ -1086,7 +1087,7 @@ Partial Public Class FrmHizunMvneAhid
 
 
                             If ChildElement = "MISPAR-MEZAHE-METAFEL" Then
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = .Value
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = "'" & .Value
                             End If
 
 
@@ -1165,12 +1166,12 @@ Partial Public Class FrmHizunMvneAhid
 
 
                             If ChildElement = "MISPAR-ZIHUY-MAASIK" Then
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = .Value
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = "'" & .Value
                             End If
 
 
                             If ChildElement = "KOD-MEZAHE-MAASIK-ETZEL-YATZRAN" Then
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = .Value
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = "'" & .Value
                             End If
 
 
@@ -1240,7 +1241,7 @@ Partial Public Class FrmHizunMvneAhid
 
 
                             If ChildElement = "MISPAR-ZIHUI" Then
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = .Value
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = "'" & .Value
                             End If
 
 
@@ -1285,7 +1286,7 @@ Partial Public Class FrmHizunMvneAhid
 
 
                             If ChildElement = "KOD-MEZAHE-KUPA" Then
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = .Value
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = "'" & .Value
                             End If
 
 
@@ -1332,7 +1333,7 @@ Partial Public Class FrmHizunMvneAhid
 
 
                             If ChildElement = "MISPAR-MEZAHE" Then
-                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = .Value
+                                oSheet.Cells(CounterKoteret + 1, CounterColumn) = "'" & .Value
                             End If
 
 
@@ -1456,6 +1457,8 @@ Partial Public Class FrmHizunMvneAhid
             ' Hizun.xlsx. A save under any other name or folder means nothing gets opened.
             ShmiratKovezHizun(oSheet)
 
+            Finally
+            .Close()
             ' Closing the book and quitting Excel before releasing the COM references lets the
             ' hidden process exit. Without Quit it would keep running with no window.
             oBook.Close()
@@ -1465,6 +1468,7 @@ Partial Public Class FrmHizunMvneAhid
             releaseObject(oExcel)
             releaseObject(oBook)
             releaseObject(oSheet)
+            End Try
         End With
         ' .xls is checked first, so if both files exist from earlier runs the .xls one opens. If
         ' neither exists, the method ends without any message. Process.Start with a file path

@@ -70,6 +70,7 @@ Partial Public Class FrmHizunMvneAhid
         prevSug = Nothing
         StrKod1 = Nothing
 
+        Try
         ' Every node goes through one Select. Whitespace between tags comes back as a Whitespace
         ' node rather than Text, so indentation in the file never overwrites a cell.
         Do While xmlReader.Read()
@@ -742,9 +743,10 @@ Partial Public Class FrmHizunMvneAhid
                         End If
 
                         ' Identifiers, names and contact details are copied as text, with no
-                        ' checking or reformatting.
+                        ' checking or reformatting. Identifiers take Excel's leading apostrophe, so
+                        ' Excel keeps them as text and does not drop their leading zeros.
                         If prevSug = "MISPAR-ZIHUI-SHOLECH" Then
-                            shtEXL.Cells(K + 1, l) = xmlReader.Value
+                            shtEXL.Cells(K + 1, l) = "'" & xmlReader.Value
                         End If
 
 
@@ -774,7 +776,7 @@ Partial Public Class FrmHizunMvneAhid
                             shtEXL.Cells(K + 1, l) = xmlReader.Value
                         End If
                         If prevSug = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
-                            shtEXL.Cells(K + 1, l) = xmlReader.Value
+                            shtEXL.Cells(K + 1, l) = "'" & xmlReader.Value
                         End If
                     End If
 
@@ -835,10 +837,10 @@ Partial Public Class FrmHizunMvneAhid
                         End If
 
                         If prevSug = "MISPAR-ZIHUI-NIMAAN" Then
-                            shtEXL.Cells(K + 1, l) = xmlReader.Value
+                            shtEXL.Cells(K + 1, l) = "'" & xmlReader.Value
                         End If
                         If prevSug = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
-                            shtEXL.Cells(K + 1, l) = xmlReader.Value
+                            shtEXL.Cells(K + 1, l) = "'" & xmlReader.Value
                         End If
                     End If
 
@@ -899,13 +901,13 @@ Partial Public Class FrmHizunMvneAhid
                         End If
 
                         If prevSug = "MISPAR-MEZAHE-PONE" Then
-                            shtEXL.Cells(K + 1, l) = xmlReader.Value
+                            shtEXL.Cells(K + 1, l) = "'" & xmlReader.Value
                         End If
                         If prevSug = "SHEM-GOREM-PONE" Then
                             shtEXL.Cells(K + 1, l) = xmlReader.Value
                         End If
                         If prevSug = "MISPAR-MEZAHE-METAFEL" Then
-                            shtEXL.Cells(K + 1, l) = xmlReader.Value
+                            shtEXL.Cells(K + 1, l) = "'" & xmlReader.Value
                         End If
 
                         If prevSug = "SHEM-PRATI-PONE-LEMISLAKA" Then
@@ -925,7 +927,7 @@ Partial Public Class FrmHizunMvneAhid
                             shtEXL.Cells(K + 1, l) = xmlReader.Value
                         End If
                         If prevSug = "MISPAR-ZIHUI-ETZEL-YATZRAN-NIMAAN" Then
-                            shtEXL.Cells(K + 1, l) = xmlReader.Value
+                            shtEXL.Cells(K + 1, l) = "'" & xmlReader.Value
                         End If
 
                     End If
@@ -1084,7 +1086,7 @@ Partial Public Class FrmHizunMvneAhid
                         End If
                         'MISPAR-MEZAHE-RESHUMA
                         If prevSug = "MISPAR-MEZAHE-RESHUMA" Then
-                            shtEXL.Cells(K + 1, l) = xmlReader.Value
+                            shtEXL.Cells(K + 1, l) = "'" & xmlReader.Value
                         End If
                         'STATUS-RESHUMA
                         If prevSug = "STATUS-RESHUMA" Then
@@ -1259,6 +1261,9 @@ Partial Public Class FrmHizunMvneAhid
         ' must be written to disk inside this call.
         ShmiratKovezHizun(shtEXL)
 
+        Finally
+        ' Also when reading or saving fails, the reader is closed and Excel is shut down.
+        xmlReader.Close()
         wkbEXL.Close()
         ' Quit comes after Close. Excel is then ended with no workbook still open in it.
         appEXL.Quit()
@@ -1267,6 +1272,7 @@ Partial Public Class FrmHizunMvneAhid
         releaseObject(appEXL)
         releaseObject(wkbEXL)
         releaseObject(shtEXL)
+        End Try
         ' The .xls name is checked first. When both files exist, the .xls one is opened. When
         ' neither exists, nothing is opened and no message is shown.
         If System.IO.File.Exists(Application.StartupPath & "\Hizun.xls") Then

@@ -98,4 +98,15 @@ Public Class FrmHizunMvneAhidTests
         Assert.StartsWith("Cannot read file from disk.", MessageFor(mStrInput & ".missing"))
         Assert.False(File.Exists(mStrXls))
     End Sub
+
+    ''' <summary>A file of each kind that breaks off inside a section: the read error is shown and the file is not left open.</summary>
+    <Fact>
+    Public Sub BrokenFile_ShowsTheReadError_AndLeavesTheFileClosed()
+        For Each strCode In {"20", "15", "16"}
+            File.WriteAllText(mStrInput, "<Mimshak><KoteretKovetz><SUG-MIMSHAK>" & strCode & "</SUG-MIMSHAK></KoteretKovetz><PirteiOved>")
+            Assert.StartsWith("Cannot read file from disk.", MessageFor(mStrInput))
+            File.Open(mStrInput, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
+            Assert.False(File.Exists(mStrXls))
+        Next
+    End Sub
 End Class

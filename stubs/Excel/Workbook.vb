@@ -86,6 +86,8 @@ Public Class Range
             Return mSheet.Cell(CInt(RowIndex), CInt(ColumnIndex))
         End Get
         Set(value As Object)
+            ' As in Excel, a leading apostrophe marks the value as text and is not part of it.
+            If TypeOf value Is String AndAlso CStr(value).StartsWith("'") Then value = CStr(value).Substring(1)
             mSheet.Cell(CInt(RowIndex), CInt(ColumnIndex)).Value = value
         End Set
     End Property
