@@ -10,7 +10,7 @@ Partial Public Class FrmDev102BL
         Dim form100Req As WindowsApplication1.ServiceReference1.Form100 = New WindowsApplication1.ServiceReference1.Form100
         Dim client = New ServiceReference1.ServiceClient()
         Dim btluserReq = New ServiceReference1.BTLUser()
-
+        Dim objReader As StreamReader = Nothing
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -32,7 +32,7 @@ Partial Public Class FrmDev102BL
                 Exit Sub
             End If
 
-            Dim objReader As New System.IO.StreamReader(StPathfileSend, System.Text.Encoding.Default, False, 512)
+            objReader = New System.IO.StreamReader(StPathfileSend, System.Text.Encoding.Default, False, 512)
             Dim sLine As String = Nothing
 
             sLine = objReader.ReadLine
@@ -89,14 +89,13 @@ Partial Public Class FrmDev102BL
                 End If
             End If
 
-            objReader.Close()
-
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MessageBox.Show("Exception error in client.CheckReport100: " + ex.Message + ", " + ex.Source)
 
         Finally
             Me.Cursor = Cursors.Arrow
+            If objReader IsNot Nothing Then objReader.Close()
 
             Try
                 client.Close()
@@ -231,7 +230,7 @@ Partial Public Class FrmDev102BL
         Dim client = New ServiceReference1.ServiceClient()
 
         Dim btluserReq = New ServiceReference1.BTLUser()
-        Dim objReader As StreamReader
+        Dim objReader As StreamReader = Nothing
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -286,14 +285,13 @@ Partial Public Class FrmDev102BL
                 End If
             End If
 
-            objReader.Close()
-
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MessageBox.Show("Exception error in client.CheckReport100: " + ex.Message + ", " + ex.Source)
 
         Finally
             Me.Cursor = Cursors.Arrow
+            If objReader IsNot Nothing Then objReader.Close()
 
             ' When Close throws, for instance on a faulted channel, the client is aborted and the
             ' error is reported here instead of escaping the Finally.
