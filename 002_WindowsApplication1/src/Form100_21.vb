@@ -408,7 +408,7 @@ Public Class Form100_21
             data.AppendFormat("DGGC={0}" + vbTab, "GV")
             data.AppendFormat("MATK={0}" + vbTab + "MATM={1}" + vbTab + "DCHZ={2}" + vbTab + "MAMY={3}" + vbTab, 98765432100, 987654321, 1, 987654321)
             data.AppendFormat("MEZH={0}" + vbTab + "MESH={1}" + vbTab + "MEMS={2}" + vbTab + "MELD={3}" + vbTab + "MEMN={4}" + vbTab + "MEOV={5}" + vbTab, 123456789, "ישראל", "ישראלי", "01/01/1900", "ז", "123456")
-            data.AppendFormat("MNTR={0}" + vbTab + "MNTA={1}", "05/09/2019", "05/09/2019") 'dd/MM/yyyy
+            data.AppendFormat("MNTR={0}" + vbTab + "MNTA={1}" + vbTab, "05/09/2019", "05/09/2019") 'dd/MM/yyyy
             data.AppendFormat("SCCH={0}" + vbTab + "SCSH={1}" + vbTab, FromMonth.Month, FromMonth.Year)
             data.AppendFormat("MISI={0}" + vbTab, "01")
             data.Append("SLNP=12000.00" + vbTab + "N100=0" + vbTab + "SHHP=0" + vbTab + "SPDB=0" + vbTab + "SCDB=12000.00" + vbTab + "MSRA=1" + vbTab + "AHUZ=100.00" + vbTab + "YACS=22.00" + vbTab + "SNAH=150.00" + vbTab + "SSAN=0" + vbTab + "ASAB=0" + vbTab + "TMCP=0" + vbTab + "YMMC=0" + vbTab + "SMCL=0" + vbTab + "DMMC=0" + vbTab + "SAMC=0" + vbTab + "BLMA=120.00" + vbTab + "BBMA=12.00" + vbTab + "BLMS=180.00" + vbTab + "MSIK=N" + vbTab + "SHLI=N" + vbCrLf)
@@ -825,8 +825,7 @@ Public Class Form100_21
         Dim Stinput2 As String = Nothing
         Do
 
-            ' Each pass through this loop reads two lines. The first is checked only for reporter
-            ' tags, the second only for TYPE=100 records.
+            ' Each line is checked both for reporter tags and as a TYPE=100 record.
             Stinput2 = sr2.ReadLine
 
             If Stinput2 Is Nothing Then
@@ -842,11 +841,6 @@ Public Class Form100_21
                 End If
             End If
 
-            Stinput2 = sr2.ReadLine
-
-            If Stinput2 Is Nothing Then
-                Exit Do
-            End If
             If Stinput2.StartsWith("TYPE=100", StringComparison.Ordinal) Then
                 ' The MATK value ends at the next tab, so a MATK field with no tab after it gives
                 ' a negative length, and Mid throws. For "MATK=98765432100" followed by a tab, the

@@ -416,7 +416,7 @@ Public Class FormWageTest
 
       strData.AppendFormat("MATK={0}" & vbTab & "MATM={1}" & vbTab & "DCHZ={2}" & vbTab & "MAMY={3}" & vbTab, 98765432100, 987654321, 1, 987654321)
       strData.AppendFormat("MEZH={0}" & vbTab & "MESH={1}" & vbTab & "MEMS={2}" & vbTab & "MELD={3}" & vbTab & "MEMN={4}" & vbTab & "MEOV={5}" & vbTab, 123456789, "ישראל", "ישראלי", "01/01/1900", "ז", "123456")
-      strData.AppendFormat("MNTR={0}" & vbTab & "MNTA={1}", "05/09/2019", "05/09/2019")
+      strData.AppendFormat("MNTR={0}" & vbTab & "MNTA={1}" & vbTab, "05/09/2019", "05/09/2019")
 
       ' SCCH is the month number without padding ("1" for the first month), while MISI is always
       ' two digits.
@@ -900,9 +900,7 @@ Public Class FormWageTest
 
     Dim file2 As New StreamReader(StPathfileSend2, System.Text.Encoding.Default, False, 512)
     Dim lastEmployer As String = ""
-    ' Each pass reads two lines. The first is examined only as a header and the second only as a
-    ' TYPE=101 record, so a header or record that lands on the other read of the pair is not
-    ' collected.
+    ' Each line is examined both as a header and as a TYPE=101 record.
     Do
       Line = file2.ReadLine()
       If Line Is Nothing Then
@@ -911,20 +909,14 @@ Public Class FormWageTest
 
       If InStr(1, Line, "<ReporterId=") Then
 
-        ' These positions are computed before the tag check, so every header line must hold
-        ' <EmployerNotebookId=. Without it InStr returns 0, and InStr with a start of 0 raises
-        ' ArgumentException.
-        Posinput = InStr(1, Line, "<EmployerNotebookId=")
-        PosStart = InStr(Posinput, Line, "=")
-        PosEnd = InStr(PosStart, Line, ">")
+        ' A header line without <EmployerNotebookId= adds no entry.
         If InStr(1, Line, "<EmployerNotebookId=") Then
+          Posinput = InStr(1, Line, "<EmployerNotebookId=")
+          PosStart = InStr(Posinput, Line, "=")
+          PosEnd = InStr(PosStart, Line, ">")
           DataId.Add(New Wage1.KeyValue() With {.Key = "EmployerNotebook", .Value = Mid(Line, PosStart + 1, PosEnd - (PosStart + 1))})
         End If
 
-      End If
-      Line = file2.ReadLine()
-      If Line Is Nothing Then
-        Exit Do
       End If
       If Line.StartsWith("TYPE=101", StringComparison.Ordinal) Then
         If InStr(1, Line, "MATK=") Then

@@ -108,6 +108,7 @@ Public Class Tabs2To6Tests
         End Using
     End Sub
 
+    ''' <summary>Form 100 filed, then found by "report exists"; neither job leaves the report file open.</summary>
     <Fact>
     Public Sub BtnReport100_ChecksAndFilesForm100_AndShowsItsReceipt()
         Dim service As ReportingService.Service = Nothing
@@ -121,6 +122,11 @@ Public Class Tabs2To6Tests
             Assert.Equal(12345678, kept.Citizen.IdNumber)
             Assert.Equal("05/2024", seen.Single()("textBoxFirstMonth"))
             Assert.Equal(800D, kept.EmployeeMonthSalarys100.Single().EmployeeSalaryPropertys.Single(Function(p) p.CodeName = "DailyRequiredHours").ValueDecimal)
+
+            Dim strReference = seen.Single()("textBoxFormReference")
+            seen = Answer(Sub() ClickOnItsTab(frm, "btnIsForm100Exist"))
+            Assert.Equal("דוח 100 לעובד ולתקופה אלה התקבל, אסמכתא: " & strReference, seen(0)("msgbox_text"))
+            File.Open(strFile, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
         End Using
     End Sub
 
@@ -284,6 +290,29 @@ Public Class Tabs2To6Tests
             Assert.Contains("ReportingId: 1", results(2))
             Assert.Equal(1, service.Reports.Count)
             Assert.DoesNotContain("WorkerId: 12345678", results(3))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The wage forms, on a header with no notebook and the records of two employers: the pool request asks for the
+    ''' second employer too, and the on-demand sample keeps MNTA and SCCH apart.
+    ''' </summary>
+    <Fact>
+    Public Sub WageForms_PoolRequestAsksForEveryEmployer_AndTheOnDemandSampleSeparatesItsFields()
+        Dim service As ReportingService.Service = Nothing
+        Using StartService(service)
+            Dim strRequests = Path.GetTempFileName()
+            File.WriteAllText(strRequests, "222222222, 12345678, 01/05/2024, 31/05/2024, דמי לידה" & vbLf)
+            ReportingService.Program.LoadRequests(service, strRequests)
+            File.Delete(strRequests)
+            For Each form In {({"ButtonWage", "101"}), ({"ButtonT100Demand", "100"})}
+                Dim frm = MainForm("<ReporterId=023456789><SoftwareUserId=user>" & vbCrLf & "TYPE=" & form(1) & vbTab & "MATK=123456789" & vbTab & vbCrLf &
+                                   "TYPE=" & form(1) & vbTab & "MATK=222222222" & vbTab & vbCrLf)
+                Dim results() As String = Nothing
+                Answer(Sub() ClickOnItsTab(frm, form(0)), Sub(dlg As Form) results = ResultsAfter(dlg, "btnPoolRequest", "btnAddDataOnDemand").Append(Ctl(dlg, "textBoxData").Text).ToArray())
+                Assert.Contains("WorkerId: 12345678", results(0))
+                Assert.Contains("MNTA=05/09/2019" & vbTab & "SCCH=1" & vbTab, results(2))
+            Next
         End Using
     End Sub
 
