@@ -31,7 +31,7 @@ Partial Public Class FrmPrteCredit
                 ' The Long result is stored back into a String field, so leading zeros are
                 ' dropped. For example, "00012345678" is kept as "12345678".
                 StTikNikuyimBmas = Convert.ToInt64(StOneLine.Substring(256, 11))
-                If Trim(StOneLine.Substring(438, 12)) <> "" Then
+                If Trim(StOneLine.Substring(267, 11)) <> "" Then
                     StNumYshut = Convert.ToInt64(StOneLine.Substring(267, 11))
                 Else
                     StNumYshut = "0"

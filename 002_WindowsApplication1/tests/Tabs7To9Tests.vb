@@ -65,10 +65,10 @@ Public Class Tabs7To9Tests
             .BankAccount = New WindowsApplication1.ServiceReference1.BankAccount With {.Account = 123456, .BankBranch = New WindowsApplication1.ServiceReference1.BankBranch With {.Id = 345, .Bank = New WindowsApplication1.ServiceReference1.Bank With {.Id = 12}}}}
     End Sub
 
-    ''' <summary>A 613 file: the first line at FrmPrteCredit's offsets, then one line per employee on unpaid leave.</summary>
+    ''' <summary>A 613 file: the first line at FrmPrteCredit's offsets (entity 1 at 267), then one line per employee on unpaid leave.</summary>
     Private Sub Write613(lngBusiness As Long, intEmployees As Integer)
         Dim strFirst = Space(256) & "00098765432" & "00000000001" & lngBusiness.ToString("00000000000") & "1234567".PadRight(13) & Space(10) & "חברת חלת".PadRight(40)
-        Dim lstLines As New List(Of String) From {strFirst.PadRight(438) & "000000000001"}
+        Dim lstLines As New List(Of String) From {strFirst}
         For i = 1 To intEmployees
             lstLines.Add(i.ToString("000000000") & " עובד בחל""ת")
         Next
@@ -138,6 +138,7 @@ Public Class Tabs7To9Tests
         Assert.Equal({"Receipt"}, Answer(Sub() ClickOnItsTab(frm, "buttonHalatReportNoPay")).Select(Function(d) d("Form")))
         Dim form613 = CType(service.Reports("1001"), WindowsApplication1.ServiceReference1.Form613_v2)
         Assert.Equal(123456789L, form613.ReportData.Business.IdNumber)
+        Assert.Equal(1L, form613.ReportData.Business.EntityID)
         Assert.Equal(2, form613.TotalNumberOfEmployeesToBePay)
         Assert.Contains("אסמכתת דיווח של ביטוח לאומי" & vbCrLf & "1001", Results())
         Assert.StartsWith("%PDF", File.ReadAllText(Path.Combine(strDocs, "Receipt1001.pdf")))
