@@ -39,6 +39,14 @@ Public Class Tabs2To6Tests
                                  End Function).ToArray()
     End Function
 
+    ''' <summary>Gives the stand-in one pending on-demand request, a line of its requests file.</summary>
+    Private Shared Sub LoadRequest(service As ReportingService.Service, strLine As String)
+        Dim strRequests = Path.GetTempFileName()
+        File.WriteAllText(strRequests, strLine & vbLf)
+        ReportingService.Program.LoadRequests(service, strRequests)
+        File.Delete(strRequests)
+    End Sub
+
     ''' <summary>Report 659 checked only (the receipt says so, nothing is kept), then filed (kept under the receipt's reference).</summary>
     <Fact>
     Public Sub Credits659_CheckedOnlyThenFiled_EachShowsItsReceipt()
@@ -273,10 +281,7 @@ Public Class Tabs2To6Tests
     Public Sub ButtonT100Demand_ReportsOnDemand_AndShowsTheAnswerAndThePool()
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
-            Dim strRequests = Path.GetTempFileName()
-            File.WriteAllText(strRequests, "123456789, 12345678, 01/05/2024, 31/05/2024, דמי לידה" & vbLf)
-            ReportingService.Program.LoadRequests(service, strRequests)
-            File.Delete(strRequests)
+            LoadRequest(service, "123456789, 12345678, 01/05/2024, 31/05/2024, דמי לידה")
             Dim frm = MainForm("<ReporterId=023456789><SoftwareName=Payroll><SoftwareUserId=user>" & vbCrLf &
                                "TYPE=100" & vbTab & "DTAR=01/06/2024-10:00:00" & vbTab & "DGGC=GV" & vbTab & "MATK=123456789" & vbTab & "MEZH=012345678" & vbTab & "SCCH=5" & vbTab & "SCSH=2024" & vbTab & "SLNP=5000" & vbCrLf)
             Dim results() As String = Nothing
@@ -301,17 +306,18 @@ Public Class Tabs2To6Tests
     Public Sub WageForms_PoolRequestAsksForEveryEmployer_AndTheOnDemandSampleSeparatesItsFields()
         Dim service As ReportingService.Service = Nothing
         Using StartService(service)
-            Dim strRequests = Path.GetTempFileName()
-            File.WriteAllText(strRequests, "222222222, 12345678, 01/05/2024, 31/05/2024, דמי לידה" & vbLf)
-            ReportingService.Program.LoadRequests(service, strRequests)
-            File.Delete(strRequests)
+            LoadRequest(service, "222222222, 12345678, 01/05/2024, 31/05/2024, דמי לידה")
             For Each form In {({"ButtonWage", "101"}), ({"ButtonT100Demand", "100"})}
                 Dim frm = MainForm("<ReporterId=023456789><SoftwareUserId=user>" & vbCrLf & "TYPE=" & form(1) & vbTab & "MATK=123456789" & vbTab & vbCrLf &
                                    "TYPE=" & form(1) & vbTab & "MATK=222222222" & vbTab & vbCrLf)
-                Dim results() As String = Nothing
-                Answer(Sub() ClickOnItsTab(frm, form(0)), Sub(dlg As Form) results = ResultsAfter(dlg, "btnPoolRequest", "btnAddDataOnDemand").Append(Ctl(dlg, "textBoxData").Text).ToArray())
-                Assert.Contains("WorkerId: 12345678", results(0))
-                Assert.Contains("MNTA=05/09/2019" & vbTab & "SCCH=1" & vbTab, results(2))
+                Dim strPool As String = Nothing, strData As String = Nothing
+                Answer(Sub() ClickOnItsTab(frm, form(0)), Sub(dlg As Form)
+                                                              strPool = ResultsAfter(dlg, "btnPoolRequest").Single()
+                                                              CType(Ctl(dlg, "btnAddDataOnDemand"), Button).PerformClick()
+                                                              strData = Ctl(dlg, "textBoxData").Text
+                                                          End Sub)
+                Assert.Contains("WorkerId: 12345678", strPool)
+                Assert.Contains("MNTA=05/09/2019" & vbTab & "SCCH=1" & vbTab, strData)
             Next
         End Using
     End Sub
